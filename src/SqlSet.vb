@@ -38,6 +38,7 @@ Public Class sqlset
             myStr = "Data Source=" + SqlServerName + "; Initial Catalog=" + DatabaseName + ";User ID=" + UserName + ";Password=" + SqlPassword
         Else
             MsgBox("您还没有设置好ＳＱＬ数据库的信息......", MsgBoxStyle.Information, "提示窗口")
+            regsql.ShowDialog()
         End If
         objDs.Tables("sqlset").Clear()
         Return myStr

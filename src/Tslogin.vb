@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Public Class Tslogin
+Public Class login
     Dim mycls As New sqlset
     Dim objSqlcnn As New SqlConnection    '数据库的连接对象
     Dim objSqlcmm As New SqlCommand       '数据库指令集合
@@ -127,7 +127,7 @@ Public Class Tslogin
             mycls.WriteSqlLog(SystemLoginName, DateTime.Now, "成功登录本系统，用户所属的部门是［" + cmbBM.Text.ToString.Trim + "］")
             errpro.SetError(txtID, "")
             Me.Hide()
-            tsShow.Show()
+            Main.Show()
         Else
             errpro.SetError(txtID, "输入的密码不正确......" + vbCr + "请重新输入。")
             mycls.WriteSqlLog(cmbUserName.Text.ToString.Trim, DateTime.Now, "尝试登录本系统，由于密码不对，系统拒绝登入。用户尝试登录时所用的部门身份是［" + cmbBM.Text.ToString.Trim + "］")

@@ -1,11 +1,9 @@
 Imports System.Data
 Imports System.Data.SqlClient
-Imports System.funClass.systemclass
-Imports System.funClass.sqlClass
 
 Public Class linkman
     Dim objDs As New DataSet
-    Dim myCls As New System.funClass.sqlClass.sqlset
+    Dim myCls As New sqlset
     Dim cnnTxt As String = myCls.SqlCnnTxt
     Dim objSqlCnn As New SqlConnection
     Dim objSqlAdp As New SqlDataAdapter

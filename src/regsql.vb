@@ -1,5 +1,5 @@
 Imports System.Data.SqlClient
-Imports System.Data.OleDb
+Imports OleDb
 
 Public Class regsql
     '连接到数据库服务器
