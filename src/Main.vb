@@ -353,7 +353,7 @@ Public Class Main
                 ' Setting FristRun back to True lets the next TimerStart compute a fresh deadline.
                 ' Stopping the timer here is what ends the flashing.
                 FristRun = True
-                StatMessage.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\ico\b112.gif")
+                StatMessage.Image = System.Drawing.Image.FromFile(IO.Path.Combine(Application.StartupPath, "ico", "b112.gif"))
                 StatMessage.ForeColor = Color.Black
                 time.Enabled = False
                 StatMessage.Text = "状态信息..."
@@ -361,11 +361,11 @@ Public Class Main
                 ' imgId alternates between "1" and "2" on each tick. The integer assignments below
                 ' become strings, so the comparison with "1" still matches.
                 If imgId = "1" Then
-                    StatMessage.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\ico\b91.gif")
+                    StatMessage.Image = System.Drawing.Image.FromFile(IO.Path.Combine(Application.StartupPath, "ico", "b91.gif"))
                     StatMessage.ForeColor = Color.Red
                     imgId = 2
                 Else
-                    StatMessage.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\ico\b112.gif")
+                    StatMessage.Image = System.Drawing.Image.FromFile(IO.Path.Combine(Application.StartupPath, "ico", "b112.gif"))
                     StatMessage.ForeColor = Color.Blue
                     imgId = 1
                 End If
