@@ -147,9 +147,19 @@ Namespace CrystalDecisions.Windows.Forms
             End Get
             Set(ByVal value As Object)
                 source = value
-                Dim report As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(value, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-                page.Text = If(report Is Nothing, "", report.RenderText().Replace(vbLf, vbCrLf).Replace(vbCr & vbCrLf, vbCrLf))
+                Render()
             End Set
         End Property
+
+        ''' <summary>The report is drawn again when the viewer is shown, so parameters set after ReportSource appear.</summary>
+        Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
+            MyBase.OnVisibleChanged(e)
+            If Visible Then Render()
+        End Sub
+
+        Private Sub Render()
+            Dim report As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(source, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+            page.Text = If(report Is Nothing, "", report.RenderText().Replace(vbLf, vbCrLf).Replace(vbCr & vbCrLf, vbCrLf))
+        End Sub
     End Class
 End Namespace
