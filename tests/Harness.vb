@@ -93,7 +93,9 @@ Friend Module Ui
             ElseIf handlers.ContainsKey(f.GetType()) AndAlso f.Modal Then
                 Dim handler As Action(Of Form) = handlers(f.GetType())
                 handlers.Remove(f.GetType())
-                handler(f)
+                ' Run after this tick: Mono fires no timer tick in a modal loop opened inside one, so a
+                ' handler that shows a message box or another modal form would wait forever.
+                f.BeginInvoke(handler, f)
             End If
         Next
     End Sub
