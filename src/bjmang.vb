@@ -102,6 +102,9 @@ Public Class bjmang
         objSqladp.SelectCommand = New SqlCommand(strsql, objSqlcnn)
         If objDs.Tables("temp_data1") IsNot Nothing Then objDs.Tables("temp_data1").Clear()
         objSqladp.Fill(objDs, "temp_data1")
+        ' Mono: a grid sharing its table with the detail grid's relation keeps stale rows after a
+        ' refill unless it is unbound first.
+        dtgView1.DataSource = Nothing
         dtgView1.DataSource = objDs.Tables("temp_data1")
         Label1.Text = "当前报价单有 " + objDs.Tables("temp_data1").Rows.Count.ToString.Trim + " 项："
         dtgView1.Columns(1).Frozen = True

@@ -50,6 +50,9 @@ Public Class outmang
         ' twice.
         If Not (objDs.Tables("temp_data1") Is Nothing) Then objDs.Tables("temp_data1").Clear()
         objSqladp.Fill(objDs, "temp_data1")
+        ' Mono: a grid sharing its table with the detail grid's relation keeps stale rows after a
+        ' refill unless it is unbound first.
+        dtgView1.DataSource = Nothing
         dtgView1.DataSource = objDs.Tables("temp_data1")
         lb1.Text = "当前单据有 " & objDs.Tables("temp_data1").Rows.Count.ToString.Trim & " 项："
         ' Frozen columns are chosen by position in the select list.
