@@ -126,6 +126,9 @@ Public Class bjmang
         If objDs.Relations("DanNO") Is Nothing Then objDs.Relations.Add(DanNO)
         ' dtgView2 binds to the header table through the relation. It shares dtgView1's current
         ' row and shows only the lines of the selected quote.
+        ' Mono reads the current header row when it first binds the relation, which fails on an
+        ' empty list and leaves the line grid unbound; it is bound at the first search with a hit.
+        If objDs.Tables("temp_data1").Rows.Count = 0 AndAlso dtgView2.DataMember = "" Then mySetCount() : Exit Sub
         dtgView2.DataSource() = objDs.Tables("temp_data1")
         dtgView2.DataMember = "DanNO"
         dtgView2.Columns(2).Frozen = True '冻结列

@@ -78,6 +78,9 @@ Public Class outmang
         End If
         ' dtgView2 binds through the relation, so it shows only the items of the header row
         ' currently selected in dtgView1.
+        ' Mono reads the current header row when it first binds the relation, which fails on an
+        ' empty list and leaves the line grid unbound; it is bound at the first search with a hit.
+        If objDs.Tables("temp_data1").Rows.Count = 0 AndAlso dtgView2.DataMember = "" Then mySetCount() : Exit Sub
         dtgView2.DataSource = objDs.Tables("temp_data1")
         dtgView2.DataMember = "DanNO"
         dtgView2.Columns(2).Frozen = True
