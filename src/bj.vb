@@ -470,7 +470,9 @@ Public Class bj
             If MessageBox.Show("确定要删除当前选择的行吗？......", "提示窗口", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = MsgBoxResult.Yes Then
                 Dim Index As Integer
                 Index = dtgView.SelectedCells.Item(0).RowIndex
-                dtgView.Rows.Remove(dtgView.Rows(Index))
+                ' Mono's Rows.Remove leaves a bound row's DataRow in the table; deleting it through its
+                ' DataRowView removes both, as Rows.Remove does on .NET.
+                CType(dtgView.Rows(Index).DataBoundItem, DataRowView).Delete()
             End If
         Else
             MsgBox("没有选择要删除的记录.......", MsgBoxStyle.Information, "提示窗口")
@@ -481,7 +483,7 @@ Public Class bj
             If dtgView.SelectedRows.Count > 0 Then
                 Dim RowView As DataGridViewRow
                 For Each RowView In dtgView.SelectedRows
-                    dtgView.Rows.Remove(RowView)
+                    CType(RowView.DataBoundItem, DataRowView).Delete()
                 Next
             End If
         End If

@@ -581,7 +581,9 @@ Public Class out
         If dtgView.SelectedCells.Count > 0 Then
             If MessageBox.Show("确定要删除当前选择的行吗？......", "提示窗口", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
                 Dim rowNew As Integer = dtgView.SelectedCells(0).RowIndex
-                dtgView.Rows.Remove(dtgView.Rows(rowNew))
+                ' Mono's Rows.Remove leaves a bound row's DataRow in the table; deleting it through its
+                ' DataRowView removes both, as Rows.Remove does on .NET.
+                CType(dtgView.Rows(rowNew).DataBoundItem, DataRowView).Delete()
             End If
         Else
             MsgBox("没有选择要删除的记录.......", MsgBoxStyle.Information, "提示窗口")
@@ -592,7 +594,7 @@ Public Class out
             Dim dgvR As System.Windows.Forms.DataGridViewRow
             If dtgView.SelectedRows.Count > 0 Then
                 For Each dgvR In dtgView.SelectedRows
-                    dtgView.Rows.Remove(dgvR)
+                    CType(dgvR.DataBoundItem, DataRowView).Delete()
                 Next
             End If
         End If
