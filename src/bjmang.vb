@@ -283,6 +283,9 @@ Public Class bjmang
                         myDeleteWhereDanNO(objRow.Cells(0).Value.ToString.Trim)
                         dtgView1.Rows.Remove(objRow)
                     Next
+                    ' Mono's Rows.Remove leaves the row in the bound list, which then shows it again, so the
+                    ' list is read again.
+                    mySetdtgView1(myGetFor())
                 End If
             Else
                 MsgBox("没有选择要删除的记录......", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "提示窗口")

@@ -279,6 +279,9 @@ Public Class outmang
                     dtgView1.Rows.Remove(dgr)
 
                 Next
+                ' Mono's Rows.Remove leaves the row in the bound list, which then shows it again, so the
+                ' list is read again.
+                mySetdtgView1(myGetFor())
             End If
         Else
             MsgBox("没有选择要删除的记录......", MsgBoxStyle.Information, "提示窗口")
