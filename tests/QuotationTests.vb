@@ -78,7 +78,11 @@ Public Class QuotationTests
     ''' <summary>Runs 查询 in bjmang and returns the listed numbers.</summary>
     Private Shared Function Listed(ByVal m As bjmang) As String
         m.ToolStripButton3.PerformClick()
-        Return String.Join(",", m.dtgView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString.Trim))
+        Return Shown(m.dtgView1)
+    End Function
+
+    Private Shared Function Shown(ByVal grid As DataGridView) As String
+        Return String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString.Trim))
     End Function
 
     ''' <summary>Selects the listed quote with this number.</summary>
@@ -330,13 +334,15 @@ Public Class QuotationTests
                               Assert.Equal(b & " 绿水贸易公司 " & 20.0.ToString("c"), App.bj.txtNO.Text & " " & App.bj.txtCustName.Text & " " & App.bj.txtJE.Text)
                           End Sub)
                    Dim said As String = Ui.Said(Sub()
-                                                    Pick(App.bjmang, b)
+                                                    Pick(App.bjmang, a)
                                                     App.bjmang.ToolStripButton5.PerformClick()
                                                 End Sub)
                    Assert.Equal("确定要删除选择的报价单记录吗？" & vbCr & "共有 1 张报价单。", said)
-                   Assert.Equal(0, Database.Rows("select * from b_bj where 单号=@p0", b).Count)
+                   Assert.Equal(0, Database.Rows("select * from b_bj where 单号=@p0", a).Count)
                    Ui.Run(Sub()
-                              Assert.Equal(a, Listed(App.bjmang))
+                              Assert.Equal(b, Shown(App.bjmang.dtgView1))
+                              Assert.Equal(b, Listed(App.bjmang))
+                              Assert.StartsWith("当前报价单有 1 项报价记录，合计金额：" & 20.0.ToString("c"), App.bjmang.Label2.Text)
                               App.bjmang.txtCustName.Text = "没有这个客户"
                               Assert.Equal("", Listed(App.bjmang))
                               Assert.Equal("当前报价单有 0 项：", App.bjmang.Label1.Text)
