@@ -26,6 +26,10 @@ Public Class QuotationTests
         Finally
             SystemBM = oldBM : SystemBMNO = oldNO
             Ui.Run(Sub()
+                       ' Dialogs are only hidden when closed; Mono's finalizer would detach them from a disposed owner and fail.
+                       For Each dialog As Form In {App.m_gotodan, App.m_bjPrintset, App.m_logPrint, App.m_selecust, App.m_selebase}
+                           If Not Gone(dialog) Then dialog.Dispose()
+                       Next
                        If Not Gone(App.m_bj) Then App.m_bj.Close() : App.m_bj.Dispose()
                        If Not Gone(App.m_bjmang) Then App.m_bjmang.Close() : App.m_bjmang.Dispose()
                        If Not Gone(App.m_Main) Then App.Main.Close()
