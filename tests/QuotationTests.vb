@@ -1,4 +1,5 @@
 Imports System.Reflection
+Imports Tests.Documents
 
 ''' <summary>Quotations: 新报价单 (bj), its recall, void, print options and 报价单管理 (bjmang).</summary>
 Public Class QuotationTests
@@ -15,39 +16,6 @@ Public Class QuotationTests
         Database.Exec("delete from b_chanbase where ChanNO in ('QP001','QP002')")
         Database.Exec("insert into b_chanbase (ChanNO,ChanName,DW,luiname) values ('QP001','齿轮泵','台',''),('QP002','密封圈','个','')")
         Database.Exec("delete from b_bj where 发货单位 in ('报价一部','报价二部')")
-    End Sub
-
-    ''' <summary>Runs body as a user of the given department, then closes what it opened.</summary>
-    Private Shared Sub AsDept(ByVal name As String, ByVal no As String, ByVal body As Action)
-        Dim oldBM As String = SystemBM, oldNO As String = SystemBMNO
-        SystemBM = name : SystemBMNO = no
-        Try
-            body()
-        Finally
-            SystemBM = oldBM : SystemBMNO = oldNO
-            Ui.Run(Sub()
-                       ' Dialogs are only hidden when closed; Mono's finalizer would detach them from a disposed owner and fail.
-                       For Each dialog As Form In {App.m_gotodan, App.m_bjPrintset, App.m_logPrint, App.m_selecust, App.m_selebase}
-                           If Not Gone(dialog) Then dialog.Dispose()
-                       Next
-                       If Not Gone(App.m_bj) Then App.m_bj.Close() : App.m_bj.Dispose()
-                       If Not Gone(App.m_bjmang) Then App.m_bjmang.Close() : App.m_bjmang.Dispose()
-                       If Not Gone(App.m_Main) Then App.Main.Close()
-                   End Sub)
-        End Try
-    End Sub
-
-    ''' <summary>Types text into a grid cell and leaves it, as a user does.</summary>
-    Private Shared Sub Type(ByVal grid As DataGridView, ByVal row As Integer, ByVal col As Integer, ByVal text As String)
-        grid.CurrentCell = grid.Rows(row).Cells(col)
-        grid.BeginEdit(True)
-        grid.EditingControl.Text = text
-        grid.EndEdit()
-    End Sub
-
-    Private Shared Sub DoubleClick(ByVal grid As DataGridView, ByVal row As Integer)
-        grid.CurrentCell = grid.Rows(row).Cells(0)
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, row)})
     End Sub
 
     ''' <summary>Opens 新报价单 from Main's menu, as a user of the given department.</summary>
@@ -85,10 +53,6 @@ Public Class QuotationTests
         Return Shown(m.dtgView1)
     End Function
 
-    Private Shared Function Shown(ByVal grid As DataGridView) As String
-        Return String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString.Trim))
-    End Function
-
     ''' <summary>Selects the listed quote with this number.</summary>
     Private Shared Sub Pick(ByVal m As bjmang, ByVal no As String)
         Dim row As DataGridViewRow = m.dtgView1.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString.Trim = no)
@@ -96,7 +60,7 @@ Public Class QuotationTests
     End Sub
 
     <Fact>
-    Public Sub ANewQuotationIsSavedWithItsLinesTotalAndReminder()
+    Public Sub ANewQuotationIsSavedWithItsLinesTotalAndReminderAfterASlipWindowClosed()
         AsDept(Dept, "71",
                Sub()
                    Ui.WhenShown(Of selecust)(Sub(f)
@@ -109,6 +73,11 @@ Public Class QuotationTests
                                                  f.btnSeek.PerformClick()
                                                  f.btnSelect.PerformClick()
                                              End Sub)
+                   Ui.Run(Sub()
+                              App.Main.Show()
+                              App.Main.出货单据CToolStripMenuItem.PerformClick()
+                              App.out.Close()
+                          End Sub)
                    OpenBj()
                    Dim said As String = Ui.Said(
                        Sub()
@@ -158,14 +127,14 @@ Public Class QuotationTests
     End Sub
 
     <Fact>
-    Public Sub SavedQuotationsAreRecalledInDateOrderFoundByNumberAndVoided()
+    Public Sub SavedQuotationsAreRecalledInDateOrderFoundByNumberEvenAfterASlipWindowClosedAndVoided()
         AsDept(Dept, "71",
                Sub()
                    OpenBj()
                    Dim c As String = SaveQuote("Q0001", "QP001", "1", "30", New Date(2031, 2, 3), "王报价")
                    Dim a As String = SaveQuote("Q0002", "QP002", "2", "10", New Date(2031, 2, 1), "王报价")
                    Dim b As String = SaveQuote("Q0001", "QP002", "3", "10", New Date(2031, 2, 2), "李报价")
-                   Ui.Run(Sub() App.bj.Close())
+                   Ui.Run(Sub() Shut(App.bj))
                    OpenBj()
                    Dim shown As New List(Of String)
                    Dim said As String = Ui.Said(Sub()
@@ -177,6 +146,10 @@ Public Class QuotationTests
                    Assert.Equal({b & " 青山机械厂 李报价", a & " 绿水贸易公司 王报价", b & " 青山机械厂 李报价", c & " 青山机械厂 王报价"}, shown)
                    Assert.Equal("已到第一张单据......" & vbLf & "已到最后一张单据......", said)
 
+                   Ui.Run(Sub()
+                              App.Main.出货单据CToolStripMenuItem.PerformClick()
+                              App.out.Close()
+                          End Sub)
                    Dim refusal As String = Nothing, miss As String = Nothing
                    Ui.WhenShown(Of gotodan)(Sub(g)
                                                 g.txtDanNO.Text = "7200000000"
@@ -242,8 +215,7 @@ Public Class QuotationTests
                    Dim unsaved As String = Ui.Said(Sub() App.bj.ToolStripButton8.PerformClick())
                    Assert.Equal("系统在数据库中没有找到当前的单据，请先保存，再打印......", unsaved)
                    Dim no As String = SaveQuote("Q0001", "QP001", "2.5", "60.2", New Date(2031, 4, 5), "王报价")
-                   Dim prefilled As String = Nothing, emptyName As String = Nothing, preview As String = Nothing
-                   Dim printed As New IO.StringWriter
+                   Dim prefilled As String = Nothing, emptyName As String = Nothing, preview As String = Nothing, paper As String = Nothing
                    Ui.WhenShown(Of logPrint)(Sub(v)
                                                  preview = CType(v.rptView.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).RenderText()
                                                  v.btnClose.PerformClick()
@@ -256,19 +228,13 @@ Public Class QuotationTests
                                                    p.txtLtdName.Text = "示例公司"
                                                    p.txtAbout.Text = "齿轮泵报价"
                                                    p.btnReport.PerformClick()
-                                                   Dim out As IO.TextWriter = Console.Out
-                                                   Console.SetOut(printed)
-                                                   Try
-                                                       p.btnPrint.PerformClick()
-                                                   Finally
-                                                       Console.SetOut(out)
-                                                   End Try
+                                                   paper = Printed(Sub() p.btnPrint.PerformClick())
                                                    p.btnClose.PerformClick()
                                                End Sub)
                    Ui.Run(Sub() App.bj.ToolStripButton8.PerformClick())
                    Assert.Equal("王报价|0755-1111|0755-2222|［姓名］青山机械厂|020-3333|020-4444", prefilled)
                    Assert.Equal("请输入公司名称......", emptyName)
-                   For Each report As String In {preview, printed.ToString}
+                   For Each report As String In {preview, paper}
                        Assert.Contains("YMB: 人民币大写：壹佰伍拾元伍角整", report)
                        Assert.Contains("NoFax: " & no, report)
                        Assert.Contains("About: 齿轮泵报价", report)
@@ -290,7 +256,7 @@ Public Class QuotationTests
                    a = SaveQuote("Q0001", "QP001", "2", "50", New Date(2031, 5, 10, 9, 0, 0), "王报价")
                    b = SaveQuote("Q0002", "QP002", "4", "5", New Date(2031, 5, 11, 23, 30, 0), "李报价")
                    Ui.Run(Sub()
-                              App.m_bj.Close() : App.m_bj.Dispose()
+                              Shut(App.m_bj)
                               App.Main.ToolStripMenuItem17.PerformClick()
                               Dim m As bjmang = App.bjmang
                               m.chkDate.Checked = False
@@ -315,22 +281,16 @@ Public Class QuotationTests
                               Pick(m, a)
                               Assert.Equal("当前报价单有 1 项报价记录，合计金额：" & 100.0.ToString("c") & " 元。   毛利：" & 100.0.ToString("c") & " 元。", m.Label2.Text)
                           End Sub)
-                   Dim printed As New IO.StringWriter
+                   Dim paper As String = Nothing
                    Ui.WhenShown(Of bjPrintset)(Sub(p)
                                                    p.txtLtdName.Text = "示例公司"
                                                    p.txtAbout.Text = "报价"
-                                                   Dim out As IO.TextWriter = Console.Out
-                                                   Console.SetOut(printed)
-                                                   Try
-                                                       p.btnPrint.PerformClick()
-                                                   Finally
-                                                       Console.SetOut(out)
-                                                   End Try
+                                                   paper = Printed(Sub() p.btnPrint.PerformClick())
                                                    p.btnClose.PerformClick()
                                                End Sub)
                    Ui.Run(Sub() App.bjmang.ToolStripButton7.PerformClick())
-                   Assert.Contains("NoFax: " & a, printed.ToString)
-                   Assert.Contains("YMB: 人民币大写：壹佰元整", printed.ToString)
+                   Assert.Contains("NoFax: " & a, paper)
+                   Assert.Contains("YMB: 人民币大写：壹佰元整", paper)
                    Ui.Run(Sub()
                               Pick(App.bjmang, b)
                               App.bjmang.ToolStripMenuItem2.PerformClick()
@@ -390,3 +350,76 @@ Public Class QuotationTests
                End Sub)
     End Sub
 End Class
+
+''' <summary>What the quotation and shipment tests share: a department to work in, typing into a grid, reading a list.</summary>
+Friend Module Documents
+    ''' <summary>Runs body as a user of the given department, then closes the windows and dialogs it opened.</summary>
+    Public Sub AsDept(ByVal name As String, ByVal no As String, ByVal body As Action)
+        Dim oldBM As String = SystemBM, oldNO As String = SystemBMNO
+        SystemBM = name : SystemBMNO = no
+        Try
+            body()
+        Finally
+            SystemBM = oldBM : SystemBMNO = oldNO
+            Ui.Run(Sub()
+                       ' Dialogs are only hidden when closed; Mono's finalizer would detach them from a disposed owner and fail.
+                       For Each window As Form In {App.m_gotodan, App.m_bjPrintset, App.m_logPrint, App.m_selecust, App.m_selebase, App.m_bj, App.m_bjmang, App.m_out, App.m_outmang, App.m_Main}
+                           Shut(window)
+                       Next
+                   End Sub)
+        End Try
+    End Sub
+
+    ''' <summary>Closes and disposes a window, and the connections it left open.</summary>
+    Public Sub Shut(ByVal window As Form)
+        If Gone(window) Then Exit Sub
+        window.Close()
+        window.Dispose()
+        CloseConnections(window)
+    End Sub
+
+    ''' <summary>
+    ''' Closes the connections a window (and its sqlset, recn, recnbj) left open: Mono never collects a
+    ''' form that holds an ErrorProvider, so they would not go back to the pool and a long run would exhaust it.
+    ''' </summary>
+    Private Sub CloseConnections(ByVal owner As Object)
+        For Each field As FieldInfo In owner.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic)
+            Dim value As Object = field.GetValue(owner)
+            If TypeOf value Is SqlClient.SqlConnection Then
+                CType(value, SqlClient.SqlConnection).Close()
+            ElseIf TypeOf value Is sqlset OrElse TypeOf value Is recn OrElse TypeOf value Is recnbj Then
+                CloseConnections(value)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Types text into a grid cell and leaves it, as a user does.</summary>
+    Public Sub Type(ByVal grid As DataGridView, ByVal row As Integer, ByVal col As Integer, ByVal text As String)
+        grid.CurrentCell = grid.Rows(row).Cells(col)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = text
+        grid.EndEdit()
+    End Sub
+
+    Public Sub DoubleClick(ByVal grid As DataGridView, ByVal row As Integer)
+        grid.CurrentCell = grid.Rows(row).Cells(0)
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, row)})
+    End Sub
+
+    ''' <summary>The document numbers a list shows.</summary>
+    Public Function Shown(ByVal grid As DataGridView) As String
+        Return String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString.Trim))
+    End Function
+
+    ''' <summary>What the printer (the Crystal stand-in's standard output) got while click ran.</summary>
+    Public Function Printed(ByVal click As Action) As String
+        Dim paper As New IO.StringWriter, screen As IO.TextWriter = Console.Out
+        Console.SetOut(paper)
+        Try
+            click()
+        Finally
+            Console.SetOut(screen)
+        End Try
+        Return paper.ToString
+    End Function
+End Module
