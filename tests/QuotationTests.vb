@@ -7,6 +7,7 @@ Public Class QuotationTests
 
     Public Sub New()
         Database.Ready()
+        FirstLogin()
         Database.Exec("delete from b_bm where BmName in ('报价一部','报价二部')")
         Database.Exec("insert into b_bm (BmNo,BmName,Tel,Fax) values ('71','报价一部','0755-1111','0755-2222'),('72','报价二部','','')")
         Database.Exec("delete from b_yewu where ywNo in ('Q01','Q02','Q03')")
@@ -353,6 +354,11 @@ End Class
 
 ''' <summary>What the quotation and shipment tests share: a department to work in, typing into a grid, reading a list.</summary>
 Friend Module Documents
+    ''' <summary>The department the first login adds to an empty b_bm; departments are made after it.</summary>
+    Public Sub FirstLogin()
+        If Database.Rows("select * from b_bm").Count = 0 Then Database.Exec("insert into b_bm (bmno,bmname) values ('01','示例软件开发部')")
+    End Sub
+
     ''' <summary>Runs body as a user of the given department, then closes the windows and dialogs it opened.</summary>
     Public Sub AsDept(ByVal name As String, ByVal no As String, ByVal body As Action)
         Dim oldBM As String = SystemBM, oldNO As String = SystemBMNO

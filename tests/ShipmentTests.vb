@@ -6,6 +6,7 @@ Public Class ShipmentTests
 
     Public Sub New()
         Database.Ready()
+        FirstLogin()
         Database.Exec("delete from b_bm where BmName in ('出货一部','出货二部')")
         Database.Exec("insert into b_bm (BmNo,BmName) values ('81','出货一部'),('82','出货二部')")
         Database.Exec("delete from b_yewu where ywNo in ('S01','S02','S03')")
