@@ -341,6 +341,10 @@ Public Class bjmang
             Exit Sub
         Else
             If dtgView1.SelectedRows.Count > 0 Then
+                ' Shown first, as 查看单据 does: a quote window never shown has no department list, so
+                ' the printout lacked the department's phone and fax.
+                If Not Main Is Nothing Then bj.MdiParent = Main
+                bj.Show()
                 ' Only the first selected quote is loaded into bj and printed.
                 bj.myDisplayDanInDataGridView(dtgView1.SelectedRows(0).Cells(0).Value.ToString.Trim)
                 bj.ToolStripButton8_Click(sender, e)

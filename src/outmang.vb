@@ -340,6 +340,10 @@ Public Class outmang
                 Exit Sub
             End If
         ElseIf dtgView1.SelectedRows.Count > 0 Then
+            ' Shown first, as 查看单据 does: a slip window never shown has no department list, so the
+            ' printout lacked the department.
+            If Not (My.Forms.m_Main Is Nothing) Then out.MdiParent = Main
+            out.Show()
             Dim dgr As DataGridViewRow
             For Each dgr In dtgView1.SelectedRows
                 ' Each selected order is loaded into the out form and then printed through that
