@@ -19,7 +19,7 @@ Public Class QuotationTests
         Database.Exec("delete from b_bj where 发货单位 in ('报价一部','报价二部')")
     End Sub
 
-    ''' <summary>Opens 新报价单 from Main's menu, as a user of the given department.</summary>
+    ''' <summary>Opens 新报价单 from Main's menu.</summary>
     Private Shared Sub OpenBj()
         Ui.Run(Sub()
                    App.Main.Show()
@@ -74,6 +74,7 @@ Public Class QuotationTests
                                                  f.btnSeek.PerformClick()
                                                  f.btnSelect.PerformClick()
                                              End Sub)
+                   ' A slip window opened and closed before must not count as open when a product is picked.
                    Ui.Run(Sub()
                               App.Main.Show()
                               App.Main.出货单据CToolStripMenuItem.PerformClick()
@@ -147,6 +148,7 @@ Public Class QuotationTests
                    Assert.Equal({b & " 青山机械厂 李报价", a & " 绿水贸易公司 王报价", b & " 青山机械厂 李报价", c & " 青山机械厂 王报价"}, shown)
                    Assert.Equal("已到第一张单据......" & vbLf & "已到最后一张单据......", said)
 
+                   ' Nor when 指定到 looks the number up.
                    Ui.Run(Sub()
                               App.Main.出货单据CToolStripMenuItem.PerformClick()
                               App.out.Close()
@@ -257,7 +259,7 @@ Public Class QuotationTests
                    a = SaveQuote("Q0001", "QP001", "2", "50", New Date(2031, 5, 10, 9, 0, 0), "王报价")
                    b = SaveQuote("Q0002", "QP002", "4", "5", New Date(2031, 5, 11, 23, 30, 0), "李报价")
                    Ui.Run(Sub()
-                              Shut(App.m_bj)
+                              Shut(App.m_bj) ' the list prints with the quote window closed
                               App.Main.ToolStripMenuItem17.PerformClick()
                               Dim m As bjmang = App.bjmang
                               m.chkDate.Checked = False
@@ -292,6 +294,7 @@ Public Class QuotationTests
                    Ui.Run(Sub() App.bjmang.ToolStripButton7.PerformClick())
                    Assert.Contains("NoFax: " & a, paper)
                    Assert.Contains("YMB: 人民币大写：壹佰元整", paper)
+                   Assert.Contains("SenderTel: 0755-1111", paper)
                    Ui.Run(Sub()
                               Pick(App.bjmang, b)
                               App.bjmang.ToolStripMenuItem2.PerformClick()

@@ -213,7 +213,7 @@ Public Class ShipmentTests
                    a = SaveSlip("S0001", "SP001", "2", "300", New Date(2031, 9, 10, 9, 0, 0), "张发货", "现金")
                    b = SaveSlip("S0002", "SP002", "4", "5", New Date(2031, 9, 11, 23, 30, 0), "钱发货", "月结30天")
                    Ui.Run(Sub()
-                              Shut(App.m_out)
+                              Shut(App.m_out) ' the list prints with the slip window closed
                               App.Main.ToolStripMenuItem15.PerformClick()
                               Dim m As outmang = App.outmang
                               m.chkDate.Checked = False
@@ -245,6 +245,7 @@ Public Class ShipmentTests
                    Ui.Run(Sub() paper = Printed(Sub() App.outmang.ToolStripButton7.PerformClick()))
                    Assert.Contains("danno: No." & a, paper)
                    Assert.Contains("JEDaXie: 人民币大写：陆佰元整", paper)
+                   Assert.Contains("bm: 发货部门：出货一部", paper)
                    Ui.Run(Sub()
                               Pick(App.outmang, b)
                               App.outmang.ToolStripMenuItem2.PerformClick()
