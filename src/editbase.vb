@@ -169,8 +169,10 @@ Public Class editbase
         ' Rows(0) assumes the code still exists. If it does not, the exception is shown by the
         ' Catch in editbase_Load.
         strName = objDs.Tables("temp_basem").Rows(0).Item("channame").ToString.Trim
-        strDW = objDs.Tables("temp_basem").Rows(0).Item("dw").ToString.Trim
-        strLuiName = objDs.Tables("temp_basem").Rows(0).Item("luiname").ToString.Trim
+        ' Kept with their nchar padding, as the lists hold them: Mono matches SelectedValue exactly,
+        ' where .NET's DataView ignores the padding.
+        strDW = objDs.Tables("temp_basem").Rows(0).Item("dw").ToString
+        strLuiName = objDs.Tables("temp_basem").Rows(0).Item("luiname").ToString
         Me.txtNO.Text = strNO
         Me.txtName.Text = strName
         ' This only selects an item if the lists are already bound, which is why editbase_Load
