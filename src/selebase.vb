@@ -137,7 +137,7 @@ Public Class selebase
 
     Private Sub btnSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click
         If dtgView.SelectedRows.Count > 0 Then
-            If out IsNot Nothing Then
+            If out IsNot Nothing AndAlso Not My.Forms.m_out.IsDisposed Then
                 Dim mychanno As String = dtgView.SelectedRows(0).Cells("产品编号").Value.ToString.Trim
                 Dim mychanname As String = dtgView.SelectedRows(0).Cells("产品名称").Value.ToString.Trim
                 Dim mydw As String = dtgView.SelectedRows(0).Cells("单位").Value.ToString.Trim
@@ -154,7 +154,7 @@ Public Class selebase
                 out.dtgView.Focus()
             End If
 
-            If bj IsNot Nothing Then
+            If bj IsNot Nothing AndAlso Not My.Forms.m_bj.IsDisposed Then
                 Dim mychanno As String = dtgView.SelectedRows(0).Cells("产品编号").Value.ToString.Trim
                 Dim mychanname As String = dtgView.SelectedRows(0).Cells("产品名称").Value.ToString.Trim
                 Dim mydw As String = dtgView.SelectedRows(0).Cells("单位").Value.ToString.Trim
