@@ -94,8 +94,8 @@ Public Class fkfs
                     objSqladp.DeleteCommand.Parameters.AddWithValue("@name", myRow.Cells(0).Value.ToString.Trim)
                     objSqladp.DeleteCommand.ExecuteNonQuery()
                     mycls.WriteSqlLog(SystemLoginName, Date.Now, "删除付款方式［" & myRow.Cells(0).Value.ToString.Trim & "］")
-                    Call mySetdtgView()
                 Next
+                Call mySetdtgView()
             End If
         Else
             MsgBox("没有选择要删除的记录......", MsgBoxStyle.Exclamation, "提示窗口")
