@@ -1,0 +1,291 @@
+Imports System.Reflection
+
+''' <summary>Customers: custMang, the entry forms AddLtd / Individual and their edit forms, linkman and selecust.</summary>
+Public Class CustomerTests
+    Private Const Dept As String = "客户测试部", Seller As String = "客户测试员", Area As String = "客测区域", Lui As String = "客测类别", Trade As String = "客测行业"
+
+    Public Sub New()
+        Database.Ready()
+        If Database.Rows("select * from b_bm where BmName=@p0", Dept).Count = 0 Then
+            Database.Exec("insert into b_bm (BmNo,BmName) values ('71',@p0)", Dept)
+            Database.Exec("insert into b_yewu (ywNo,ywName,bmName) values ('701',@p0,@p1)", Seller, Dept)
+            Database.Exec("insert into b_Area (AreaNo,AreaName) values ('71',@p0)", Area)
+            Database.Exec("insert into b_lui (LuiNo,LuiName) values ('71',@p0)", Lui)
+            Database.Exec("insert into b_HangYe (HangYeNo,HangYeName) values ('71',@p0)", Trade)
+            Database.Exec("insert into b_bm (BmNo,BmName) values ('72','空测试部')")
+        End If
+    End Sub
+
+    ''' <summary>What a double-click on the control does.</summary>
+    Private Shared Sub DoubleClick(ByVal box As Control)
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Runs opener and, on the form of type T it shows modally, work (once the form is up, so the
+    ''' message boxes work shows are answered too); closes that form and returns what was said.
+    ''' </summary>
+    Private Shared Function Shows(Of T As Form)(ByVal opener As Action, ByVal work As Action(Of T)) As String
+        Dim failure As Exception = Nothing
+        Ui.WhenShown(Of T)(Sub(f) f.BeginInvoke(New Action(Sub()
+                                                                Try
+                                                                    work(f)
+                                                                Catch ex As Exception
+                                                                    failure = ex
+                                                                End Try
+                                                                f.Close()
+                                                            End Sub)))
+        Dim said As String = Ui.Said(opener)
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+        Return said
+    End Function
+
+    Private Shared Sub Pick(ByVal box As ComboBox, ByVal text As String)
+        box.SelectedIndex = box.FindString(text)
+    End Sub
+
+    ''' <summary>Makes the grid row whose column holds value the current, selected row, as a click does; False when none.</summary>
+    Private Shared Function Choose(ByVal grid As DataGridView, ByVal column As String, ByVal value As String) As Boolean
+        For Each row As DataGridViewRow In grid.Rows
+            If row.Cells(column).Value.ToString.Trim = value Then
+                grid.CurrentCell = row.Cells(column)
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
+    ''' <summary>The number myGetNO gives: the highest plus one, padded; all zeros for an empty table.</summary>
+    Private Shared Function NextNo(ByVal sql As String, ByVal length As Integer) As String
+        Dim max As Object = Database.Rows(sql)(0)(0)
+        Return If(IsDBNull(max), "", (CInt(max) + 1).ToString).PadLeft(length, "0"c)
+    End Function
+
+    Private Shared Sub FillLtd(ByVal f As AddLtd, ByVal no As String, ByVal name As String)
+        Pick(f.cmbBm, Dept)
+        Pick(f.cmbYeWu, Seller)
+        f.txtCustNo.Text = no
+        f.txtLtdName.Text = name
+        f.txtTel1.Text = "021-5550101"
+        f.txtAddress.Text = "测试路1号"
+        Pick(f.cmbDomain, Area)
+        Pick(f.cmbCustLui, Lui)
+        Pick(f.cmbCustWay, Trade)
+        f.cmbSource.Text = "展会"
+        f.cmbState.Text = "意向"
+    End Sub
+
+    <Fact>
+    Public Sub ACompanyCustomerEnteredInAddLtdIsListedInCustMang()
+        Database.Exec("delete from b_ltd where LtdName like '新增公司%'")
+        Dim no As String = NextNo("select max(cast(ltdno as int)) from b_ltd", LtdNoLong)
+        Try
+            Ui.Run(Sub()
+                       App.Main.Show()
+                       App.Main.新公司客户LToolStripMenuItem.PerformClick()
+                       DoubleClick(App.AddLtd.txtCustNo)
+                       Assert.Equal(no, App.AddLtd.txtCustNo.Text)
+                       FillLtd(App.AddLtd, no, "新增公司甲")
+                   End Sub)
+            Assert.Equal("保存完成......", Ui.Said(Sub() App.AddLtd.btnSave.PerformClick()))
+            Dim row As DataRow = Database.Rows("select * from b_ltd where LtdNo=@p0", no)(0)
+            Assert.Equal({Dept, Seller, "新增公司甲", Area, Lui, Trade, "展会", "意向"},
+                         {row("bmName"), row("ywName"), row("LtdName"), row("Domain"), row("CustLui"), row("CustWay"), row("CustSource"), row("CustState")}.Select(Function(v) v.ToString.Trim))
+            Ui.Run(Sub()
+                       Assert.Equal("", App.AddLtd.txtCustNo.Text)
+                       App.Main.客户管理MToolStripMenuItem.PerformClick()
+                       Assert.True(Choose(App.custMang.dtgView, "客户编号", no))
+                   End Sub)
+        Finally
+            Ui.Run(Sub()
+                       App.AddLtd.Close()
+                       App.custMang.Close()
+                       App.Main.Close()
+                   End Sub)
+            Database.Exec("delete from b_ltd where LtdNo=@p0", no)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AddLtdRefusesAMissingValueAndADuplicateNumberOrName()
+        Database.Exec("delete from b_ltd where LtdNo in ('80001','80002')")
+        Database.Exec("insert into b_ltd (LtdNo,LtdName) values ('80001','已有公司')")
+        Try
+            Ui.Run(Sub()
+                       App.Main.Show()
+                       App.Main.客户管理MToolStripMenuItem.PerformClick()
+                       App.custMang.ToolStripButton1.PerformClick()
+                       FillLtd(App.AddLtd, "80002", "")
+                   End Sub)
+            Assert.Equal("请输入客户名称......", Ui.Said(Sub() App.AddLtd.btnSave.PerformClick()))
+            Ui.Run(Sub()
+                       App.AddLtd.txtLtdName.Text = "另一公司"
+                       App.AddLtd.txtTel1.Text = ""
+                   End Sub)
+            Assert.Equal("请输入一个电话......", Ui.Said(Sub() App.AddLtd.btnSave.PerformClick()))
+            Ui.Run(Sub()
+                       App.AddLtd.txtTel1.Text = "5550102"
+                       Pick(App.AddLtd.cmbBm, "空测试部")
+                       Assert.Equal(0, App.AddLtd.cmbYeWu.Items.Count)
+                   End Sub)
+            Assert.Equal("请选择一个业务员......", Ui.Said(Sub() App.AddLtd.btnSave.PerformClick()))
+            Ui.Run(Sub()
+                       Pick(App.AddLtd.cmbBm, Dept)
+                       App.AddLtd.txtCustNo.Text = "80001"
+                   End Sub)
+            Assert.Equal("此客户编号已存在：" & vbCr & vbCr & "80001", Ui.Said(Sub() App.AddLtd.btnSave.PerformClick()))
+            Ui.Run(Sub()
+                       App.AddLtd.txtCustNo.Text = "80002"
+                       App.AddLtd.txtLtdName.Text = "已有公司"
+                   End Sub)
+            Assert.Equal("此客户名称已存在：" & vbCr & vbCr & "已有公司", Ui.Said(Sub() App.AddLtd.btnSave.PerformClick()))
+            Assert.Equal(0, Database.Rows("select * from b_ltd where LtdNo='80002'").Count)
+        Finally
+            Ui.Run(Sub()
+                       App.AddLtd.Close()
+                       App.custMang.Close()
+                       App.Main.Close()
+                   End Sub)
+            Database.Exec("delete from b_ltd where LtdNo in ('80001','80002')")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EditOnACompanyRowOpensItFilledAndSavesTheChangeWithItsContacts()
+        Database.Exec("delete from b_ltd where LtdNo in ('80011','80012')")
+        Database.Exec("delete from b_LinkMan where ParentNo in ('80011','80012')")
+        Database.Exec("insert into b_ltd (bmName,ywName,LtdNo,LtdName,Tel1,Domain,CustLui,CustWay,CustSource) values (@p0,@p1,'80011','改前公司','5550111',@p2,@p3,@p4,'老客户')", Dept, Seller, Area, Lui, Trade)
+        Database.Exec("insert into b_LinkMan (LinkManNo,LinkMan,ParentNo) values ('80011','改前联系','80011')")
+        Database.Exec("insert into b_bj (客户类别,客户编号,收货单位,单号) values ('公司客户','80011','改前公司','T80011')")
+        Dim filled As String() = Nothing
+        Try
+            Ui.Run(Sub()
+                       App.Main.Show()
+                       App.Main.客户管理MToolStripMenuItem.PerformClick()
+                       Assert.True(Choose(App.custMang.dtgView, "客户编号", "80011"))
+                   End Sub)
+            Assert.Equal("修改完成......", Shows(Of EditLtdCust)(Sub() App.custMang.ToolStripButton5.PerformClick(),
+                                                            Sub(f)
+                                                                filled = {f.cmbBm.Text, f.cmbYeWu.Text, f.txtCustNo.Text, f.txtLtdName.Text, f.txtTel1.Text, f.cmbDomain.Text, f.cmbCustLui.Text, f.cmbCustWay.Text, f.cmbSource.Text}
+                                                                f.txtCustNo.Text = "80012"
+                                                                f.txtLtdName.Text = "改后公司"
+                                                                f.btnSave.PerformClick()
+                                                            End Sub))
+            Assert.Equal({Dept, Seller, "80011", "改前公司", "5550111", Area, Lui, Trade, "老客户"}, filled)
+            Assert.Equal("改后公司", Database.Rows("select LtdName from b_ltd where LtdNo='80012'")(0)(0).ToString.Trim)
+            Assert.Equal(0, Database.Rows("select * from b_ltd where LtdNo='80011'").Count)
+            Assert.Equal("80012", Database.Rows("select ParentNo from b_LinkMan where LinkManNo='80011'")(0)(0).ToString.Trim)
+            Assert.Equal("改后公司", Database.Rows("select 收货单位 from b_bj where 单号='T80011'")(0)(0).ToString.Trim)
+        Finally
+            Ui.Run(Sub()
+                       App.custMang.Close()
+                       App.Main.Close()
+                   End Sub)
+            Database.Exec("delete from b_ltd where LtdNo in ('80011','80012')")
+            Database.Exec("delete from b_LinkMan where LinkManNo='80011'")
+            Database.Exec("delete from b_bj where 单号='T80011'")
+        End Try
+    End Sub
+
+    Private Shared Sub FillIndividual(ByVal f As Individual, ByVal no As String, ByVal name As String)
+        Pick(f.cmbBMof, Dept)
+        Pick(f.cmbOperationOf, Seller)
+        f.txtCustNo.Text = no
+        f.txtLinkmanName.Text = name
+        f.txtTel1.Text = "13900000001"
+        Pick(f.cmbDomain, Area)
+        Pick(f.cmbCustLui, Lui)
+        Pick(f.cmbCustWay, Trade)
+    End Sub
+
+    <Fact>
+    Public Sub AnIndividualCustomerEnteredInIndividualIsListedInCustMang()
+        Database.Exec("delete from b_Individual where LinkManName like '新增个人%'")
+        Dim no As String = NextNo("select max(cast(LinkManNo as int)) from b_Individual", infNoLong)
+        Try
+            Ui.Run(Sub()
+                       App.Main.Show()
+                       App.Main.客户管理MToolStripMenuItem.PerformClick()
+                       App.custMang.ToolStripButton4.PerformClick()
+                       DoubleClick(App.Individual.txtCustNo)
+                       Assert.Equal(no, App.Individual.txtCustNo.Text)
+                       FillIndividual(App.Individual, no, "新增个人乙")
+                   End Sub)
+            Assert.Equal("保存完成......", Ui.Said(Sub() App.Individual.btnSave.PerformClick()))
+            Dim row As DataRow = Database.Rows("select * from b_Individual where LinkManNo=@p0", no)(0)
+            Assert.Equal({Dept, Seller, "新增个人乙", "13900000001", Area, Lui, Trade, Dept, Seller},
+                         {row("bmName"), row("ywName"), row("LinkManName"), row("Tel1"), row("Domain"), row("CustLui"), row("CustWay"), row("BMof"), row("OperationOf")}.Select(Function(v) v.ToString.Trim))
+            Ui.Run(Sub()
+                       Assert.Equal("temp_inf", App.custMang.dtgView.DataSource.ToString)
+                       Assert.True(Choose(App.custMang.dtgView, "客户编号", no))
+                   End Sub)
+        Finally
+            Ui.Run(Sub()
+                       App.Individual.Close()
+                       App.custMang.Close()
+                       App.Main.Close()
+                   End Sub)
+            Database.Exec("delete from b_Individual where LinkManNo=@p0", no)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub IndividualRefusesAMissingNameAndADuplicateNumber()
+        Database.Exec("delete from b_Individual where LinkManNo in ('80021','80022')")
+        Database.Exec("insert into b_Individual (LinkManNo,LinkManName) values ('80021','已有个人')")
+        Try
+            Ui.Run(Sub()
+                       App.Main.Show()
+                       App.Main.新个人客户IToolStripMenuItem.PerformClick()
+                       FillIndividual(App.Individual, "80022", "")
+                   End Sub)
+            Assert.Equal("请输入客户姓名......", Ui.Said(Sub() App.Individual.btnSave.PerformClick()))
+            Ui.Run(Sub()
+                       App.Individual.txtLinkmanName.Text = "另一个人"
+                       App.Individual.txtCustNo.Text = "80021"
+                   End Sub)
+            Assert.Equal("此客户编号已存在......", Ui.Said(Sub() App.Individual.btnSave.PerformClick()))
+            Assert.Equal(1, Database.Rows("select * from b_Individual where LinkManNo in ('80021','80022')").Count)
+        Finally
+            Ui.Run(Sub()
+                       App.Individual.Close()
+                       App.Main.Close()
+                   End Sub)
+            Database.Exec("delete from b_Individual where LinkManNo in ('80021','80022')")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EditOnAnIndividualRowOpensItFilledAndSavesTheChange()
+        Database.Exec("delete from b_Individual where LinkManNo in ('80031','80032')")
+        Database.Exec("insert into b_Individual (bmName,ywName,LinkManNo,LinkManName,Tel1,Domain,CustLui,CustWay,BMof,OperationOf) values (@p0,@p1,'80031','改前个人','5550131',@p2,@p3,@p4,@p0,@p1)", Dept, Seller, Area, Lui, Trade)
+        Database.Exec("insert into b_tel (CustLui,CustNo,CustName,No) values ('个人类型','80031','改前个人','T80031')")
+        Dim filled As String() = Nothing
+        Try
+            Ui.Run(Sub()
+                       App.Main.Show()
+                       App.Main.客户管理MToolStripMenuItem.PerformClick()
+                       App.custMang.treView.SelectedNode = App.custMang.treView.Nodes("root").Nodes("Individual")
+                       Assert.True(Choose(App.custMang.dtgView, "客户编号", "80031"))
+                   End Sub)
+            Assert.Equal("修改完成......", Shows(Of EditPopCust)(Sub() App.custMang.ToolStripButton5.PerformClick(),
+                                                            Sub(f)
+                                                                filled = {f.cmbBMof.Text, f.cmbOperationOf.Text, f.txtCustNo.Text, f.txtLinkmanName.Text, f.txtTel1.Text, f.cmbDomain.Text, f.cmbCustLui.Text, f.cmbCustWay.Text}
+                                                                f.txtCustNo.Text = "80032"
+                                                                f.txtLinkmanName.Text = "改后个人"
+                                                                f.btnSave.PerformClick()
+                                                            End Sub))
+            Assert.Equal({Dept, Seller, "80031", "改前个人", "5550131", Area, Lui, Trade}, filled)
+            Assert.Equal("改后个人", Database.Rows("select LinkManName from b_Individual where LinkManNo='80032'")(0)(0).ToString.Trim)
+            Assert.Equal(0, Database.Rows("select * from b_Individual where LinkManNo='80031'").Count)
+            Assert.Equal("80032", Database.Rows("select CustNo from b_tel where No='T80031'")(0)(0).ToString.Trim)
+        Finally
+            Ui.Run(Sub()
+                       App.custMang.Close()
+                       App.Main.Close()
+                   End Sub)
+            Database.Exec("delete from b_Individual where LinkManNo in ('80031','80032')")
+            Database.Exec("delete from b_tel where No='T80031'")
+        End Try
+    End Sub
+End Class
