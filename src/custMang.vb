@@ -340,8 +340,9 @@ Public Class custMang
             objSqladp.DeleteCommand.ExecuteNonQuery()
             myCls.WriteSqlLog(SystemLoginName, Date.Now, "删除公司客户［" & strName & "］，并对此公司客户的相关联系人信息也做了删除操作。")
             ' The company number is read into LtdNo before the row is removed, so the contact
-            ' delete below does not need the grid row.
-            dtgView.Rows.Remove(dtgrow)
+            ' delete below does not need the grid row. The bound row is deleted: under Mono, Rows.Remove
+            ' on a bound grid drops the last grid row instead and leaves the table as it was.
+            CType(dtgrow.DataBoundItem, DataRowView).Delete()
             objSqladp.DeleteCommand = New SqlCommand("delete from b_LinkMan where ParentNo=@ParentNo", objSqlcnn)
             objSqladp.DeleteCommand.Parameters.AddWithValue("@ParentNo", LtdNo)
             objSqladp.DeleteCommand.ExecuteNonQuery()
@@ -362,7 +363,7 @@ Public Class custMang
             objSqladp.DeleteCommand.Parameters.AddWithValue("@LinkManNO", LtdNo)
             objSqladp.DeleteCommand.ExecuteNonQuery()
             myCls.WriteSqlLog(SystemLoginName, Date.Now, "删除个人客户［" & strName & "］")
-            dtgView.Rows.Remove(dtgrow)
+            CType(dtgrow.DataBoundItem, DataRowView).Delete()
         Next
     End Sub
     Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
@@ -399,7 +400,7 @@ Public Class custMang
                 objSqladp.DeleteCommand.Parameters.AddWithValue("@LinkManNO", LinkManNo)
                 objSqladp.DeleteCommand.ExecuteNonQuery()
                 myCls.WriteSqlLog(SystemLoginName, Date.Now, "删除联系人［" & strName & "］")
-                dtgView2.Rows.Remove(dtgrow)
+                CType(dtgrow.DataBoundItem, DataRowView).Delete()
             Next
         End If
     End Sub
