@@ -44,10 +44,12 @@ Public Class CustomerTests
         box.SelectedIndex = box.FindString(text)
     End Sub
 
-    ''' <summary>Makes the grid row whose column holds value the current, selected row, as a click does; False when none.</summary>
+    ''' <summary>Makes the grid row whose column holds value the current, selected row, as a click does (selecting it, then entering it afresh); False when none.</summary>
     Private Shared Function Choose(ByVal grid As DataGridView, ByVal column As String, ByVal value As String) As Boolean
         For Each row As DataGridViewRow In grid.Rows
             If row.Cells(column).Value.ToString.Trim = value Then
+                grid.CurrentCell = Nothing
+                row.Selected = True
                 grid.CurrentCell = row.Cells(column)
                 Return True
             End If
@@ -286,6 +288,199 @@ Public Class CustomerTests
                    End Sub)
             Database.Exec("delete from b_Individual where LinkManNo in ('80031','80032')")
             Database.Exec("delete from b_tel where No='T80031'")
+        End Try
+    End Sub
+
+    Private Shared Function Numbers(ByVal grid As DataGridView, ByVal column As String) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(column).Value.ToString.Trim).OrderBy(Function(n) n).ToArray
+    End Function
+
+    <Fact>
+    Public Sub CustMangsTreeFiltersTheListsAndARowShowsItsContacts()
+        Database.Exec("delete from b_ltd where LtdNo in ('80041','80042','80043')")
+        Database.Exec("delete from b_Individual where LinkManNo='80044'")
+        Database.Exec("delete from b_LinkMan where ParentNo='80041'")
+        Database.Exec("insert into b_ltd (LtdNo,LtdName,CustLui,Domain) values ('80041','树甲公司',@p0,@p1)", Lui, Area)
+        Database.Exec("insert into b_ltd (LtdNo,LtdName,CustLui,Domain) values ('80042','树乙公司',@p0,'')", Lui)
+        Database.Exec("insert into b_ltd (LtdNo,LtdName,CustLui,Domain) values ('80043','树丙公司','',@p0)", Area)
+        Database.Exec("insert into b_Individual (LinkManNo,LinkManName,CustLui,Domain) values ('80044','树丁个人',@p0,@p1)", Lui, Area)
+        Database.Exec("insert into b_LinkMan (LinkManNo,LinkMan,ParentNo) values ('80041','树联系甲','80041'),('80042','树联系乙','80041')")
+        Try
+            Ui.Run(Sub()
+                       App.Main.Show()
+                       App.Main.ToolStripButton3.PerformClick()
+                       Dim c As custMang = App.custMang, tree As TreeView = App.custMang.treView
+                       Dim ltdLui As TreeNode = tree.Nodes("root").Nodes("ltd").Nodes("ltd" & Lui)
+                       tree.SelectedNode = ltdLui
+                       Assert.Equal({"80041", "80042"}, Numbers(c.dtgView, "客户编号"))
+                       Assert.Equal("当前符合条件的公司类型客户有：2条。", c.lb1.Text)
+                       tree.SelectedNode = ltdLui.Nodes("area" & Area)
+                       Assert.Equal({"80041"}, Numbers(c.dtgView, "客户编号"))
+                       Assert.True(Choose(c.dtgView, "客户编号", "80041"))
+                       Assert.Equal({"80041", "80042"}, Numbers(c.dtgView2, "联系人编号"))
+                       Assert.Equal("当前的联系人有2人", c.lb2.Text)
+                       tree.SelectedNode = tree.Nodes("root").Nodes("Individual").Nodes("Ind" & Lui).Nodes("area" & Area)
+                       Assert.Equal({"80044"}, Numbers(c.dtgView, "客户编号"))
+                       Assert.Equal("当前符合条件的个人类型客户有：1条。", c.lb1.Text)
+                       Assert.True(Choose(c.dtgView, "客户编号", "80044"))
+                       Assert.Equal("当前的联系人有0人", c.lb2.Text)
+                       tree.SelectedNode = tree.Nodes("root").Nodes("ltd")
+                       Assert.Subset(New HashSet(Of String)(Numbers(c.dtgView, "客户编号")), New HashSet(Of String)({"80041", "80042", "80043"}))
+                   End Sub)
+        Finally
+            Ui.Run(Sub()
+                       App.custMang.Close()
+                       App.Main.Close()
+                   End Sub)
+            Database.Exec("delete from b_ltd where LtdNo in ('80041','80042','80043')")
+            Database.Exec("delete from b_Individual where LinkManNo='80044'")
+            Database.Exec("delete from b_LinkMan where ParentNo='80041'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DeletingACompanyTakesItsContactsWhileAContactOrAnIndividualGoesAlone()
+        Database.Exec("delete from b_ltd where LtdNo in ('80051','80053')")
+        Database.Exec("delete from b_Individual where LinkManNo='80054'")
+        Database.Exec("delete from b_LinkMan where ParentNo in ('80051','80053')")
+        Database.Exec("insert into b_ltd (LtdNo,LtdName,CustLui) values ('80051','删甲公司',@p0),('80053','删乙公司',@p0)", Lui)
+        Database.Exec("insert into b_Individual (LinkManNo,LinkManName,CustLui) values ('80054','删丙个人',@p0)", Lui)
+        Database.Exec("insert into b_LinkMan (LinkManNo,LinkMan,ParentNo) values ('80051','删联系甲','80051'),('80052','删联系乙','80051'),('80053','删联系丙','80053'),('80055','删联系丁','80053')")
+        Dim c As custMang = Nothing
+        Try
+            Ui.Run(Sub()
+                       App.Main.Show()
+                       App.Main.客户管理MToolStripMenuItem.PerformClick()
+                       c = App.custMang
+                       c.treView.SelectedNode = c.treView.Nodes("root").Nodes("ltd").Nodes("ltd" & Lui)
+                       Assert.True(Choose(c.dtgView, "客户编号", "80051"))
+                   End Sub)
+            Ui.Reply = DialogResult.No
+            Assert.Equal("确定要删除所选定的记录吗？......", Ui.Said(Sub() c.删除DToolStripMenuItem.PerformClick()))
+            Assert.Equal(1, Database.Rows("select * from b_ltd where LtdNo='80051'").Count)
+            Ui.Reply = DialogResult.Yes
+            Ui.Said(Sub() c.删除DToolStripMenuItem.PerformClick())
+            Assert.Equal(0, Database.Rows("select * from b_ltd where LtdNo='80051'").Count)
+            Assert.Equal(0, Database.Rows("select * from b_LinkMan where ParentNo='80051'").Count)
+            Assert.Equal(1, Database.Rows("select * from b_SqlLog where 操作内容 like '删除公司客户［删甲公司］%'").Count)
+            Ui.Run(Sub()
+                       Assert.Equal({"80053"}, Numbers(c.dtgView, "客户编号"))
+                       Assert.True(Choose(c.dtgView, "客户编号", "80053"))
+                       Assert.True(Choose(c.dtgView2, "联系人编号", "80053"))
+                   End Sub)
+            Ui.Said(Sub() c.ToolStripMenuItem5.PerformClick())
+            Assert.Equal({"80055"}, Database.Rows("select LinkManNo from b_LinkMan where ParentNo='80053'").Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim))
+            Assert.Equal(1, Database.Rows("select * from b_ltd where LtdNo='80053'").Count)
+            Ui.Run(Sub()
+                       Assert.Equal({"80055"}, Numbers(c.dtgView2, "联系人编号"))
+                       c.treView.SelectedNode = c.treView.Nodes("root").Nodes("Individual").Nodes("Ind" & Lui)
+                       Assert.True(Choose(c.dtgView, "客户编号", "80054"))
+                   End Sub)
+            Ui.Said(Sub() c.删除DToolStripMenuItem.PerformClick())
+            Assert.Equal(0, Database.Rows("select * from b_Individual where LinkManNo='80054'").Count)
+            Ui.Run(Sub() Assert.Equal(0, c.dtgView.Rows.Count))
+        Finally
+            Ui.Reply = DialogResult.Yes
+            Ui.Run(Sub()
+                       App.custMang.Close()
+                       App.Main.Close()
+                   End Sub)
+            Database.Exec("delete from b_ltd where LtdNo in ('80051','80053')")
+            Database.Exec("delete from b_Individual where LinkManNo='80054'")
+            Database.Exec("delete from b_LinkMan where ParentNo in ('80051','80053')")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PrintPreviewsTheSelectedCompanyOrEveryListedIndividual()
+        Database.Exec("delete from b_ltd where LtdNo in ('80061','80062')")
+        Database.Exec("delete from b_Individual where LinkManNo in ('80063','80064')")
+        Dim ltd As String() = {Dept, Seller, "80061", "印甲公司", "印路1号", "5550161", "5550162", "5550163", "5550164", "200061", "a@b.cn", "www.a.cn", Area, Lui, Trade, "展会", "意向", "工行", "6222", "备注甲"}
+        Database.Exec("insert into b_ltd values (" & String.Join(",", Enumerable.Range(0, 20).Select(Function(i) "@p" & i)) & ")", ltd)
+        Database.Exec("insert into b_ltd (LtdNo,LtdName,CustLui) values ('80062','印乙公司',@p0)", Lui)
+        Database.Exec("insert into b_Individual (bmName,ywName,LinkManNo,LinkManName,Tel1,CustLui,BMof,OperationOf) values (@p0,@p1,'80063','印丙个人','5550165',@p2,@p0,@p1),(@p0,@p1,'80064','印丁个人','5550166',@p2,@p0,@p1)", Dept, Seller, Lui)
+        Dim title As String = New sqlset().GetLtdName(), text As String = Nothing
+        Dim c As custMang = Nothing
+        Try
+            Ui.Run(Sub()
+                       App.Main.Show()
+                       App.Main.客户管理MToolStripMenuItem.PerformClick()
+                       c = App.custMang
+                       c.treView.SelectedNode = c.treView.Nodes("root").Nodes("ltd").Nodes("ltd" & Lui)
+                       Assert.True(Choose(c.dtgView, "客户编号", "80061"))
+                   End Sub)
+            Assert.Equal("您当前选择要打印的记录有：1条。" & vbCr & vbCr & "不选择将打印当前显示的所有记录。",
+                         Shows(Of logPrint)(Sub() c.ToolStripButton6.PerformClick(), Sub(f) text = f.rptView.ReportSource.RenderText()))
+            Dim lines As String() = text.Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+            Assert.Equal({"[RptCustLtd.rpt]", "ltdName: " & title}, lines.Take(2))
+            Assert.Equal({String.Join(vbTab, ltd)}, lines.Skip(3))
+            Ui.Run(Sub()
+                       c.treView.SelectedNode = c.treView.Nodes("root").Nodes("Individual").Nodes("Ind" & Lui)
+                       c.dtgView.ClearSelection()
+                   End Sub)
+            Assert.Equal("", Shows(Of logPrint)(Sub() c.打印PToolStripMenuItem.PerformClick(), Sub(f) text = f.rptView.ReportSource.RenderText()))
+            lines = text.Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+            Assert.Equal("[RptCustPop.rpt]", lines(0))
+            Assert.Equal({"80063", "80064"}, lines.Skip(3).Select(Function(l) l.Split(vbTab)(2)).OrderBy(Function(n) n))
+            Assert.StartsWith(String.Join(vbTab, {Dept, Seller, "80063", "印丙个人", "", "5550165"}), lines.Skip(3).Single(Function(l) l.Contains("80063")))
+            Assert.EndsWith(String.Join(vbTab, {Lui, "", "", "", "", "", "", Dept, Seller}), lines(3))
+        Finally
+            Ui.Run(Sub()
+                       App.custMang.Close()
+                       App.Main.Close()
+                   End Sub)
+            Database.Exec("delete from b_ltd where LtdNo in ('80061','80062')")
+            Database.Exec("delete from b_Individual where LinkManNo in ('80063','80064')")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CustMangRefusesWhatTheUserHasNoRightFor()
+        Database.Exec("delete from b_users where UserName='custgate'")
+        Database.Exec("delete from b_set where UserName='custgate'")
+        Database.Exec("insert into b_users (UserNo,UserName,ID) values ('971','custgate','201')")
+        Database.Exec("delete from b_ltd where LtdNo='80071'")
+        Database.Exec("insert into b_ltd (LtdNo,LtdName,CustLui) values ('80071','权限公司',@p0)", Lui)
+        Dim opened As Boolean = False
+        Ui.WhenShown(Of EditLtdCust)(Sub(f)
+                                         opened = True
+                                         f.Close()
+                                     End Sub)
+        Try
+            SystemLoginName = "custgate"
+            Ui.Run(Sub()
+                       App.Main.Show()
+                       App.Main.客户管理MToolStripMenuItem.PerformClick()
+                       Dim c As custMang = App.custMang
+                       c.treView.SelectedNode = c.treView.Nodes("root").Nodes("ltd").Nodes("ltd" & Lui)
+                       Assert.True(Choose(c.dtgView, "客户编号", "80071"))
+                       c.ToolStripButton5.PerformClick()
+                       Assert.Equal("您没有［修改客户信息］的权限......", App.Main.StatMessage.Text)
+                       c.ToolStripButton6.PerformClick()
+                       Assert.Equal("您没有［打印客户信息］的权限......", App.Main.StatMessage.Text)
+                       c.ToolStripButton1.PerformClick()
+                       Assert.Equal("您没有［新建公司客户］的权限......", App.Main.StatMessage.Text)
+                       Assert.True(Gone(App.m_AddLtd))
+                       App.Main.ToolStripMenuItem9.PerformClick()
+                       Assert.Equal("您没有［新建公司客户联系人］的权限......", App.Main.StatMessage.Text)
+                       Assert.True(Gone(App.m_linkman))
+                       c.删除DToolStripMenuItem.PerformClick()
+                       Assert.Equal("您没有［删除客户信息］的权限.......", App.Main.StatMessage.Text)
+                   End Sub)
+            Assert.False(opened)
+            Assert.Equal(1, Database.Rows("select * from b_ltd where LtdNo='80071'").Count)
+            Database.Exec("insert into b_set (UserName,SystemStr,YesOrNo) values ('custgate','DelCust','是')")
+            Ui.Said(Sub() App.custMang.删除DToolStripMenuItem.PerformClick())
+            Assert.Equal(0, Database.Rows("select * from b_ltd where LtdNo='80071'").Count)
+        Finally
+            SystemLoginName = "admin"
+            Ui.Run(Sub()
+                       App.custMang.Close()
+                       App.Main.Close()
+                   End Sub)
+            Database.Exec("delete from b_ltd where LtdNo='80071'")
+            Database.Exec("delete from b_users where UserName='custgate'")
+            Database.Exec("delete from b_set where UserName='custgate'")
         End Try
     End Sub
 End Class
