@@ -232,9 +232,11 @@ Public Class linkman
     End Sub
 
     Private Sub 选择父客户ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 选择父客户ToolStripMenuItem.Click
-        ' The selection dialog is limited to the single "公司客户" entry and shown modally.
+        ' The selection dialog is limited to the single "公司客户" entry and shown modally. A closed
+        ' dialog is only hidden, so it is disposed: the next caller gets both kinds again.
         selecust.cmblui.Items.Clear()
         selecust.cmblui.Items.Add("公司客户") : selecust.cmblui.Text = "公司客户"
         selecust.ShowDialog()
+        selecust.Dispose()
     End Sub
 End Class
