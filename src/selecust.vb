@@ -117,21 +117,21 @@ Public Class selecust
             strName = dtgView.SelectedRows.Item(0).Cells("客户名称").Value.ToString.Trim
 
             ' Checking the My.Forms backing field rather than the form property means only forms
-            ' that already exist get the values; reading My.Forms.out here would create a new,
-            ' hidden instance.
-            If Not (My.Forms.m_out Is Nothing) Then
+            ' that are open get the values; reading My.Forms.out here would create a new, hidden
+            ' instance, and so would a closed (disposed) one.
+            If Not (My.Forms.m_out Is Nothing) AndAlso Not My.Forms.m_out.IsDisposed Then
                 My.Forms.out.cmbLui.Text = strLui
                 My.Forms.out.txtCustNO.Text = strNO
                 My.Forms.out.txtCustName.Text = strName
             End If
 
-            If Not (My.Forms.m_bj Is Nothing) Then
+            If Not (My.Forms.m_bj Is Nothing) AndAlso Not My.Forms.m_bj.IsDisposed Then
                 客户管理.bj.cmbLui.Text = strLui
                 客户管理.bj.txtCustNO.Text = strNO
                 客户管理.bj.txtCustName.Text = strName
             End If
 
-            If Not (My.Forms.m_TelUse Is Nothing) Then
+            If Not (My.Forms.m_TelUse Is Nothing) AndAlso Not My.Forms.m_TelUse.IsDisposed Then
                 If strLui = "公司客户" Then
                     TelUse.TabCust.SelectTab(0)
                     TelUse.txtltdno.Text = strNO
@@ -147,7 +147,7 @@ Public Class selecust
                 End If
             End If
 
-            If Not (My.Forms.m_linkman Is Nothing) Then
+            If Not (My.Forms.m_linkman Is Nothing) AndAlso Not My.Forms.m_linkman.IsDisposed Then
                 linkman.txtLtdNo.Text = strNO
                 linkman.txtLtdName.Text = strName
             End If
