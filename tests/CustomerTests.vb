@@ -483,4 +483,204 @@ Public Class CustomerTests
             Database.Exec("delete from b_set where UserName='custgate'")
         End Try
     End Sub
+
+    ''' <summary>Raises the control's event as the user's action would (OnDoubleClick, OnLostFocus...).</summary>
+    Private Shared Sub Raise(ByVal box As Control, ByVal handler As String)
+        GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub ANewContactOfTheSelectedCompanyIsNumberedAndKeepsItsBirthdayReminder()
+        Database.Exec("delete from b_ltd where LtdNo='80081'")
+        Database.Exec("delete from b_LinkMan where ParentNo='80081'")
+        Database.Exec("insert into b_ltd (LtdNo,LtdName,CustLui) values ('80081','联系公司',@p0)", Lui)
+        Database.Exec("insert into b_LinkMan (LinkManNo,LinkMan,ParentNo) values ('9','旧联系九','80081'),('80081','旧联系甲','80081')")
+        Dim no As String = NextNo("select max(cast(LinkManNo as int)) from b_LinkMan", linkmanNoLong)
+        Try
+            Ui.Run(Sub()
+                       App.Main.Show()
+                       App.Main.客户管理MToolStripMenuItem.PerformClick()
+                       App.custMang.treView.SelectedNode = App.custMang.treView.Nodes("root").Nodes("ltd").Nodes("ltd" & Lui)
+                       Assert.True(Choose(App.custMang.dtgView, "客户编号", "80081"))
+                       App.Main.ToolStripMenuItem9.PerformClick()
+                       Dim f As linkman = App.linkman
+                       Assert.Equal({"80081", "联系公司"}, {f.txtLtdNo.Text, f.txtLtdName.Text})
+                       Raise(f.txtLinkmanNo, "OnDoubleClick")
+                       Assert.Equal(no, f.txtLinkmanNo.Text)
+                       f.txtLinkmanName.Text = "生日联系人"
+                       f.cmbZhiwu.Text = "经理"
+                       f.cmbBM.Text = "采购部"
+                       f.txtTel1.Text = "0215550181"
+                       f.chkBirthday.Checked = True
+                       f.dtpBirthday.Value = New Date(1980, 5, 3)
+                   End Sub)
+            Assert.Equal("保存完成......", Ui.Said(Sub() App.linkman.btnSave.PerformClick()))
+            Dim row As DataRow = Database.Rows("select * from b_LinkMan where LinkManNo=@p0", no)(0)
+            Assert.Equal({"生日联系人", "经理", "采购部", "80081", "提醒"}, {row("LinkMan"), row("ZhiWu"), row("Bm"), row("ParentNo"), row("Remind")}.Select(Function(v) v.ToString.Trim))
+            Assert.Equal(New Date(1980, 5, 3, 9, 0, 0), row("Birthday"))
+            Ui.Run(Sub()
+                       Assert.Equal({"", False}, {App.linkman.txtLinkmanNo.Text, App.linkman.chkBirthday.Checked})
+                       Assert.True(Choose(App.custMang.dtgView, "客户编号", "80081"))
+                       Assert.Contains(no, Numbers(App.custMang.dtgView2, "联系人编号"))
+                   End Sub)
+        Finally
+            Ui.Run(Sub()
+                       App.linkman.Close()
+                       App.custMang.Close()
+                       App.Main.Close()
+                   End Sub)
+            Database.Exec("delete from b_ltd where LtdNo='80081'")
+            Database.Exec("delete from b_LinkMan where ParentNo='80081'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LinkmanRefusesAnUnknownCompanyOrADuplicateNumberAndAsksOnADuplicateName()
+        Database.Exec("delete from b_ltd where LtdNo='80091'")
+        Database.Exec("delete from b_LinkMan where ParentNo='80091'")
+        Database.Exec("insert into b_ltd (LtdNo,LtdName) values ('80091','父选公司')")
+        Database.Exec("insert into b_LinkMan (LinkManNo,LinkMan,ParentNo) values ('80091','重名联系','80091')")
+        Dim f As linkman = Nothing
+        Try
+            Ui.Run(Sub()
+                       App.Main.Show()
+                       App.Main.ToolStripMenuItem9.PerformClick()
+                       f = App.linkman
+                       f.txtLtdNo.Text = "80099X"
+                       Raise(f.txtLtdNo, "OnLostFocus")
+                       Assert.Equal("没有此公司编号，请重新输入......", f.ErrPro.GetError(f.txtLtdNo))
+                       f.txtLinkmanNo.Text = "80091"
+                       f.txtLinkmanName.Text = "重名联系"
+                       f.cmbZhiwu.Text = "职员"
+                       f.cmbBM.Text = "市场部"
+                       f.txtTel1.Text = "0215550191"
+                   End Sub)
+            Assert.Equal("请选择公司名称......", Ui.Said(Sub() f.btnSave.PerformClick()))
+            Assert.Equal("", Shows(Of selecust)(Sub() f.选择父客户ToolStripMenuItem.PerformClick(),
+                                                Sub(s)
+                                                    Assert.Equal({"公司客户"}, s.cmblui.Items.Cast(Of String))
+                                                    s.txtCustName.Text = "父选"
+                                                    s.btnSeek.PerformClick()
+                                                    PickRow(s, "80091")
+                                                End Sub))
+            Ui.Run(Sub() Assert.Equal({"80091", "父选公司"}, {f.txtLtdNo.Text, f.txtLtdName.Text}))
+            Assert.Equal("此联系人编号已存在......", Ui.Said(Sub() f.btnSave.PerformClick()))
+            Ui.Run(Sub() f.txtLinkmanNo.Text = "80092")
+            Ui.Reply = DialogResult.No
+            Assert.Equal("此联系人已存在,存在重名，要继续保存吗？", Ui.Said(Sub() f.btnSave.PerformClick()))
+            Assert.Equal(0, Database.Rows("select * from b_LinkMan where LinkManNo='80092'").Count)
+            Ui.Reply = DialogResult.Yes
+            Assert.Equal("此联系人已存在,存在重名，要继续保存吗？" & vbLf & "保存完成......", Ui.Said(Sub() f.btnSave.PerformClick()))
+            Assert.Equal("80091", Database.Rows("select ParentNo from b_LinkMan where LinkManNo='80092'")(0)(0).ToString.Trim)
+        Finally
+            Ui.Reply = DialogResult.Yes
+            Ui.Run(Sub()
+                       App.linkman.Close()
+                       App.Main.Close()
+                   End Sub)
+            Database.Exec("delete from b_ltd where LtdNo='80091'")
+            Database.Exec("delete from b_LinkMan where ParentNo='80091'")
+        End Try
+    End Sub
+
+    ''' <summary>In selecust: lists the kind of customer by number and name parts, and returns the numbers found.</summary>
+    Private Shared Function Seek(ByVal s As selecust, ByVal kind As String, ByVal no As String, ByVal name As String) As String()
+        s.cmblui.Text = kind
+        s.txtCustNO.Text = no
+        s.txtCustName.Text = name
+        s.btnSeek.PerformClick()
+        Return Numbers(s.dtgView, "客户编号")
+    End Function
+
+    ''' <summary>In selecust: double-clicks the row of that number.</summary>
+    Private Shared Sub PickRow(ByVal s As selecust, ByVal no As String)
+        Assert.True(Choose(s.dtgView, "客户编号", no))
+        s.dtgView.GetType().GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(s.dtgView, {New DataGridViewCellEventArgs(0, s.dtgView.CurrentRow.Index)})
+    End Sub
+
+    <Fact>
+    Public Sub SelecustFindsACustomerByPartsOfNumberAndNameForTheQuotationAndTheShipment()
+        Database.Exec("delete from b_ltd where LtdNo in ('80101','80102')")
+        Database.Exec("delete from b_Individual where LinkManNo='80103'")
+        Database.Exec("insert into b_ltd (LtdNo,LtdName) values ('80101','选甲公司'),('80102','选乙公司')")
+        Database.Exec("insert into b_Individual (LinkManNo,LinkManName) values ('80103','选丙个人')")
+        Dim bm As String = SystemBM
+        Try
+            SystemBM = Dept
+            Ui.Run(Sub()
+                       App.Main.Show()
+                       App.Main.新电话记录tToolStripMenuItem.PerformClick()
+                       App.TelUse.Close()
+                       App.Main.ToolStripMenuItem18.PerformClick()
+                       App.bj.txtCustNO.Focus()
+                   End Sub)
+            Shows(Of selecust)(Sub() App.bj.ToolStripButton11.PerformClick(),
+                               Sub(s)
+                                   Assert.Subset(New HashSet(Of String)(Seek(s, "公司客户", "", "选")), New HashSet(Of String)({"80101", "80102"}))
+                                   Assert.DoesNotContain("80103", Seek(s, "公司客户", "", "选"))
+                                   Assert.Equal({"80102"}, Seek(s, "公司客户", "8010", "乙"))
+                                   Assert.Equal({"80103"}, Seek(s, "个人客户", "0103", ""))
+                                   Assert.Equal({"80101"}, Seek(s, "公司客户", "", "选甲"))
+                                   PickRow(s, "80101")
+                               End Sub)
+            Ui.Run(Sub()
+                       Assert.Equal({"公司客户", "80101", "选甲公司"}, {App.bj.cmbLui.Text, App.bj.txtCustNO.Text, App.bj.txtCustName.Text})
+                       Assert.True(Gone(App.m_TelUse))
+                       App.bj.Close()
+                       App.Main.出货单据CToolStripMenuItem.PerformClick()
+                       App.out.txtCustName.Focus()
+                   End Sub)
+            Shows(Of selecust)(Sub() App.out.ToolStripButton11.PerformClick(),
+                               Sub(s)
+                                   Seek(s, "个人客户", "", "选丙")
+                                   PickRow(s, "80103")
+                               End Sub)
+            Ui.Run(Sub() Assert.Equal({"个人客户", "80103", "选丙个人"}, {App.out.cmbLui.Text, App.out.txtCustNO.Text, App.out.txtCustName.Text}))
+        Finally
+            SystemBM = bm
+            Ui.Run(Sub()
+                       App.bj.Close()
+                       App.out.Close()
+                       App.Main.Close()
+                   End Sub)
+            Database.Exec("delete from b_ltd where LtdNo in ('80101','80102')")
+            Database.Exec("delete from b_Individual where LinkManNo='80103'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SelecustPutsThePickedCustomerOnItsTabOfTheCall()
+        Database.Exec("delete from b_ltd where LtdNo='80111'")
+        Database.Exec("delete from b_Individual where LinkManNo='80112'")
+        Database.Exec("insert into b_ltd (LtdNo,LtdName) values ('80111','电选公司')")
+        Database.Exec("insert into b_Individual (LinkManNo,LinkManName) values ('80112','电选个人')")
+        Dim bm As String = SystemBM
+        Try
+            SystemBM = Dept
+            Ui.Run(Sub()
+                       App.Main.Show()
+                       App.Main.新电话记录tToolStripMenuItem.PerformClick()
+                   End Sub)
+            Shows(Of selecust)(Sub() App.TelUse.选择客户CToolStripMenuItem.PerformClick(),
+                               Sub(s)
+                                   Seek(s, "个人客户", "80112", "")
+                                   PickRow(s, "80112")
+                               End Sub)
+            Ui.Run(Sub() Assert.Equal({"1", "80112", "电选个人"}, {App.TelUse.TabCust.SelectedIndex.ToString, App.TelUse.txtinfNo.Text, App.TelUse.txtinfName.Text}))
+            Shows(Of selecust)(Sub() App.TelUse.选择客户CToolStripMenuItem.PerformClick(),
+                               Sub(s)
+                                   Seek(s, "公司客户", "", "电选")
+                                   PickRow(s, "80111")
+                               End Sub)
+            Ui.Run(Sub() Assert.Equal({"0", "80111", "电选公司"}, {App.TelUse.TabCust.SelectedIndex.ToString, App.TelUse.txtltdno.Text, App.TelUse.txtltdName.Text}))
+        Finally
+            SystemBM = bm
+            Ui.Run(Sub()
+                       App.TelUse.Close()
+                       App.Main.Close()
+                   End Sub)
+            Database.Exec("delete from b_ltd where LtdNo='80111'")
+            Database.Exec("delete from b_Individual where LinkManNo='80112'")
+        End Try
+    End Sub
 End Class
