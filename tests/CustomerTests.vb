@@ -16,16 +16,11 @@ Public Class CustomerTests
         End If
     End Sub
 
-    ''' <summary>What a double-click on the control does.</summary>
-    Private Shared Sub DoubleClick(ByVal box As Control)
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>
     ''' Runs opener and, on the form of type T it shows modally, work (once the form is up, so the
     ''' message boxes work shows are answered too); closes that form and returns what was said.
     ''' </summary>
-    Private Shared Function Shows(Of T As Form)(ByVal opener As Action, ByVal work As Action(Of T)) As String
+    Friend Shared Function Shows(Of T As Form)(ByVal opener As Action, ByVal work As Action(Of T)) As String
         Dim failure As Exception = Nothing
         Ui.WhenShown(Of T)(Sub(f) f.BeginInvoke(New Action(Sub()
                                                                 Try
@@ -40,14 +35,14 @@ Public Class CustomerTests
         Return said
     End Function
 
-    Private Shared Sub Pick(ByVal box As ComboBox, ByVal text As String)
+    Friend Shared Sub Pick(ByVal box As ComboBox, ByVal text As String)
         box.SelectedIndex = box.FindString(text)
     End Sub
 
     ''' <summary>Makes the grid row whose column holds value the current, selected row, as a click does (selecting it, then entering it afresh); False when none.</summary>
-    Private Shared Function Choose(ByVal grid As DataGridView, ByVal column As String, ByVal value As String) As Boolean
+    Friend Shared Function ChooseRow(ByVal grid As DataGridView, ByVal column As String, ByVal value As String) As Boolean
         For Each row As DataGridViewRow In grid.Rows
-            If row.Cells(column).Value.ToString.Trim = value Then
+            If Convert.ToString(row.Cells(column).Value).Trim = value Then
                 grid.CurrentCell = Nothing
                 row.Selected = True
                 grid.CurrentCell = row.Cells(column)
@@ -57,8 +52,18 @@ Public Class CustomerTests
         Return False
     End Function
 
+    ''' <summary>Raises the control's event as the user's action would (OnDoubleClick, OnLostFocus...).</summary>
+    Friend Shared Sub Raise(ByVal box As Control, ByVal handler As String)
+        GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>The grid's values in that column, sorted.</summary>
+    Friend Shared Function Numbers(ByVal grid As DataGridView, ByVal column As String) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(column).Value.ToString.Trim).OrderBy(Function(n) n).ToArray
+    End Function
+
     ''' <summary>The number myGetNO gives: the highest plus one, padded; all zeros for an empty table.</summary>
-    Private Shared Function NextNo(ByVal sql As String, ByVal length As Integer) As String
+    Friend Shared Function NextNo(ByVal sql As String, ByVal length As Integer) As String
         Dim max As Object = Database.Rows(sql)(0)(0)
         Return If(IsDBNull(max), "", (CInt(max) + 1).ToString).PadLeft(length, "0"c)
     End Function
@@ -85,7 +90,7 @@ Public Class CustomerTests
             Ui.Run(Sub()
                        App.Main.Show()
                        App.Main.新公司客户LToolStripMenuItem.PerformClick()
-                       DoubleClick(App.AddLtd.txtCustNo)
+                       Raise(App.AddLtd.txtCustNo, "OnDoubleClick")
                        Assert.Equal(no, App.AddLtd.txtCustNo.Text)
                        FillLtd(App.AddLtd, no, "新增公司甲")
                    End Sub)
@@ -96,7 +101,7 @@ Public Class CustomerTests
             Ui.Run(Sub()
                        Assert.Equal("", App.AddLtd.txtCustNo.Text)
                        App.Main.客户管理MToolStripMenuItem.PerformClick()
-                       Assert.True(Choose(App.custMang.dtgView, "客户编号", no))
+                       Assert.True(ChooseRow(App.custMang.dtgView, "客户编号", no))
                    End Sub)
         Finally
             Ui.Run(Sub()
@@ -164,7 +169,7 @@ Public Class CustomerTests
             Ui.Run(Sub()
                        App.Main.Show()
                        App.Main.客户管理MToolStripMenuItem.PerformClick()
-                       Assert.True(Choose(App.custMang.dtgView, "客户编号", "80011"))
+                       Assert.True(ChooseRow(App.custMang.dtgView, "客户编号", "80011"))
                    End Sub)
             Assert.Equal("修改完成......", Shows(Of EditLtdCust)(Sub() App.custMang.ToolStripButton5.PerformClick(),
                                                             Sub(f)
@@ -209,7 +214,7 @@ Public Class CustomerTests
                        App.Main.Show()
                        App.Main.客户管理MToolStripMenuItem.PerformClick()
                        App.custMang.ToolStripButton4.PerformClick()
-                       DoubleClick(App.Individual.txtCustNo)
+                       Raise(App.Individual.txtCustNo, "OnDoubleClick")
                        Assert.Equal(no, App.Individual.txtCustNo.Text)
                        FillIndividual(App.Individual, no, "新增个人乙")
                    End Sub)
@@ -219,7 +224,7 @@ Public Class CustomerTests
                          {row("bmName"), row("ywName"), row("LinkManName"), row("Tel1"), row("Domain"), row("CustLui"), row("CustWay"), row("BMof"), row("OperationOf")}.Select(Function(v) v.ToString.Trim))
             Ui.Run(Sub()
                        Assert.Equal("temp_inf", App.custMang.dtgView.DataSource.ToString)
-                       Assert.True(Choose(App.custMang.dtgView, "客户编号", no))
+                       Assert.True(ChooseRow(App.custMang.dtgView, "客户编号", no))
                    End Sub)
         Finally
             Ui.Run(Sub()
@@ -268,7 +273,7 @@ Public Class CustomerTests
                        App.Main.Show()
                        App.Main.客户管理MToolStripMenuItem.PerformClick()
                        App.custMang.treView.SelectedNode = App.custMang.treView.Nodes("root").Nodes("Individual")
-                       Assert.True(Choose(App.custMang.dtgView, "客户编号", "80031"))
+                       Assert.True(ChooseRow(App.custMang.dtgView, "客户编号", "80031"))
                    End Sub)
             Assert.Equal("修改完成......", Shows(Of EditPopCust)(Sub() App.custMang.ToolStripButton5.PerformClick(),
                                                             Sub(f)
@@ -291,10 +296,6 @@ Public Class CustomerTests
         End Try
     End Sub
 
-    Private Shared Function Numbers(ByVal grid As DataGridView, ByVal column As String) As String()
-        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(column).Value.ToString.Trim).OrderBy(Function(n) n).ToArray
-    End Function
-
     <Fact>
     Public Sub CustMangsTreeFiltersTheListsAndARowShowsItsContacts()
         Database.Exec("delete from b_ltd where LtdNo in ('80041','80042','80043')")
@@ -316,13 +317,13 @@ Public Class CustomerTests
                        Assert.Equal("当前符合条件的公司类型客户有：2条。", c.lb1.Text)
                        tree.SelectedNode = ltdLui.Nodes("area" & Area)
                        Assert.Equal({"80041"}, Numbers(c.dtgView, "客户编号"))
-                       Assert.True(Choose(c.dtgView, "客户编号", "80041"))
+                       Assert.True(ChooseRow(c.dtgView, "客户编号", "80041"))
                        Assert.Equal({"80041", "80042"}, Numbers(c.dtgView2, "联系人编号"))
                        Assert.Equal("当前的联系人有2人", c.lb2.Text)
                        tree.SelectedNode = tree.Nodes("root").Nodes("Individual").Nodes("Ind" & Lui).Nodes("area" & Area)
                        Assert.Equal({"80044"}, Numbers(c.dtgView, "客户编号"))
                        Assert.Equal("当前符合条件的个人类型客户有：1条。", c.lb1.Text)
-                       Assert.True(Choose(c.dtgView, "客户编号", "80044"))
+                       Assert.True(ChooseRow(c.dtgView, "客户编号", "80044"))
                        Assert.Equal("当前的联系人有0人", c.lb2.Text)
                        tree.SelectedNode = tree.Nodes("root").Nodes("ltd")
                        Assert.Subset(New HashSet(Of String)(Numbers(c.dtgView, "客户编号")), New HashSet(Of String)({"80041", "80042", "80043"}))
@@ -353,7 +354,7 @@ Public Class CustomerTests
                        App.Main.客户管理MToolStripMenuItem.PerformClick()
                        c = App.custMang
                        c.treView.SelectedNode = c.treView.Nodes("root").Nodes("ltd").Nodes("ltd" & Lui)
-                       Assert.True(Choose(c.dtgView, "客户编号", "80051"))
+                       Assert.True(ChooseRow(c.dtgView, "客户编号", "80051"))
                    End Sub)
             Ui.Reply = DialogResult.No
             Assert.Equal("确定要删除所选定的记录吗？......", Ui.Said(Sub() c.删除DToolStripMenuItem.PerformClick()))
@@ -365,8 +366,8 @@ Public Class CustomerTests
             Assert.Equal(1, Database.Rows("select * from b_SqlLog where 操作内容 like '删除公司客户［删甲公司］%'").Count)
             Ui.Run(Sub()
                        Assert.Equal({"80053"}, Numbers(c.dtgView, "客户编号"))
-                       Assert.True(Choose(c.dtgView, "客户编号", "80053"))
-                       Assert.True(Choose(c.dtgView2, "联系人编号", "80053"))
+                       Assert.True(ChooseRow(c.dtgView, "客户编号", "80053"))
+                       Assert.True(ChooseRow(c.dtgView2, "联系人编号", "80053"))
                    End Sub)
             Ui.Said(Sub() c.ToolStripMenuItem5.PerformClick())
             Assert.Equal({"80055"}, Database.Rows("select LinkManNo from b_LinkMan where ParentNo='80053'").Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim))
@@ -374,7 +375,7 @@ Public Class CustomerTests
             Ui.Run(Sub()
                        Assert.Equal({"80055"}, Numbers(c.dtgView2, "联系人编号"))
                        c.treView.SelectedNode = c.treView.Nodes("root").Nodes("Individual").Nodes("Ind" & Lui)
-                       Assert.True(Choose(c.dtgView, "客户编号", "80054"))
+                       Assert.True(ChooseRow(c.dtgView, "客户编号", "80054"))
                    End Sub)
             Ui.Said(Sub() c.删除DToolStripMenuItem.PerformClick())
             Assert.Equal(0, Database.Rows("select * from b_Individual where LinkManNo='80054'").Count)
@@ -407,7 +408,7 @@ Public Class CustomerTests
                        App.Main.客户管理MToolStripMenuItem.PerformClick()
                        c = App.custMang
                        c.treView.SelectedNode = c.treView.Nodes("root").Nodes("ltd").Nodes("ltd" & Lui)
-                       Assert.True(Choose(c.dtgView, "客户编号", "80061"))
+                       Assert.True(ChooseRow(c.dtgView, "客户编号", "80061"))
                    End Sub)
             Assert.Equal("您当前选择要打印的记录有：1条。" & vbCr & vbCr & "不选择将打印当前显示的所有记录。",
                          Shows(Of logPrint)(Sub() c.ToolStripButton6.PerformClick(), Sub(f) text = f.rptView.ReportSource.RenderText()))
@@ -453,7 +454,7 @@ Public Class CustomerTests
                        App.Main.客户管理MToolStripMenuItem.PerformClick()
                        Dim c As custMang = App.custMang
                        c.treView.SelectedNode = c.treView.Nodes("root").Nodes("ltd").Nodes("ltd" & Lui)
-                       Assert.True(Choose(c.dtgView, "客户编号", "80071"))
+                       Assert.True(ChooseRow(c.dtgView, "客户编号", "80071"))
                        c.ToolStripButton5.PerformClick()
                        Assert.Equal("您没有［修改客户信息］的权限......", App.Main.StatMessage.Text)
                        c.ToolStripButton6.PerformClick()
@@ -484,11 +485,6 @@ Public Class CustomerTests
         End Try
     End Sub
 
-    ''' <summary>Raises the control's event as the user's action would (OnDoubleClick, OnLostFocus...).</summary>
-    Private Shared Sub Raise(ByVal box As Control, ByVal handler As String)
-        GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub ANewContactOfTheSelectedCompanyIsNumberedAndKeepsItsBirthdayReminder()
         Database.Exec("delete from b_ltd where LtdNo='80081'")
@@ -501,7 +497,7 @@ Public Class CustomerTests
                        App.Main.Show()
                        App.Main.客户管理MToolStripMenuItem.PerformClick()
                        App.custMang.treView.SelectedNode = App.custMang.treView.Nodes("root").Nodes("ltd").Nodes("ltd" & Lui)
-                       Assert.True(Choose(App.custMang.dtgView, "客户编号", "80081"))
+                       Assert.True(ChooseRow(App.custMang.dtgView, "客户编号", "80081"))
                        App.Main.ToolStripMenuItem9.PerformClick()
                        Dim f As linkman = App.linkman
                        Assert.Equal({"80081", "联系公司"}, {f.txtLtdNo.Text, f.txtLtdName.Text})
@@ -520,7 +516,7 @@ Public Class CustomerTests
             Assert.Equal(New Date(1980, 5, 3, 9, 0, 0), row("Birthday"))
             Ui.Run(Sub()
                        Assert.Equal({"", False}, {App.linkman.txtLinkmanNo.Text, App.linkman.chkBirthday.Checked})
-                       Assert.True(Choose(App.custMang.dtgView, "客户编号", "80081"))
+                       Assert.True(ChooseRow(App.custMang.dtgView, "客户编号", "80081"))
                        Assert.Contains(no, Numbers(App.custMang.dtgView2, "联系人编号"))
                    End Sub)
         Finally
@@ -594,7 +590,7 @@ Public Class CustomerTests
 
     ''' <summary>In selecust: double-clicks the row of that number.</summary>
     Private Shared Sub PickRow(ByVal s As selecust, ByVal no As String)
-        Assert.True(Choose(s.dtgView, "客户编号", no))
+        Assert.True(ChooseRow(s.dtgView, "客户编号", no))
         s.dtgView.GetType().GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(s.dtgView, {New DataGridViewCellEventArgs(0, s.dtgView.CurrentRow.Index)})
     End Sub
 
