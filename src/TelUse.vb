@@ -87,6 +87,8 @@ Public Class TelUse
         ' Preselects the logged-in user's department. With the box disabled, every call is
         ' recorded under that department.
         cmbBM.SelectedValue = SystemBM.Trim()
+        ' Mono matches SelectedValue exactly, where .NET's DataView ignores bmname's nchar(10) padding.
+        If cmbBM.SelectedIndex < 0 Then cmbBM.SelectedIndex = cmbBM.FindStringExact(SystemBM.Trim().PadRight(10))
         cmbBM.Enabled = False
         ' Called directly so the caller list is filled even when setting SelectedValue raised no
         ' change event.
