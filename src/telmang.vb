@@ -304,10 +304,10 @@ Public Class telmang
                     " and telnote='" & dgv.Cells(12).Value.ToString.Trim.Replace("'", "''") & "'"
                     objSqladp.DeleteCommand = New System.Data.SqlClient.SqlCommand(cmd, objSqlcnn)
                     objSqladp.DeleteCommand.ExecuteNonQuery()
-                    ' The grid row is removed directly instead of re-running the query, so the
-                    ' current filter results stay on screen.
-                    dtgView.Rows.Remove(dgv)
                 Next
+                ' The query is re-run with the filter on screen. Removing the grid rows instead
+                ' leaves the bound table as it was on Mono, and the grid then shows the deleted rows.
+                mySetDataGridView(myGetForStr())
             End If
         Else
             MsgBox("没有选择要删除的记录...", MsgBoxStyle.Information, "提示窗口")
