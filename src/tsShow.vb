@@ -366,8 +366,9 @@ Public Class tsShow
                         mycls.WriteSqlLog(SystemLoginName, DateTime.Now, "报价单：" & r.Cells(1).Value.ToString.Trim & "转换为已提醒。")
                     End If
                     ' Birthday rows get no database update, so they leave the grid only until the
-                    ' next refresh, which Timer runs every 30 seconds.
-                    dtgView.Rows.Remove(r)
+                    ' next refresh, which Timer runs every 30 seconds. The bound row is deleted:
+                    ' Rows.Remove leaves the bound table as it was on Mono, so other rows left the grid.
+                    CType(r.DataBoundItem, DataRowView).Delete()
                 Next
             End If
         Else
