@@ -39,6 +39,8 @@ Partial Class tsShow
         Me.ToolStripButton5 = New System.Windows.Forms.ToolStripButton
         Me.ToolStripButton6 = New System.Windows.Forms.ToolStripButton
         Me.NotifyIcon = New System.Windows.Forms.NotifyIcon(Me.components)
+        ' Mono's NotifyIcon(container) does not join the container, so the icon outlived the form.
+        Me.components.Add(Me.NotifyIcon)
         Me.ContMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.打开跟踪提醒主窗口ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
