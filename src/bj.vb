@@ -35,6 +35,8 @@ Public Class bj
         cmbBM.DisplayMember = "bmName"
         cmbBM.ValueMember = "bmName"
         cmbBM.SelectedValue = SystemBM
+        ' Mono matches SelectedValue exactly, where .NET's DataView ignores bmName's nchar(10) padding.
+        If cmbBM.SelectedIndex < 0 Then cmbBM.SelectedIndex = cmbBM.FindStringExact(SystemBM.PadRight(10))
         cmbBM.Enabled = False
     End Sub
     ''' <summary>

@@ -50,6 +50,8 @@ Public Class out
         Me.cmbBM.DisplayMember = "bmName"
         Me.cmbBM.ValueMember = "bmName"
         Me.cmbBM.SelectedValue = SystemBM
+        ' Mono matches SelectedValue exactly, where .NET's DataView ignores bmName's nchar(10) padding.
+        If Me.cmbBM.SelectedIndex < 0 Then Me.cmbBM.SelectedIndex = Me.cmbBM.FindStringExact(SystemBM.PadRight(10))
         Me.cmbBM.Enabled = False
     End Sub
     ''' <summary>
