@@ -246,10 +246,10 @@ End Class
 ''' The department, salesperson, customers and user the call and reminder tests need (other screens own
 ''' their entry), made before each test and removed after it with the calls, quotations and settings it left.
 ''' </summary>
-Friend Module Calls
+Friend NotInheritable Class Calls
     Public Const Company As String = "TEL14001"
 
-    Public Sub Ready()
+    Public Shared Sub Ready()
         CleanUp()
         SystemBM = "回访测试部"
         SystemBMNO = "14"
@@ -261,7 +261,7 @@ Friend Module Calls
         Database.Exec("insert into b_users (UserNo,UserName,ID,BmName) values ('914','tel14',@p0,'回访测试部')", New sqlset().IDto(""))
     End Sub
 
-    Public Sub CleanUp()
+    Public Shared Sub CleanUp()
         SystemBM = "生产部"
         SystemBMNO = "01"
         SystemLoginName = "admin"
@@ -277,7 +277,7 @@ Friend Module Calls
     End Sub
 
     ''' <summary>A call as TelUse stores it, every column filled.</summary>
-    Public Sub Add(ByVal no As String, ByVal time As String, ByVal type As String, ByVal custLui As String, ByVal custNo As String, ByVal custName As String,
+    Public Shared Sub Add(ByVal no As String, ByVal time As String, ByVal type As String, ByVal custLui As String, ByVal custNo As String, ByVal custName As String,
                    ByVal bm As String, ByVal yewu As String, ByVal remind As String, ByVal note As String, Optional ByVal nextTime As String = "2001-01-01 10:00")
         Database.Exec("insert into b_tel (date,TelLui,CustLui,CustNo,CustName,CustLinkMan,CustLinkBM,yewuBM,yewuName,NextYesOrNo,NextTelTime,TelStr,TelNote,no) " &
                       "values (@p0,@p1,@p2,@p3,@p4,'李联系','采购部',@p5,@p6,@p7,@p8,'回电',@p9,@p10)",
@@ -285,24 +285,24 @@ Friend Module Calls
     End Sub
 
     ''' <summary>The stored columns of one call, trimmed, joined with |.</summary>
-    Public Function Stored(ByVal no As String, ByVal ParamArray columns() As String) As String
+    Public Shared Function Stored(ByVal no As String, ByVal ParamArray columns() As String) As String
         Dim row As DataRow = Database.Rows("select * from b_tel where no=@p0", no)(0)
         Return String.Join("|", columns.Select(Function(c) row(c).ToString.Trim))
     End Function
 
     ''' <summary>One column of a grid's rows, trimmed and sorted, joined with spaces.</summary>
-    Public Function Grid(ByVal view As DataGridView, ByVal column As Integer) As String
+    Public Shared Function Grid(ByVal view As DataGridView, ByVal column As Integer) As String
         Return String.Join(" ", view.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(column).Value.ToString.Trim).OrderBy(Function(s) s, StringComparer.Ordinal))
     End Function
 
     ''' <summary>Selects the one grid row whose cells hold the text, as a click on it would.</summary>
-    Public Sub Pick(ByVal view As DataGridView, ByVal text As String)
+    Public Shared Sub Pick(ByVal view As DataGridView, ByVal text As String)
         view.ClearSelection()
         view.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) c.Value.ToString.Trim = text)).Selected = True
     End Sub
 
     ''' <summary>The log entries, one a line, each line between line feeds.</summary>
-    Public Function Logs() As String
+    Public Shared Function Logs() As String
         Return vbLf & String.Join(vbLf, Database.Rows("select 操作内容 from b_SqlLog").Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim)) & vbLf
     End Function
-End Module
+End Class

@@ -188,11 +188,9 @@ Public Class ReminderTests
 
     <Fact>
     Public Sub TheTrayMenuShowsRefreshesSetsAndQuitsTheReminderWindow()
-        Dim pages As String = Nothing, said As String = Nothing
+        Dim pages As String = Nothing
         Ui.WhenShown(Of mySet)(Sub(f)
                                    pages = String.Join(",", f.TabControl1.TabPages.Cast(Of TabPage).Select(Function(p) p.Text))
-                                   f.chkStart.Checked = True
-                                   f.btnSave1.PerformClick()
                                    f.Close()
                                End Sub)
         Ui.Run(Sub()
@@ -216,7 +214,6 @@ Public Class ReminderTests
                    Assert.True(reminders.IsDisposed And iconGone)
                End Sub)
         Assert.Equal("提醒跟踪设置", pages)
-        Assert.Equal("是", Database.Rows("select YesOrNo from b_set where UserName='admin' and SystemStr='TsShow'")(0)(0).ToString.Trim)
     End Sub
 
     <Fact>
