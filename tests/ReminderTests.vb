@@ -72,11 +72,6 @@ Public Class ReminderTests
                End Sub)
     End Sub
 
-    ''' <summary>Raises a framework event the test can't cause otherwise: the 30-second tick, a double-click on the tray icon.</summary>
-    Private Sub Raise(ByVal source As Object, ByVal type As Type, ByVal method As String)
-        type.GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(source, {EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub ARowIsDueWhenItsZeroPaddedDateIsTheDayAsked()
         Calls.Add("1400000111", "2001-03-05 10:00", "销售跟踪回访", "公司类型", Calls.Company, "回访测试公司", "回访测试部", "张回访", "提醒", "零点", "2001-03-05 00:00")
@@ -270,5 +265,10 @@ Public Class ReminderTests
                    App.login.btnLogin.PerformClick()
                End Sub)
         Ui.Run(Sub() Assert.True(App.Main.Visible))
+    End Sub
+
+    ''' <summary>Raises a framework event the test can't cause otherwise: the 30-second tick, a double-click on the tray icon.</summary>
+    Private Sub Raise(ByVal source As Object, ByVal type As Type, ByVal method As String)
+        type.GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(source, {EventArgs.Empty})
     End Sub
 End Class
