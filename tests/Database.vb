@@ -15,7 +15,9 @@ Friend Module Database
         IO.Directory.CreateDirectory(folder)
         server = New SqlServer.TdsServer(0, folder)
         server.Start()
-        Dim source As String = "127.0.0.1," & server.Port
+        ' The screens leave their connections open, and under Mono a closed Main and its child windows
+        ' are never collected, so a long run needs more pooled connections than the default 100.
+        Dim source As String = "127.0.0.1," & server.Port & ";Max Pool Size=1000"
         ConnectionText = "Data Source=" & source & "; Initial Catalog=cust;User ID=sa;Password="
         Using master As New SqlConnection("Data Source=" & source & ";User ID=sa;Password=")
             master.Open()

@@ -50,9 +50,9 @@ Friend Module Ui
         End Get
     End Property
 
-    ''' <summary>True when a default form instance was never made or is closed.</summary>
+    ''' <summary>True when a default form instance was never made or is closed (a closed dialog is only hidden).</summary>
     Public Function Gone(ByVal form As Form) As Boolean
-        Return form Is Nothing OrElse form.IsDisposed
+        Return form Is Nothing OrElse form.IsDisposed OrElse Not form.Visible
     End Function
 
     ''' <summary>Lets the UI thread run until condition holds (checked there), or fails after seconds.</summary>

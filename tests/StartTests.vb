@@ -65,8 +65,12 @@ Public Class StartTests
 
     <Fact>
     Public Sub LoginChecksThePasswordThenOpensMain()
+        Database.Exec("delete from b_bm where BmName='登录测试部'")
+        Database.Exec("insert into b_bm (BmNo,BmName) values ('71','登录测试部')")
+        Dim bm As String = SystemBM, bmNo As String = SystemBMNO
         Ui.Run(Sub()
                    App.login.Show()
+                   App.login.cmbBM.SelectedIndex = App.login.cmbBM.FindString("登录测试部")
                    App.login.cmbBM.Focus()
                    App.login.txtID.Focus()
                    App.login.txtID.Text = "wrong"
@@ -79,10 +83,14 @@ Public Class StartTests
         Ui.Run(Sub()
                    Assert.True(App.Main.Visible)
                    Assert.True(Gone(App.m_login))
-                   Assert.Equal("当前部门：示例软件开发部   ", App.Main.StatBM.Text)
+                   Assert.Equal("当前部门：登录测试部   ", App.Main.StatBM.Text)
                    Assert.Equal("当前用户：admin   ", App.Main.StatUser.Text)
                    App.Main.Close()
                End Sub)
+        Assert.Equal("71", SystemBMNO)
+        SystemBM = bm
+        SystemBMNO = bmNo
+        Database.Exec("delete from b_bm where BmName='登录测试部'")
     End Sub
 
     <Fact>
