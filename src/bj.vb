@@ -56,14 +56,6 @@ Public Class bj
         cmbYeWu.ValueMember = "ywName"
     End Sub
 
-    ''' <summary>
-    ''' Other windows test My.Forms.m_bj to see whether this window is open; a closed one must not
-    ''' count, or they would fill or search for it in a new hidden instance.
-    ''' </summary>
-    Private Sub bj_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
-        If My.Forms.m_bj Is Me Then My.Forms.m_bj = Nothing
-    End Sub
-
     Private Sub out_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         mySetCmbBM()
         ' cmbBM is disabled once filled, so it never gets focus and its LostFocus never fires; the

@@ -1,8 +1,8 @@
 Imports System.Data.SqlClient
 
 ''' <summary>
-''' Finds a document number in b_out when [out] is set, or in b_bj when bj is set, and hands the
-''' number to that window to display.
+''' Finds a document number in b_out when the [out] window is open, or in b_bj when bj is open, and
+''' hands the number to that window to display.
 ''' </summary>
 Public Class gotodan
     Private mycls As New sqlset
@@ -41,7 +41,7 @@ Public Class gotodan
         ' reflects only this lookup.
         If Not objDs.Tables("temp_finddan") Is Nothing Then objDs.Tables("temp_finddan").Clear()
 
-        If Not [out] Is Nothing Then
+        If Not [out] Is Nothing AndAlso Not My.Forms.m_out.IsDisposed Then
             '寻找
             objSqladp.SelectCommand = New SqlCommand("select DISTINCT 单号 from b_out  where 单号=@danno", objSqlcnn)
             objSqladp.SelectCommand.Parameters.AddWithValue("@danno", txtDanNO.Text.ToString.Trim)
@@ -59,7 +59,7 @@ Public Class gotodan
             End If
         End If
 
-        If Not bj Is Nothing Then
+        If Not bj Is Nothing AndAlso Not My.Forms.m_bj.IsDisposed Then
             '寻找
             objSqladp.SelectCommand = New SqlCommand("select DISTINCT 单号 from b_bj  where 单号=@danno", objSqlcnn)
             objSqladp.SelectCommand.Parameters.AddWithValue("@danno", txtDanNO.Text.ToString.Trim)

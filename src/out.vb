@@ -102,13 +102,6 @@ Public Class out
         Me.cmbFCFS.ValueMember = "name"
     End Sub
     ''' <summary>
-    ''' Other windows test My.Forms.m_out to see whether this window is open; a closed one must not
-    ''' count, or they would fill or search for it in a new hidden instance.
-    ''' </summary>
-    Private Sub out_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
-        If My.Forms.m_out Is Me Then My.Forms.m_out = Nothing
-    End Sub
-    ''' <summary>
     ''' Order matters here. The department must be selected before its salespeople can be loaded,
     ''' and myNewDan runs last so the first slip number and the blank grid are built after the lists
     ''' exist.
