@@ -3,19 +3,26 @@ Imports Tests.Documents
 
 ''' <summary>Quotations: 新报价单 (bj), its recall, void, print options and 报价单管理 (bjmang).</summary>
 Public Class QuotationTests
+    Implements IDisposable
     Private Const Dept As String = "报价一部"
 
     Public Sub New()
         Database.Ready()
-        FirstLogin()
-        Database.Exec("delete from b_bm where BmName in ('报价一部','报价二部')")
+        Dispose()
         Database.Exec("insert into b_bm (BmNo,BmName,Tel,Fax) values ('71','报价一部','0755-1111','0755-2222'),('72','报价二部','','')")
-        Database.Exec("delete from b_yewu where ywNo in ('Q01','Q02','Q03')")
-        Database.Exec("insert into b_yewu (ywNo,ywName,bmName) values ('Q01','王报价','报价一部'),('Q02','李报价','报价一部'),('Q03','赵报价','报价二部')")
-        Database.Exec("delete from b_ltd where LtdNo in ('Q0001','Q0002')")
-        Database.Exec("insert into b_ltd (LtdNo,LtdName,Tel1,Fax1) values ('Q0001','青山机械厂','020-3333','020-4444'),('Q0002','绿水贸易公司','','')")
-        Database.Exec("delete from b_chanbase where ChanNO in ('QP001','QP002')")
-        Database.Exec("insert into b_chanbase (ChanNO,ChanName,DW,luiname) values ('QP001','齿轮泵','台',''),('QP002','密封圈','个','')")
+        Database.Exec("insert into b_yewu (ywNo,ywName,bmName) values ('711','王报价','报价一部'),('712','李报价','报价一部'),('713','赵报价','报价二部')")
+        Database.Exec("insert into b_ltd (LtdNo,LtdName,Tel1,Fax1) values ('71001','青山机械厂','020-3333','020-4444'),('71002','绿水贸易公司','','')")
+        Database.Exec("insert into b_luibase (LuiNO,LuiName) values ('71001','报价测试类')")
+        Database.Exec("insert into b_chanbase (ChanNO,ChanName,DW,luiname) values ('71101','齿轮泵','台','报价测试类'),('71102','密封圈','个','报价测试类')")
+    End Sub
+
+    ''' <summary>Removes this class's departments, staff, customers, products and quotations, which other tests' numbering would count.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Database.Exec("delete from b_bm where BmName in ('报价一部','报价二部')")
+        Database.Exec("delete from b_yewu where ywNo in ('711','712','713')")
+        Database.Exec("delete from b_ltd where LtdNo in ('71001','71002')")
+        Database.Exec("delete from b_luibase where LuiNO='71001'")
+        Database.Exec("delete from b_chanbase where ChanNO in ('71101','71102')")
         Database.Exec("delete from b_bj where 发货单位 in ('报价一部','报价二部')")
     End Sub
 
@@ -65,12 +72,12 @@ Public Class QuotationTests
         AsDept(Dept, "71",
                Sub()
                    Ui.WhenShown(Of selecust)(Sub(f)
-                                                 f.txtCustNO.Text = "Q0001"
+                                                 f.txtCustNO.Text = "71001"
                                                  f.btnSeek.PerformClick()
                                                  DoubleClick(f.dtgView, 0)
                                              End Sub)
                    Ui.WhenShown(Of selebase)(Sub(f)
-                                                 f.txtNO.Text = "QP001"
+                                                 f.txtNO.Text = "71101"
                                                  f.btnSeek.PerformClick()
                                                  f.btnSelect.PerformClick()
                                              End Sub)
@@ -96,7 +103,7 @@ Public Class QuotationTests
                            Type(f.dtgView, 0, 4, "40")
                            Type(f.dtgView, 0, 6, "30")
                            f.ToolStripButton2.PerformClick()
-                           Type(f.dtgView, 1, 0, "QP002")
+                           Type(f.dtgView, 1, 0, "71102")
                            Type(f.dtgView, 1, 3, "5")
                            Type(f.dtgView, 1, 5, "50")
                            Type(f.dtgView, 1, 6, "4")
@@ -104,7 +111,7 @@ Public Class QuotationTests
                            Assert.Equal(100.0, f.dtgView.Rows(0).Cells(5).Value)
                            Assert.Equal(10.0, f.dtgView.Rows(1).Cells(4).Value)
                            f.ToolStripButton2.PerformClick()
-                           Type(f.dtgView, 2, 0, "QP001")
+                           Type(f.dtgView, 2, 0, "71101")
                            Type(f.dtgView, 2, 3, "1")
                            Type(f.dtgView, 2, 4, "7")
                            Assert.Equal(157.0.ToString("c"), f.txtJE.Text)
@@ -120,9 +127,9 @@ Public Class QuotationTests
                    Assert.Equal("确定要删除当前选择的行吗？......" & vbLf & "保存完成......", said)
                    Dim rows As DataRowCollection = Database.Rows("select * from b_bj where 单号='7100000000' order by 编号")
                    Assert.Equal(2, rows.Count)
-                   Assert.Equal("QP002", rows(1)("编号").ToString.Trim)
+                   Assert.Equal("71102", rows(1)("编号").ToString.Trim)
                    Assert.Equal(10D, CDec(rows(1)("单价")))
-                   Assert.Equal("公司客户|Q0001|青山机械厂|报价一部|李报价|提醒|60", String.Join("|", rows(0)("客户类别").ToString.Trim, rows(0)("客户编号").ToString.Trim,
+                   Assert.Equal("公司客户|71001|青山机械厂|报价一部|李报价|提醒|60", String.Join("|", rows(0)("客户类别").ToString.Trim, rows(0)("客户编号").ToString.Trim,
                                  rows(0)("收货单位").ToString.Trim, rows(0)("发货单位").ToString.Trim, rows(0)("报价人").ToString.Trim, rows(0)("提醒状况").ToString.Trim, rows(0)("成交指数")))
                    Assert.Equal(New Date(2030, 3, 4, 9, 5, 0), CDate(rows(0)("提醒日期")))
                End Sub)
@@ -133,9 +140,9 @@ Public Class QuotationTests
         AsDept(Dept, "71",
                Sub()
                    OpenBj()
-                   Dim c As String = SaveQuote("Q0001", "QP001", "1", "30", New Date(2031, 2, 3), "王报价")
-                   Dim a As String = SaveQuote("Q0002", "QP002", "2", "10", New Date(2031, 2, 1), "王报价")
-                   Dim b As String = SaveQuote("Q0001", "QP002", "3", "10", New Date(2031, 2, 2), "李报价")
+                   Dim c As String = SaveQuote("71001", "71101", "1", "30", New Date(2031, 2, 3), "王报价")
+                   Dim a As String = SaveQuote("71002", "71102", "2", "10", New Date(2031, 2, 1), "王报价")
+                   Dim b As String = SaveQuote("71001", "71102", "3", "10", New Date(2031, 2, 2), "李报价")
                    Ui.Run(Sub() Shut(App.bj))
                    OpenBj()
                    Dim shown As New List(Of String)
@@ -207,6 +214,7 @@ Public Class QuotationTests
                    End Sub)
         Finally
             Database.Exec("delete from b_bj where 发货单位='编号测试部'")
+            Database.Exec("delete from b_bm where BmName='编号测试部'")
         End Try
     End Sub
 
@@ -217,7 +225,7 @@ Public Class QuotationTests
                    OpenBj()
                    Dim unsaved As String = Ui.Said(Sub() App.bj.ToolStripButton8.PerformClick())
                    Assert.Equal("系统在数据库中没有找到当前的单据，请先保存，再打印......", unsaved)
-                   Dim no As String = SaveQuote("Q0001", "QP001", "2.5", "60.2", New Date(2031, 4, 5), "王报价")
+                   Dim no As String = SaveQuote("71001", "71101", "2.5", "60.2", New Date(2031, 4, 5), "王报价")
                    Dim prefilled As String = Nothing, emptyName As String = Nothing, preview As String = Nothing, paper As String = Nothing
                    Ui.WhenShown(Of logPrint)(Sub(v)
                                                  preview = CType(v.rptView.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).RenderText()
@@ -241,7 +249,7 @@ Public Class QuotationTests
                        Assert.Contains("YMB: 人民币大写：壹佰伍拾元伍角整", report)
                        Assert.Contains("NoFax: " & no, report)
                        Assert.Contains("About: 齿轮泵报价", report)
-                       Assert.Contains("QP001" & vbTab & "齿轮泵" & vbTab & "台" & vbTab & "2.5" & vbTab & "60.2" & vbTab & "150.5", report)
+                       Assert.Contains("71101" & vbTab & "齿轮泵" & vbTab & "台" & vbTab & "2.5" & vbTab & "60.2" & vbTab & "150.5", report)
                    Next
                End Sub)
     End Sub
@@ -251,13 +259,13 @@ Public Class QuotationTests
         Dim a As String = Nothing, b As String = Nothing, c As String = Nothing
         AsDept("报价二部", "72", Sub()
                                   OpenBj()
-                                  c = SaveQuote("Q0001", "QP001", "1", "80", New Date(2031, 5, 12, 8, 0, 0), "赵报价")
+                                  c = SaveQuote("71001", "71101", "1", "80", New Date(2031, 5, 12, 8, 0, 0), "赵报价")
                               End Sub)
         AsDept(Dept, "71",
                Sub()
                    OpenBj()
-                   a = SaveQuote("Q0001", "QP001", "2", "50", New Date(2031, 5, 10, 9, 0, 0), "王报价")
-                   b = SaveQuote("Q0002", "QP002", "4", "5", New Date(2031, 5, 11, 23, 30, 0), "李报价")
+                   a = SaveQuote("71001", "71101", "2", "50", New Date(2031, 5, 10, 9, 0, 0), "王报价")
+                   b = SaveQuote("71002", "71102", "4", "5", New Date(2031, 5, 11, 23, 30, 0), "李报价")
                    Ui.Run(Sub()
                               Shut(App.m_bj) ' the list prints with the quote window closed
                               App.Main.ToolStripMenuItem17.PerformClick()
@@ -316,7 +324,7 @@ Public Class QuotationTests
                               Assert.Equal("当前报价单有 0 项：", App.bjmang.Label1.Text)
                               App.bjmang.ToolStripButton9.PerformClick()
                           End Sub)
-                   SaveQuote("Q0002", "QP001", "1", "10", New Date(2031, 5, 13), "王报价")
+                   SaveQuote("71002", "71101", "1", "10", New Date(2031, 5, 13), "王报价")
                End Sub)
     End Sub
 
@@ -326,7 +334,7 @@ Public Class QuotationTests
         AsDept(Dept, "71",
                Sub()
                    OpenBj()
-                   Dim no As String = SaveQuote("Q0001", "QP001", "1", "10", New Date(2031, 6, 1), "王报价")
+                   Dim no As String = SaveQuote("71001", "71101", "1", "10", New Date(2031, 6, 1), "王报价")
                    SystemLoginName = "报价员"
                    Try
                        Ui.Run(Sub()
@@ -356,14 +364,9 @@ Public Class QuotationTests
 End Class
 
 ''' <summary>What the quotation and shipment tests share: a department to work in, typing into a grid, reading a list.</summary>
-Friend Module Documents
-    ''' <summary>The department the first login adds to an empty b_bm; departments are made after it.</summary>
-    Public Sub FirstLogin()
-        If Database.Rows("select * from b_bm").Count = 0 Then Database.Exec("insert into b_bm (bmno,bmname) values ('01','示例软件开发部')")
-    End Sub
-
+Friend NotInheritable Class Documents
     ''' <summary>Runs body as a user of the given department, then closes the windows and dialogs it opened.</summary>
-    Public Sub AsDept(ByVal name As String, ByVal no As String, ByVal body As Action)
+    Public Shared Sub AsDept(ByVal name As String, ByVal no As String, ByVal body As Action)
         Dim oldBM As String = SystemBM, oldNO As String = SystemBMNO
         SystemBM = name : SystemBMNO = no
         Try
@@ -380,8 +383,8 @@ Friend Module Documents
     End Sub
 
     ''' <summary>Closes and disposes a window, and the connections it left open.</summary>
-    Public Sub Shut(ByVal window As Form)
-        If Gone(window) Then Exit Sub
+    Public Shared Sub Shut(ByVal window As Form)
+        If window Is Nothing OrElse window.IsDisposed Then Exit Sub
         window.Close()
         window.Dispose()
         CloseConnections(window)
@@ -391,7 +394,7 @@ Friend Module Documents
     ''' Closes the connections a window (and its sqlset, recn, recnbj) left open: Mono never collects a
     ''' form that holds an ErrorProvider, so they would not go back to the pool and a long run would exhaust it.
     ''' </summary>
-    Private Sub CloseConnections(ByVal owner As Object)
+    Private Shared Sub CloseConnections(ByVal owner As Object)
         For Each field As FieldInfo In owner.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic)
             Dim value As Object = field.GetValue(owner)
             If TypeOf value Is SqlClient.SqlConnection Then
@@ -403,25 +406,25 @@ Friend Module Documents
     End Sub
 
     ''' <summary>Types text into a grid cell and leaves it, as a user does.</summary>
-    Public Sub Type(ByVal grid As DataGridView, ByVal row As Integer, ByVal col As Integer, ByVal text As String)
+    Public Shared Sub Type(ByVal grid As DataGridView, ByVal row As Integer, ByVal col As Integer, ByVal text As String)
         grid.CurrentCell = grid.Rows(row).Cells(col)
         grid.BeginEdit(True)
         grid.EditingControl.Text = text
         grid.EndEdit()
     End Sub
 
-    Public Sub DoubleClick(ByVal grid As DataGridView, ByVal row As Integer)
+    Public Shared Sub DoubleClick(ByVal grid As DataGridView, ByVal row As Integer)
         grid.CurrentCell = grid.Rows(row).Cells(0)
         GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, row)})
     End Sub
 
     ''' <summary>The document numbers a list shows.</summary>
-    Public Function Shown(ByVal grid As DataGridView) As String
+    Public Shared Function Shown(ByVal grid As DataGridView) As String
         Return String.Join(",", grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString.Trim))
     End Function
 
     ''' <summary>What the printer (the Crystal stand-in's standard output) got while click ran.</summary>
-    Public Function Printed(ByVal click As Action) As String
+    Public Shared Function Printed(ByVal click As Action) As String
         Dim paper As New IO.StringWriter, screen As IO.TextWriter = Console.Out
         Console.SetOut(paper)
         Try
@@ -431,4 +434,4 @@ Friend Module Documents
         End Try
         Return paper.ToString
     End Function
-End Module
+End Class

@@ -2,21 +2,28 @@ Imports Tests.Documents
 
 ''' <summary>Shipment slips: 出货单据 (out), its recall, void and print, and 出货销售管理 (outmang).</summary>
 Public Class ShipmentTests
+    Implements IDisposable
     Private Const Dept As String = "出货一部"
 
     Public Sub New()
         Database.Ready()
-        FirstLogin()
-        Database.Exec("delete from b_bm where BmName in ('出货一部','出货二部')")
+        Dispose()
         Database.Exec("insert into b_bm (BmNo,BmName) values ('81','出货一部'),('82','出货二部')")
-        Database.Exec("delete from b_yewu where ywNo in ('S01','S02','S03')")
-        Database.Exec("insert into b_yewu (ywNo,ywName,bmName) values ('S01','张发货','出货一部'),('S02','钱发货','出货一部'),('S03','孙发货','出货二部')")
-        Database.Exec("delete from b_ltd where LtdNo in ('S0001','S0002')")
-        Database.Exec("insert into b_ltd (LtdNo,LtdName) values ('S0001','大河建材公司'),('S0002','小溪五金店')")
-        Database.Exec("delete from b_individual where LinkManNo='SI001'")
-        Database.Exec("insert into b_individual (LinkManNo,LinkManName) values ('SI001','刘个人')")
-        Database.Exec("delete from b_chanbase where ChanNO in ('SP001','SP002')")
-        Database.Exec("insert into b_chanbase (ChanNO,ChanName,DW,luiname) values ('SP001','水泥','吨',''),('SP002','钢筋','条','')")
+        Database.Exec("insert into b_yewu (ywNo,ywName,bmName) values ('811','张发货','出货一部'),('812','钱发货','出货一部'),('813','孙发货','出货二部')")
+        Database.Exec("insert into b_ltd (LtdNo,LtdName) values ('81001','大河建材公司'),('81002','小溪五金店')")
+        Database.Exec("insert into b_individual (LinkManNo,LinkManName) values ('81003','刘个人')")
+        Database.Exec("insert into b_luibase (LuiNO,LuiName) values ('81001','出货测试类')")
+        Database.Exec("insert into b_chanbase (ChanNO,ChanName,DW,luiname) values ('81101','水泥','吨','出货测试类'),('81102','钢筋','条','出货测试类')")
+    End Sub
+
+    ''' <summary>Removes this class's departments, staff, customers, products and slips, which other tests' numbering would count.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Database.Exec("delete from b_bm where BmName in ('出货一部','出货二部')")
+        Database.Exec("delete from b_yewu where ywNo in ('811','812','813')")
+        Database.Exec("delete from b_ltd where LtdNo in ('81001','81002')")
+        Database.Exec("delete from b_individual where LinkManNo='81003'")
+        Database.Exec("delete from b_luibase where LuiNO='81001'")
+        Database.Exec("delete from b_chanbase where ChanNO in ('81101','81102')")
         Database.Exec("delete from b_out where 发货单位 in ('出货一部','出货二部')")
     End Sub
 
@@ -80,7 +87,7 @@ Public Class ShipmentTests
                            f.txtCustName.Focus()
                            f.txtCustName.Text = "刘个人"
                            f.dtgView.Focus()
-                           Assert.Equal("SI001", f.txtCustNO.Text)
+                           Assert.Equal("81003", f.txtCustNO.Text)
                            Type(f.dtgView, 0, 1, "水泥")
                            Type(f.dtgView, 0, 3, "2.5")
                            Type(f.dtgView, 0, 4, "300")
@@ -89,8 +96,8 @@ Public Class ShipmentTests
                            f.ToolStripButton11.PerformClick()
                            Type(f.dtgView, 1, 3, "10")
                            Type(f.dtgView, 1, 5, "455")
-                           Assert.Equal("SP001 吨 750", f.dtgView.Rows(0).Cells(0).Value & " " & f.dtgView.Rows(0).Cells(2).Value & " " & f.dtgView.Rows(0).Cells(5).Value)
-                           Assert.Equal("SP002 钢筋 45.5", f.dtgView.Rows(1).Cells(0).Value & " " & f.dtgView.Rows(1).Cells(1).Value & " " & f.dtgView.Rows(1).Cells(4).Value)
+                           Assert.Equal("81101 吨 750", f.dtgView.Rows(0).Cells(0).Value & " " & f.dtgView.Rows(0).Cells(2).Value & " " & f.dtgView.Rows(0).Cells(5).Value)
+                           Assert.Equal("81102 钢筋 45.5", f.dtgView.Rows(1).Cells(0).Value & " " & f.dtgView.Rows(1).Cells(1).Value & " " & f.dtgView.Rows(1).Cells(4).Value)
                            Assert.Equal(1205.0.ToString("c"), f.txtJE.Text)
                            f.cmbFCFS.SelectedIndex = f.cmbFCFS.FindString("月结30天")
                            f.cmbZhaiYao.SelectedIndex = 0
@@ -101,7 +108,7 @@ Public Class ShipmentTests
                    Assert.Equal("保存完成......", said)
                    Dim rows As DataRowCollection = Database.Rows("select * from b_out where 单号='8100000000' order by 编号")
                    Assert.Equal(2, rows.Count)
-                   Assert.Equal("个人客户|SI001|刘个人|销售出货|月结30天|出货一部|钱发货|周收货",
+                   Assert.Equal("个人客户|81003|刘个人|销售出货|月结30天|出货一部|钱发货|周收货",
                                 String.Join("|", {"客户类别", "客户编号", "收货单位", "出库性质", "收款方式", "发货单位", "发货人", "收货人"}.Select(Function(c) rows(1)(c).ToString.Trim)))
                    Assert.Equal({750D, 455D}, {CDec(rows(0)("金额")), CDec(rows(1)("金额"))})
                End Sub)
@@ -133,8 +140,8 @@ Public Class ShipmentTests
         AsDept(Dept, "81",
                Sub()
                    OpenOut()
-                   Dim b As String = SaveSlip("S0001", "SP001", "2", "100", New Date(2031, 7, 2), "张发货", "现金")
-                   Dim a As String = SaveSlip("S0001", "SP002", "3", "10", New Date(2031, 7, 1), "钱发货", "周结")
+                   Dim b As String = SaveSlip("81001", "81101", "2", "100", New Date(2031, 7, 2), "张发货", "现金")
+                   Dim a As String = SaveSlip("81001", "81102", "3", "10", New Date(2031, 7, 1), "钱发货", "周结")
                    Ui.Run(Sub() Shut(App.out))
                    OpenOut()
                    Dim shown As New List(Of String)
@@ -178,7 +185,7 @@ Public Class ShipmentTests
                    OpenOut()
                    Dim unsaved As String = Ui.Said(Sub() App.out.ToolStripButton8.PerformButtonClick())
                    Assert.Equal("系统在数据库中没有找到当前的单据，请先保存，再打印......", unsaved)
-                   Dim no As String = SaveSlip("S0001", "SP001", "3", "335.1", New Date(2031, 8, 1), "张发货", "现金")
+                   Dim no As String = SaveSlip("81001", "81101", "3", "335.1", New Date(2031, 8, 1), "张发货", "现金")
                    Dim preview As String = Nothing, viewer As Form = Nothing
                    Ui.WhenShown(Of logPrint)(Sub(v)
                                                  viewer = v
@@ -195,7 +202,7 @@ Public Class ShipmentTests
                        Assert.Contains("danno: No." & no, report)
                        Assert.Contains("JEDaXie: 人民币大写：壹仟零伍元叁角整", report)
                        Assert.Contains("shouhuoren: 收货人：周收货", report)
-                       Assert.Contains("SP001" & vbTab & "水泥" & vbTab & "吨" & vbTab & "3" & vbTab & "335.1" & vbTab & "1005.3", report)
+                       Assert.Contains("81101" & vbTab & "水泥" & vbTab & "吨" & vbTab & "3" & vbTab & "335.1" & vbTab & "1005.3", report)
                    Next
                End Sub)
     End Sub
@@ -205,13 +212,13 @@ Public Class ShipmentTests
         Dim a As String = Nothing, b As String = Nothing, c As String = Nothing
         AsDept("出货二部", "82", Sub()
                                   OpenOut()
-                                  c = SaveSlip("S0001", "SP001", "1", "80", New Date(2031, 9, 12, 8, 0, 0), "孙发货", "现金")
+                                  c = SaveSlip("81001", "81101", "1", "80", New Date(2031, 9, 12, 8, 0, 0), "孙发货", "现金")
                               End Sub)
         AsDept(Dept, "81",
                Sub()
                    OpenOut()
-                   a = SaveSlip("S0001", "SP001", "2", "300", New Date(2031, 9, 10, 9, 0, 0), "张发货", "现金")
-                   b = SaveSlip("S0002", "SP002", "4", "5", New Date(2031, 9, 11, 23, 30, 0), "钱发货", "月结30天")
+                   a = SaveSlip("81001", "81101", "2", "300", New Date(2031, 9, 10, 9, 0, 0), "张发货", "现金")
+                   b = SaveSlip("81002", "81102", "4", "5", New Date(2031, 9, 11, 23, 30, 0), "钱发货", "月结30天")
                    Ui.Run(Sub()
                               Shut(App.m_out) ' the list prints with the slip window closed
                               App.Main.ToolStripMenuItem15.PerformClick()
@@ -273,7 +280,7 @@ Public Class ShipmentTests
         AsDept(Dept, "81",
                Sub()
                    OpenOut()
-                   Dim no As String = SaveSlip("S0001", "SP001", "1", "10", New Date(2031, 10, 1), "张发货", "现金")
+                   Dim no As String = SaveSlip("81001", "81101", "1", "10", New Date(2031, 10, 1), "张发货", "现金")
                    SystemLoginName = "出货员"
                    Try
                        Ui.Run(Sub()
