@@ -374,7 +374,6 @@ Friend NotInheritable Class Documents
         Finally
             SystemBM = oldBM : SystemBMNO = oldNO
             Ui.Run(Sub()
-                       ' Dialogs are only hidden when closed; Mono's finalizer would detach them from a disposed owner and fail.
                        For Each window As Form In {App.m_gotodan, App.m_bjPrintset, App.m_logPrint, App.m_selecust, App.m_selebase, App.m_bj, App.m_bjmang, App.m_out, App.m_outmang, App.m_Main}
                            Shut(window)
                        Next
@@ -382,27 +381,11 @@ Friend NotInheritable Class Documents
         End Try
     End Sub
 
-    ''' <summary>Closes and disposes a window, and the connections it left open.</summary>
+    ''' <summary>Closes and disposes a window; a closed dialog is only hidden, and Mono's finalizer would detach it from a disposed owner and fail.</summary>
     Public Shared Sub Shut(ByVal window As Form)
         If window Is Nothing OrElse window.IsDisposed Then Exit Sub
         window.Close()
         window.Dispose()
-        CloseConnections(window)
-    End Sub
-
-    ''' <summary>
-    ''' Closes the connections a window (and its sqlset, recn, recnbj) left open: Mono never collects a
-    ''' form that holds an ErrorProvider, so they would not go back to the pool and a long run would exhaust it.
-    ''' </summary>
-    Private Shared Sub CloseConnections(ByVal owner As Object)
-        For Each field As FieldInfo In owner.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic)
-            Dim value As Object = field.GetValue(owner)
-            If TypeOf value Is SqlClient.SqlConnection Then
-                CType(value, SqlClient.SqlConnection).Close()
-            ElseIf TypeOf value Is sqlset OrElse TypeOf value Is recn OrElse TypeOf value Is recnbj Then
-                CloseConnections(value)
-            End If
-        Next
     End Sub
 
     ''' <summary>Types text into a grid cell and leaves it, as a user does.</summary>
@@ -413,6 +396,7 @@ Friend NotInheritable Class Documents
         grid.EndEdit()
     End Sub
 
+    ''' <summary>Double-clicks a grid row, as a user picks from a list.</summary>
     Public Shared Sub DoubleClick(ByVal grid As DataGridView, ByVal row As Integer)
         grid.CurrentCell = grid.Rows(row).Cells(0)
         GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, row)})
