@@ -22,8 +22,8 @@ Public Class SqlsetTests
     <Fact>
     Public Sub MyGetNOPadsTheNextNumber()
         Database.Exec("delete from b_luibase where LuiName like '编号测试%'")
-        Database.Exec("insert into b_luibase (LuiNO,LuiName) values ('00041','编号测试')")
-        Assert.Equal("00042", cls.myGetNO("select max(cast(luino as int)) as ltdno from b_luibase", 5))
+        Database.Exec("insert into b_luibase (LuiNO,LuiName) values ('99941','编号测试')")
+        Assert.Equal("99942", cls.myGetNO("select max(cast(luino as int)) as ltdno from b_luibase", 5))
         Database.Exec("delete from b_luibase where LuiName like '编号测试%'")
     End Sub
 
