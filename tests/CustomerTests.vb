@@ -17,19 +17,19 @@ Public Class CustomerTests
     End Sub
 
     ''' <summary>
-    ''' Runs opener and, on the form of type T it shows modally, work (once the form is up, so the
-    ''' message boxes work shows are answered too); closes that form and returns what was said.
+    ''' Runs opener and, on the form of type T it shows modally, work; closes that form and returns
+    ''' what was said.
     ''' </summary>
     Friend Shared Function Shows(Of T As Form)(ByVal opener As Action, ByVal work As Action(Of T)) As String
         Dim failure As Exception = Nothing
-        Ui.WhenShown(Of T)(Sub(f) f.BeginInvoke(New Action(Sub()
-                                                                Try
-                                                                    work(f)
-                                                                Catch ex As Exception
-                                                                    failure = ex
-                                                                End Try
-                                                                f.Close()
-                                                            End Sub)))
+        Ui.WhenShown(Of T)(Sub(f)
+                               Try
+                                   work(f)
+                               Catch ex As Exception
+                                   failure = ex
+                               End Try
+                               f.Close()
+                           End Sub)
         Dim said As String = Ui.Said(opener)
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
         Return said

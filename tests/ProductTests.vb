@@ -37,19 +37,15 @@ Public Class ProductTests
 
     Private ReadOnly dialogs As New List(Of Form)
 
-    ''' <summary>Like Ui.WhenShown, but the handler runs after the timer tick that found the form, so the
-    ''' message boxes it causes are answered too (Mono does not tick a timer again inside its own Tick); the
-    ''' dialog is closed after it if still open.</summary>
+    ''' <summary>Like Ui.WhenShown; the dialog is closed after the handler if still open, and kept for CloseMain to dispose.</summary>
     Private Sub WhenShown(Of T As Form)(ByVal handler As Action(Of T))
         Ui.WhenShown(Of T)(Sub(f)
                                dialogs.Add(f)
-                               f.BeginInvoke(New MethodInvoker(Sub()
-                                                                   Try
-                                                                       handler(f)
-                                                                   Finally
-                                                                       If f.Visible Then f.Close()
-                                                                   End Try
-                                                               End Sub))
+                               Try
+                                   handler(f)
+                               Finally
+                                   If f.Visible Then f.Close()
+                               End Try
                            End Sub)
     End Sub
 

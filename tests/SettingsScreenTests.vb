@@ -23,11 +23,6 @@ Public Class SettingsScreenTests
         Return Database.Rows("select SystemStr from b_set where UserName=@p0 and YesOrNo='是'", name).Cast(Of DataRow).Select(Function(r) r(0).ToString.Trim).ToList
     End Function
 
-    ''' <summary>Runs a modal form's handler from its own message loop, so the message boxes it shows get answered.</summary>
-    Private Shared Sub Later(ByVal f As Form, ByVal action As MethodInvoker)
-        f.BeginInvoke(action)
-    End Sub
-
     Private Shared Sub SelectUser(ByVal grid As DataGridView, ByVal name As String)
         grid.ClearSelection()
         grid.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("用户名").Value.ToString.Trim = name).Selected = True
@@ -120,12 +115,12 @@ Public Class SettingsScreenTests
     Public Sub QxsetGrantsAndWithdrawsRightsThatTheMenusObey()
         NewUser("权限用户", "953", "")
         Dim locked As Boolean = False
-        Ui.WhenShown(Of qxset)(Sub(f) Later(f, Sub()
+        Ui.WhenShown(Of qxset)(Sub(f)
                                    locked = Not f.cmbUser.Enabled AndAlso f.cmbUser.SelectedValue.ToString.Trim = "权限用户"
                                    f.btnAll.PerformClick()
                                    f.btnSave.PerformClick()
                                    f.Close()
-                               End Sub))
+                               End Sub)
         Try
             Dim said As String = Ui.Said(Sub()
                                              App.Main.Show()
@@ -243,14 +238,14 @@ Public Class SettingsScreenTests
         NewUser("改密用户", "957", "old1")
         SystemLoginName = "改密用户"
         Dim shown As String = Nothing
-        Ui.WhenShown(Of edituserid)(Sub(f) Later(f, Sub()
+        Ui.WhenShown(Of edituserid)(Sub(f)
                                         shown = f.txtUsername.Text
                                         f.txtID1.Text = "old1"
                                         f.txtID2.Text = "new2"
                                         f.txtID3.Text = "new2"
                                         f.btnOk.PerformClick()
                                         f.Close()
-                                    End Sub))
+                                    End Sub)
         Try
             Assert.Equal("保存完成......", Ui.Said(Sub()
                                                    App.Main.Show()
@@ -274,7 +269,7 @@ Public Class SettingsScreenTests
         NewUser("改密用户乙", "958", "old1")
         SystemLoginName = "改密用户乙"
         Dim errors As New List(Of String)
-        Ui.WhenShown(Of edituserid)(Sub(f) Later(f, Sub()
+        Ui.WhenShown(Of edituserid)(Sub(f)
                                         f.txtID1.Text = "old"
                                         f.txtID2.Text = "new2"
                                         f.txtID3.Text = "new2"
@@ -285,7 +280,7 @@ Public Class SettingsScreenTests
                                         f.btnOk.PerformClick()
                                         errors.Add(f.ErrPro.GetError(f.txtID3))
                                         f.Close()
-                                    End Sub))
+                                    End Sub)
         Try
             Assert.Equal("", Ui.Said(Sub()
                                          App.Main.Show()
