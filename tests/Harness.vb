@@ -15,7 +15,12 @@ Friend Module Ui
     Private uiThread As Thread
 
     Public Sub WhenShown(Of T As Form)(ByVal handler As Action(Of T))
-        handlers(GetType(T)) = Sub(f) handler(DirectCast(f, T))
+        WhenShown(GetType(T), Sub(f) handler(DirectCast(f, T)))
+    End Sub
+
+    ''' <summary>As WhenShown(Of T), for a form type the tests can't name, such as a common dialog's own form.</summary>
+    Public Sub WhenShown(ByVal type As Type, ByVal handler As Action(Of Form))
+        handlers(type) = handler
     End Sub
 
     ''' <summary>Runs action on the UI thread and waits for it; its exception is thrown here.</summary>

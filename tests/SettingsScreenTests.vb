@@ -338,35 +338,45 @@ Public Class SettingsScreenTests
     End Sub
 
     <Fact>
-    Public Sub MySetKeepsPrinterSettingsInTheRegistryForPrinterSet()
+    Public Sub MySetChoosesAPrinterThatPrinterSetHandsToTheReport()
         Dim keys As String() = {"出货单", "电话记录单", "其它"}, names As String() = {"PrinterName", "PaperSize", "PaperSizeRawKind"}
-        Dim typed As String() = {"出货打印机", "A5  14.8cm×21.0cm", "11", "电话打印机", "A4  21.0cm×29.7cm", "9", "其它打印机", "Letter  21.6cm×27.9cm", "1"}
+        ' Saved before for the other two groups; the test chooses the printer for 电话记录单 only.
+        Dim saved As String() = {"出货打印机", "A5  14.8cm×21.0cm", "11", "", "", "", "其它打印机", "Letter  21.6cm×27.9cm", "1"}
         Dim settings As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\zaltelix\客户管理系统\打印机设置")
         Dim kept As Object() = Enumerable.Range(0, 9).Select(Function(i) settings.CreateSubKey(keys(i \ 3)).GetValue(names(i Mod 3))).ToArray
+        For i As Integer = 0 To 8
+            settings.CreateSubKey(keys(i \ 3)).SetValue(names(i Mod 3), saved(i))
+        Next
+        Dim listed As String() = Nothing
+        Ui.WhenShown(GetType(CommonDialog).GetNestedType("DialogForm", BindingFlags.NonPublic),
+                     Sub(f)
+                         Dim dialog As PrintDialog = App.mySet.PrintDialog
+                         Dim part As Func(Of String, Object) = Function(name) GetType(PrintDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
+                         listed = DirectCast(part("printer_combo"), ComboBox).Items.Cast(Of Object).Select(Function(o) o.ToString).ToArray
+                         DirectCast(part("accept_button"), Button).PerformClick()
+                     End Sub)
         Try
             Dim said As String = Ui.Said(Sub()
                                              App.Main.Show()
                                              App.Main.ToolStripMenuItem19.PerformClick()
                                              Dim f As mySet = App.mySet
                                              f.TabControl1.SelectedTab = f.TabPage3
-                                             ' What the three PrintDialogs would fill in: there is no printer to pick here.
-                                             Dim boxes As TextBox() = {f.txtSet1, f.txtSet2, f.txtSet3, f.txtSet4, f.txtSet5, f.txtSet6, f.txtSet7, f.txtSet8, f.txtSet9}
-                                             For i As Integer = 0 To 8
-                                                 boxes(i).Text = typed(i)
-                                             Next
+                                             f.btnSet2.PerformClick()
+                                             Assert.Equal({"stand-in", "A4  21.0cm×29.7cm", "0"}, {f.txtSet4.Text, f.txtSet5.Text, f.txtSet6.Text})
                                              f.btnSave3.PerformClick()
                                              f.Close()
                                          End Sub)
             Assert.Equal("保存完成......", said)
+            Assert.Equal({"stand-in"}, listed)
             Ui.Run(Sub()
                        App.Main.ToolStripMenuItem19.PerformClick()
-                       Assert.Equal(typed.Skip(3).Take(3), {App.mySet.txtSet4.Text, App.mySet.txtSet5.Text, App.mySet.txtSet6.Text})
+                       Assert.Equal({"出货打印机", "stand-in", "其它打印机"}, {App.mySet.txtSet1.Text, App.mySet.txtSet4.Text, App.mySet.txtSet7.Text})
                    End Sub)
-            For Each kind As String In {"outdan", "TelDan", "elsedan"}
+            Dim kinds As String() = {"outdan", "TelDan", "elsedan"}, printers As String() = {"出货打印机|11", "stand-in|0", "其它打印机|1"}
+            For i As Integer = 0 To 2
                 Dim report As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-                Call New sqlset().PrinterSet(report, kind)
-                Dim at As Integer = Array.IndexOf({"OUTDAN", "TELDAN", "ELSEDAN"}, kind.ToUpper) * 3
-                Assert.Equal(typed(at) & "|" & typed(at + 2), report.PrintOptions.PrinterName & "|" & CInt(report.PrintOptions.PaperSize))
+                Call New sqlset().PrinterSet(report, kinds(i))
+                Assert.Equal(printers(i), report.PrintOptions.PrinterName & "|" & CInt(report.PrintOptions.PaperSize))
             Next
         Finally
             For i As Integer = 0 To 8
