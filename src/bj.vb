@@ -809,6 +809,8 @@ Public Class bj
             dtp1.Value = CDate(objDs.Tables("temp_newtable").Rows(0).Item("日期").ToString.Trim)
             cmbBM.Text = objDs.Tables("temp_newtable").Rows(0).Item("发货单位").ToString.Trim
             cmbYeWu.Text = objDs.Tables("temp_newtable").Rows(0).Item("报价人").ToString.Trim
+            tb.Value = objDs.Tables("temp_newtable").Rows(0).Item("成交指数")
+            tb_Scroll(tb, EventArgs.Empty)
             If objDs.Tables("temp_newtable").Rows(0).Item("提醒状况").ToString.Trim = "提醒" Then
                 ' Unchecked first so the Checked assignment that follows always lands on a
                 ' two-state value, even when the box was Indeterminate before.

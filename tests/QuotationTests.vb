@@ -361,6 +361,23 @@ Public Class QuotationTests
                    Assert.Equal(1, Database.Rows("select * from b_bj where 单号=@p0", no).Count)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ARecalledQuoteShowsAndKeepsItsOwnDealIndex()
+        AsDept(Dept, "71",
+               Sub()
+                   OpenBj()
+                   Ui.Run(Sub() App.bj.tb.Value = 65)
+                   Dim a As String = SaveQuote("71001", "71101", "1", "10", New Date(2031, 8, 1), "王报价")
+                   Ui.Run(Sub()
+                              App.bj.tb.Value = 80
+                              App.bj.myDisplayDanInDataGridView(a)
+                              Assert.Equal("65 65%成交指数", App.bj.tb.Value & " " & App.bj.lb.Text)
+                          End Sub)
+                   Assert.Equal("此单号：" & a & " 在数据库中已存在，要替换它吗？" & vbLf & "替换操作完成......", Ui.Said(Sub() App.bj.ToolStripButton4.PerformClick()))
+                   Assert.Equal(65, CInt(Database.Rows("select 成交指数 from b_bj where 单号=@p0", a)(0)(0)))
+               End Sub)
+    End Sub
 End Class
 
 ''' <summary>What the quotation and shipment tests share: a department to work in, typing into a grid, reading a list.</summary>
