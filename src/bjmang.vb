@@ -153,9 +153,10 @@ Public Class bjmang
         Label2.Text = "当前报价单有 " + dtgView2.Rows.Count.ToString.Trim + " 项报价记录，合计金额：" + SumMoney.ToString("c") + " 元。   毛利：" + (SumMoney - SumMaoliunzhen).ToString("c") + " 元。"
     End Sub
 
-    Private Sub dtgView1_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtgView1.SelectionChanged
+    Private Sub dtgView1_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtgView1.SelectionChanged, dtgView1.CurrentCellChanged
         ' The detail grid follows the header selection, so the totals must be recomputed each time
-        ' it moves.
+        ' it moves. On a click Mono moves it only after SelectionChanged, so CurrentCellChanged
+        ' recounts too.
         mySetCount()
     End Sub
 

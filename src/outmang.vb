@@ -102,9 +102,10 @@ Public Class outmang
     End Sub
 
     ''' <summary>
-    ''' Recounted on every selection change because the item grid follows the selected order.
+    ''' Recounted on every selection change because the item grid follows the selected order. On a
+    ''' click Mono moves the item grid only after SelectionChanged, so CurrentCellChanged recounts too.
     ''' </summary>
-    Private Sub dtgView1_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtgView1.SelectionChanged
+    Private Sub dtgView1_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtgView1.SelectionChanged, dtgView1.CurrentCellChanged
         mySetCount()
     End Sub
     Private Sub mySetCount()

@@ -378,6 +378,21 @@ Public Class QuotationTests
                    Assert.Equal(65, CInt(Database.Rows("select 成交指数 from b_bj where 单号=@p0", a)(0)(0)))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub TheQuoteListTotalsFollowAQuoteClickedInIt()
+        AsDept(Dept, "71",
+               Sub()
+                   OpenBj()
+                   SaveQuote("71001", "71101", "2", "50", New Date(2031, 8, 1), "王报价")
+                   Dim b As String = SaveQuote("71002", "71102", "4", "5", New Date(2031, 8, 2), "王报价")
+                   Ui.Run(Sub()
+                              App.Main.ToolStripMenuItem17.PerformClick()
+                              Click(App.bjmang.dtgView1, b)
+                              Assert.StartsWith("当前报价单有 1 项报价记录，合计金额：" & 20.0.ToString("c"), App.bjmang.Label2.Text)
+                          End Sub)
+               End Sub)
+    End Sub
 End Class
 
 ''' <summary>What the quotation and shipment tests share: a department to work in, typing into a grid, reading a list.</summary>
@@ -417,6 +432,15 @@ Friend NotInheritable Class Documents
     Public Shared Sub DoubleClick(ByVal grid As DataGridView, ByVal row As Integer)
         grid.CurrentCell = grid.Rows(row).Cells(0)
         GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, row)})
+    End Sub
+
+    ''' <summary>Clicks the row of this document number with the mouse, as a user picks from a list.</summary>
+    Public Shared Sub Click(ByVal grid As DataGridView, ByVal no As String)
+        Dim cell As System.Drawing.Rectangle = grid.GetCellDisplayRectangle(0, grid.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value.ToString.Trim = no).Index, False)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, cell.X + 5, cell.Y + 5, 0)
+        For Each handler As String In {"OnMouseDown", "OnMouseUp"}
+            GetType(DataGridView).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {e})
+        Next
     End Sub
 
     ''' <summary>The document numbers a list shows.</summary>

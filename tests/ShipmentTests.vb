@@ -309,4 +309,19 @@ Public Class ShipmentTests
                    Assert.Equal(1, Database.Rows("select * from b_out where 单号=@p0", no).Count)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub TheSlipListTotalFollowsASlipClickedInIt()
+        AsDept(Dept, "81",
+               Sub()
+                   OpenOut()
+                   SaveSlip("81001", "81101", "2", "300", New Date(2031, 11, 1), "张发货", "现金")
+                   Dim b As String = SaveSlip("81002", "81102", "4", "5", New Date(2031, 11, 2), "张发货", "现金")
+                   Ui.Run(Sub()
+                              App.Main.ToolStripMenuItem15.PerformClick()
+                              Click(App.outmang.dtgView1, b)
+                              Assert.Equal("当前单据有 1 项记录，合计金额：20 元。", App.outmang.lb2.Text)
+                          End Sub)
+               End Sub)
+    End Sub
 End Class
