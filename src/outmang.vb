@@ -81,6 +81,9 @@ Public Class outmang
         ' Mono reads the current header row when it first binds the relation, which fails on an
         ' empty list and leaves the line grid unbound; it is bound at the first search with a hit.
         If objDs.Tables("temp_data1").Rows.Count = 0 AndAlso dtgView2.DataMember = "" Then mySetCount() : Exit Sub
+        ' Mono leaves the header list at no position after the refill, so the relation kept the
+        ' old first order's items; moving it to the first row makes the item grid follow.
+        BindingContext(objDs.Tables("temp_data1")).Position = 0
         dtgView2.DataSource = objDs.Tables("temp_data1")
         dtgView2.DataMember = "DanNO"
         dtgView2.Columns(2).Frozen = True

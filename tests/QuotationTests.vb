@@ -393,6 +393,22 @@ Public Class QuotationTests
                           End Sub)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AQuoteFoundOnTheListsFirstRowShowsItsLines()
+        AsDept(Dept, "71",
+               Sub()
+                   OpenBj()
+                   SaveQuote("71001", "71101", "2", "50", New Date(2031, 8, 1), "王报价")
+                   Dim b As String = SaveQuote("71002", "71102", "4", "5", New Date(2031, 8, 2), "王报价")
+                   Ui.Run(Sub()
+                              App.Main.ToolStripMenuItem17.PerformClick()
+                              App.bjmang.txtCustName.Text = "绿水"
+                              Assert.Equal(b, Listed(App.bjmang))
+                              Assert.StartsWith("当前报价单有 1 项报价记录，合计金额：" & 20.0.ToString("c"), App.bjmang.Label2.Text)
+                          End Sub)
+               End Sub)
+    End Sub
 End Class
 
 ''' <summary>What the quotation and shipment tests share: a department to work in, typing into a grid, reading a list.</summary>

@@ -324,4 +324,20 @@ Public Class ShipmentTests
                           End Sub)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ASlipFoundOnTheListsFirstRowShowsItsItems()
+        AsDept(Dept, "81",
+               Sub()
+                   OpenOut()
+                   SaveSlip("81001", "81101", "2", "300", New Date(2031, 11, 1), "张发货", "现金")
+                   Dim b As String = SaveSlip("81002", "81102", "4", "5", New Date(2031, 11, 2), "张发货", "现金")
+                   Ui.Run(Sub()
+                              App.Main.ToolStripMenuItem15.PerformClick()
+                              App.outmang.txtCustName.Text = "小溪"
+                              Assert.Equal(b, Listed(App.outmang))
+                              Assert.Equal("当前单据有 1 项记录，合计金额：20 元。", App.outmang.lb2.Text)
+                          End Sub)
+               End Sub)
+    End Sub
 End Class
