@@ -148,6 +148,9 @@ Public Class selebase
                 out.dtgView.Rows(rowsindex).Cells("编号").Value = mychanno
                 out.dtgView.Rows(rowsindex).Cells("品名规格").Value = mychanname
                 out.dtgView.Rows(rowsindex).Cells("单位").Value = mydw
+                ' Mono does not refresh a cell being edited when its row changes, so moving on would
+                ' write the typed text back over the product; the edit is refreshed first.
+                out.dtgView.RefreshEdit()
                 out.dtgView.CurrentCell = out.dtgView.Rows(rowsindex).Cells(3)
                 ' Closing first lets focus return to the receiving grid.
                 Me.Close()
@@ -163,6 +166,7 @@ Public Class selebase
                 bj.dtgView.Rows(rowsindex).Cells("编号").Value = mychanno
                 bj.dtgView.Rows(rowsindex).Cells("品名规格").Value = mychanname
                 bj.dtgView.Rows(rowsindex).Cells("单位").Value = mydw
+                bj.dtgView.RefreshEdit()
                 bj.dtgView.CurrentCell = bj.dtgView.Rows(rowsindex).Cells(3)
                 Me.Close()
                 bj.dtgView.Focus()

@@ -409,6 +409,29 @@ Public Class QuotationTests
                           End Sub)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AProductPickedIntoALineBeingEditedLandsInIt()
+        AsDept(Dept, "71",
+               Sub()
+                   OpenBj()
+                   Ui.WhenShown(Of selebase)(Sub(f)
+                                                 f.txtNO.Text = "71102"
+                                                 f.btnSeek.PerformClick()
+                                                 f.btnSelect.PerformClick()
+                                             End Sub)
+                   Ui.Run(Sub()
+                              Dim f As bj = App.bj
+                              f.ToolStripButton2.PerformClick()
+                              f.dtgView.Focus()
+                              f.dtgView.CurrentCell = f.dtgView.Rows(1).Cells(0)
+                              f.dtgView.BeginEdit(True)
+                              f.dtgView.EditingControl.Text = "0001"
+                              f.ToolStripButton11.PerformClick()
+                              Assert.Equal("71102 密封圈 个", String.Join(" ", f.dtgView.Rows(1).Cells(0).Value, f.dtgView.Rows(1).Cells(1).Value, f.dtgView.Rows(1).Cells(2).Value))
+                          End Sub)
+               End Sub)
+    End Sub
 End Class
 
 ''' <summary>What the quotation and shipment tests share: a department to work in, typing into a grid, reading a list.</summary>

@@ -340,4 +340,27 @@ Public Class ShipmentTests
                           End Sub)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AProductPickedIntoALineBeingEditedLandsInIt()
+        AsDept(Dept, "81",
+               Sub()
+                   OpenOut()
+                   Ui.WhenShown(Of selebase)(Sub(f)
+                                                 f.txtNO.Text = "81102"
+                                                 f.btnSeek.PerformClick()
+                                                 f.btnSelect.PerformClick()
+                                             End Sub)
+                   Ui.Run(Sub()
+                              Dim f As out = App.out
+                              f.ToolStripButton2.PerformClick()
+                              f.dtgView.Focus()
+                              f.dtgView.CurrentCell = f.dtgView.Rows(1).Cells(0)
+                              f.dtgView.BeginEdit(True)
+                              f.dtgView.EditingControl.Text = "0001"
+                              f.ToolStripButton11.PerformClick()
+                              Assert.Equal("81102 钢筋 条", String.Join(" ", f.dtgView.Rows(1).Cells(0).Value, f.dtgView.Rows(1).Cells(1).Value, f.dtgView.Rows(1).Cells(2).Value))
+                          End Sub)
+               End Sub)
+    End Sub
 End Class
