@@ -75,7 +75,9 @@ Public Class bj
         txtNO.Text = myGetNO()
         myDataset()
         txtJE.Text = 0
-        cmbYeWu.Text = ""
+        ' Nothing, unlike "", also drops the list's selection, which Mono kept, so picking that item
+        ' again showed nothing. The bound list's first drop moves it back to its first row, so twice.
+        cmbYeWu.Text = Nothing : cmbYeWu.Text = Nothing
         cmbLui.Text = "公司客户"
         ' Checked is also true while the box is Indeterminate, so setting it alone would leave the
         ' designer's Indeterminate state in place. Resetting to Unchecked first makes Checked =

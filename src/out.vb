@@ -132,9 +132,11 @@ Public Class out
         txtNO.Text = myGetNO()
         myDataset()
         txtJE.Text = 0
-        cmbFCFS.Text = String.Empty
-        cmbZhaiYao.Text = String.Empty
-        cmbYeWu.Text = ""    '业务员
+        ' Nothing, unlike "", also drops a list's selection, which Mono kept, so picking that item
+        ' again showed nothing. A bound list's first drop moves it back to its first row, so twice.
+        cmbFCFS.Text = Nothing : cmbFCFS.Text = Nothing
+        cmbZhaiYao.Text = Nothing
+        cmbYeWu.Text = Nothing : cmbYeWu.Text = Nothing    '业务员
         cmbShouHuoRen.Text = String.Empty
         cmbLui.Text = "公司客户"
         objDs.Tables("temp_table").Rows.Add()

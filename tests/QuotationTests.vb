@@ -432,6 +432,22 @@ Public Class QuotationTests
                           End Sub)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub TheSalespersonPickedAgainAfterANewQuoteIsShown()
+        AsDept(Dept, "71",
+               Sub()
+                   OpenBj()
+                   Ui.Run(Sub()
+                              Dim f As bj = App.bj
+                              f.cmbYeWu.SelectedIndex = f.cmbYeWu.FindString("李报价")
+                              f.ToolStripButton1.PerformClick()
+                              Assert.Equal("", f.cmbYeWu.Text)
+                              f.cmbYeWu.SelectedIndex = f.cmbYeWu.FindString("李报价")
+                              Assert.Equal("李报价", f.cmbYeWu.Text.Trim)
+                          End Sub)
+               End Sub)
+    End Sub
 End Class
 
 ''' <summary>What the quotation and shipment tests share: a department to work in, typing into a grid, reading a list.</summary>

@@ -363,4 +363,26 @@ Public Class ShipmentTests
                           End Sub)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ListChoicesPickedAgainAfterANewSlipAreShown()
+        AsDept(Dept, "81",
+               Sub()
+                   OpenOut()
+                   Ui.Run(Sub()
+                              Dim f As out = App.out
+                              Dim boxes As ComboBox() = {f.cmbFCFS, f.cmbZhaiYao, f.cmbYeWu}
+                              Dim picks As String() = {"周结", "销售出货", "钱发货"}
+                              For i As Integer = 0 To 2
+                                  boxes(i).SelectedIndex = boxes(i).FindString(picks(i))
+                              Next
+                              f.ToolStripButton1.PerformClick()
+                              Assert.Equal("||", String.Join("|", boxes.Select(Function(b) b.Text)))
+                              For i As Integer = 0 To 2
+                                  boxes(i).SelectedIndex = boxes(i).FindString(picks(i))
+                              Next
+                              Assert.Equal(picks, boxes.Select(Function(b) b.Text.Trim))
+                          End Sub)
+               End Sub)
+    End Sub
 End Class
