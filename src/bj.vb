@@ -75,7 +75,9 @@ Public Class bj
         txtNO.Text = myGetNO()
         myDataset()
         txtJE.Text = 0
-        cmbYeWu.Text = ""
+        ' Nothing, unlike "", also drops the list's selection, which Mono kept, so picking that item
+        ' again showed nothing. The bound list's first drop moves it back to its first row, so twice.
+        cmbYeWu.Text = Nothing : cmbYeWu.Text = Nothing
         cmbLui.Text = "公司客户"
         ' Checked is also true while the box is Indeterminate, so setting it alone would leave the
         ' designer's Indeterminate state in place. Resetting to Unchecked first makes Checked =
@@ -809,6 +811,8 @@ Public Class bj
             dtp1.Value = CDate(objDs.Tables("temp_newtable").Rows(0).Item("日期").ToString.Trim)
             cmbBM.Text = objDs.Tables("temp_newtable").Rows(0).Item("发货单位").ToString.Trim
             cmbYeWu.Text = objDs.Tables("temp_newtable").Rows(0).Item("报价人").ToString.Trim
+            tb.Value = objDs.Tables("temp_newtable").Rows(0).Item("成交指数")
+            tb_Scroll(tb, EventArgs.Empty)
             If objDs.Tables("temp_newtable").Rows(0).Item("提醒状况").ToString.Trim = "提醒" Then
                 ' Unchecked first so the Checked assignment that follows always lands on a
                 ' two-state value, even when the box was Indeterminate before.

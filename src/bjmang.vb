@@ -129,6 +129,9 @@ Public Class bjmang
         ' Mono reads the current header row when it first binds the relation, which fails on an
         ' empty list and leaves the line grid unbound; it is bound at the first search with a hit.
         If objDs.Tables("temp_data1").Rows.Count = 0 AndAlso dtgView2.DataMember = "" Then mySetCount() : Exit Sub
+        ' Mono leaves the header list at no position after the refill, so the relation kept the
+        ' old first quote's lines; moving it to the first row makes the line grid follow.
+        BindingContext(objDs.Tables("temp_data1")).Position = 0
         dtgView2.DataSource() = objDs.Tables("temp_data1")
         dtgView2.DataMember = "DanNO"
         dtgView2.Columns(2).Frozen = True '冻结列
@@ -153,9 +156,10 @@ Public Class bjmang
         Label2.Text = "当前报价单有 " + dtgView2.Rows.Count.ToString.Trim + " 项报价记录，合计金额：" + SumMoney.ToString("c") + " 元。   毛利：" + (SumMoney - SumMaoliunzhen).ToString("c") + " 元。"
     End Sub
 
-    Private Sub dtgView1_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtgView1.SelectionChanged
+    Private Sub dtgView1_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtgView1.SelectionChanged, dtgView1.CurrentCellChanged
         ' The detail grid follows the header selection, so the totals must be recomputed each time
-        ' it moves.
+        ' it moves. On a click Mono moves it only after SelectionChanged, so CurrentCellChanged
+        ' recounts too.
         mySetCount()
     End Sub
 

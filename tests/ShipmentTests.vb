@@ -309,4 +309,80 @@ Public Class ShipmentTests
                    Assert.Equal(1, Database.Rows("select * from b_out where 单号=@p0", no).Count)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub TheSlipListTotalFollowsASlipClickedInIt()
+        AsDept(Dept, "81",
+               Sub()
+                   OpenOut()
+                   SaveSlip("81001", "81101", "2", "300", New Date(2031, 11, 1), "张发货", "现金")
+                   Dim b As String = SaveSlip("81002", "81102", "4", "5", New Date(2031, 11, 2), "张发货", "现金")
+                   Ui.Run(Sub()
+                              App.Main.ToolStripMenuItem15.PerformClick()
+                              Click(App.outmang.dtgView1, b)
+                              Assert.Equal("当前单据有 1 项记录，合计金额：20 元。", App.outmang.lb2.Text)
+                          End Sub)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ASlipFoundOnTheListsFirstRowShowsItsItems()
+        AsDept(Dept, "81",
+               Sub()
+                   OpenOut()
+                   SaveSlip("81001", "81101", "2", "300", New Date(2031, 11, 1), "张发货", "现金")
+                   Dim b As String = SaveSlip("81002", "81102", "4", "5", New Date(2031, 11, 2), "张发货", "现金")
+                   Ui.Run(Sub()
+                              App.Main.ToolStripMenuItem15.PerformClick()
+                              App.outmang.txtCustName.Text = "小溪"
+                              Assert.Equal(b, Listed(App.outmang))
+                              Assert.Equal("当前单据有 1 项记录，合计金额：20 元。", App.outmang.lb2.Text)
+                          End Sub)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AProductPickedIntoALineBeingEditedLandsInIt()
+        AsDept(Dept, "81",
+               Sub()
+                   OpenOut()
+                   Ui.WhenShown(Of selebase)(Sub(f)
+                                                 f.txtNO.Text = "81102"
+                                                 f.btnSeek.PerformClick()
+                                                 f.btnSelect.PerformClick()
+                                             End Sub)
+                   Ui.Run(Sub()
+                              Dim f As out = App.out
+                              f.ToolStripButton2.PerformClick()
+                              f.dtgView.Focus()
+                              f.dtgView.CurrentCell = f.dtgView.Rows(1).Cells(0)
+                              f.dtgView.BeginEdit(True)
+                              f.dtgView.EditingControl.Text = "0001"
+                              f.ToolStripButton11.PerformClick()
+                              Assert.Equal("81102 钢筋 条", String.Join(" ", f.dtgView.Rows(1).Cells(0).Value, f.dtgView.Rows(1).Cells(1).Value, f.dtgView.Rows(1).Cells(2).Value))
+                          End Sub)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ListChoicesPickedAgainAfterANewSlipAreShown()
+        AsDept(Dept, "81",
+               Sub()
+                   OpenOut()
+                   Ui.Run(Sub()
+                              Dim f As out = App.out
+                              Dim boxes As ComboBox() = {f.cmbFCFS, f.cmbZhaiYao, f.cmbYeWu}
+                              Dim picks As String() = {"周结", "销售出货", "钱发货"}
+                              For i As Integer = 0 To 2
+                                  boxes(i).SelectedIndex = boxes(i).FindString(picks(i))
+                              Next
+                              f.ToolStripButton1.PerformClick()
+                              Assert.Equal("||", String.Join("|", boxes.Select(Function(b) b.Text)))
+                              For i As Integer = 0 To 2
+                                  boxes(i).SelectedIndex = boxes(i).FindString(picks(i))
+                              Next
+                              Assert.Equal(picks, boxes.Select(Function(b) b.Text.Trim))
+                          End Sub)
+               End Sub)
+    End Sub
 End Class
