@@ -208,7 +208,8 @@ Public Class TelUse
             objSqlcnn.Open()
             objSqladp.SelectCommand = New SqlCommand("select LinkManNo,LinkMan,zhiwu,rtrim(LinkMan) + ' ［' + rtrim(LinkManNO)+ '］' as displayStr from b_LinkMan where ParentNO=@ParentNO", objSqlcnn)
             objSqladp.SelectCommand.Parameters.AddWithValue("@ParentNO", txtltdno.Text.ToString.Trim)
-            If Not objDs.Tables("temp_link") Is Nothing Then objDs.Tables("temp_link").Clear()
+            ' Refilling the bound table would select a row mid-Fill, whose lookup closes the connection.
+            If Not objDs.Tables("temp_link") Is Nothing Then objDs.Tables.Remove("temp_link")
             objSqladp.Fill(objDs, "temp_link")
             cmbLinkMan.DataSource = objDs.Tables("temp_link")
             cmbLinkMan.DisplayMember = "LinkMan"

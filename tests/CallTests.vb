@@ -51,6 +51,22 @@ Public Class CallTests
     End Sub
 
     <Fact>
+    Public Sub TelUseLooksACompanyUpAgainByItsName()
+        Ui.Run(Sub()
+                   App.TelUse.Show()
+                   App.TelUse.txtltdno.Focus()
+                   App.TelUse.txtltdno.Text = Calls.Company
+                   App.TelUse.txtltdName.Focus()
+               End Sub)
+        Try
+            Ui.Run(Sub() App.TelUse.rihNote.Focus())
+            Ui.Run(Sub() Assert.Equal(2, App.TelUse.cmbLinkMan.Items.Count))
+        Finally
+            Ui.Run(Sub() App.TelUse.Close())
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TelUseNumbersPerDepartmentChecksItsFieldsAndAsksBeforeReplacing()
         Calls.Add("1400000041", "2001-03-05 10:00", "销售跟踪回访", "个人类型", "P14001", "回访个人", "回访测试部", "张回访", "不提醒", "旧记录")
         Database.Exec("insert into b_Individual (bmName,ywName,LinkManNo,LinkManName) values ('回访测试部','张回访','P14001','回访个人')")
