@@ -216,7 +216,7 @@ Public Class TelUse
             cmbLinkMan.ValueMember = "LinkMan"
             ' Cleared after binding so no contact is preselected. The user must pick one, and the
             ' save checks that the text is not empty.
-            cmbLinkMan.Text = ""
+            cmbLinkMan.SelectedIndex = -1
         End If
     End Sub
 

@@ -67,6 +67,24 @@ Public Class CallTests
     End Sub
 
     <Fact>
+    Public Sub TelUsePicksTheFirstContactAfterALookup()
+        Ui.Run(Sub()
+                   App.TelUse.Show()
+                   App.TelUse.txtltdno.Focus()
+                   App.TelUse.txtltdno.Text = Calls.Company
+                   App.TelUse.rihNote.Focus()
+               End Sub)
+        Try
+            Ui.Run(Sub()
+                       App.TelUse.cmbLinkMan.SelectedIndex = 0
+                       Assert.Equal("王联系|财务部", App.TelUse.cmbLinkMan.Text.Trim & "|" & App.TelUse.txtlinkmanBM.Text)
+                   End Sub)
+        Finally
+            Ui.Run(Sub() App.TelUse.Close())
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TelUseNumbersPerDepartmentChecksItsFieldsAndAsksBeforeReplacing()
         Calls.Add("1400000041", "2001-03-05 10:00", "销售跟踪回访", "个人类型", "P14001", "回访个人", "回访测试部", "张回访", "不提醒", "旧记录")
         Database.Exec("insert into b_Individual (bmName,ywName,LinkManNo,LinkManName) values ('回访测试部','张回访','P14001','回访个人')")
