@@ -39,6 +39,7 @@ Public NotInheritable Class StartScreen
         ' Turning the timer off first makes this handler run only once; the tick comes about 11 ms
         ' after load.
         Timer.Enabled = False
+        Application.DoEvents()
         Dim i As Double = 0
         Do
             i = i + 1

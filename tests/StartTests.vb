@@ -24,6 +24,19 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub TheSplashIsDrawnBeforeItWaits()
+        Database.Exec("delete from syslogin where expname=@p0", machine)
+        Dim drawn As Boolean = False
+        Ui.Run(Sub()
+                   AddHandler App.StartScreen.LB4.Paint, Sub() drawn = drawn OrElse App.StartScreen.Visible
+                   App.StartScreen.Show()
+               End Sub)
+        Ui.Until(Function() App.m_login IsNot Nothing AndAlso App.login.Visible, 60)
+        Ui.Run(Sub() App.login.Close())
+        Assert.True(drawn)
+    End Sub
+
+    <Fact>
     Public Sub PastThreeHundredStartsRegOpensAndRefusesAWrongCode()
         Database.Exec("delete from syslogin where expname=@p0", machine)
         Database.Exec("insert into syslogin (expname,expt,explogin,exptohdd) values (@p0,'301','','')", machine)
