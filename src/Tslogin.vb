@@ -11,6 +11,7 @@ Public Class login
             StartScreen.Close()
         End If
         setCmbBM()
+        cmbUserName.DropDownStyle = ComboBoxStyle.DropDownList
     End Sub
     ''' <summary>
     ''' End stops the whole application, not just this window.
@@ -78,7 +79,6 @@ Public Class login
         For Each dr In objDs.Tables("temp_user").Rows
             cmbUserName.Items.Add(dr("username").ToString.Trim)
         Next
-        cmbUserName.DropDownStyle = ComboBoxStyle.DropDownList
         cmbUserName.Text = "admin"
     End Sub
     ''' <summary>

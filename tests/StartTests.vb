@@ -37,6 +37,21 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub AMouseClickIntoTheUserBoxListsTheUsers()
+        Ui.Run(Sub()
+                   App.login.Show()
+                   App.login.cmbBM.Focus()
+                   ' A press of the mouse button goes to the window under the pointer: the user box or the text box in it.
+                   Dim box As Control = If(GetType(ComboBox).GetField("textbox_ctrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(App.login.cmbUserName), App.login.cmbUserName)
+                   Dim press As Message = Message.Create(box.Handle, &H201, New IntPtr(1), New IntPtr(3 + 3 * 65536))
+                   GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {press})
+                   App.login.cmbUserName.DroppedDown = False
+                   Assert.Equal("admin", App.login.cmbUserName.Text)
+                   App.login.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PastThreeHundredStartsRegOpensAndRefusesAWrongCode()
         Database.Exec("delete from syslogin where expname=@p0", machine)
         Database.Exec("insert into syslogin (expname,expt,explogin,exptohdd) values (@p0,'301','','')", machine)
