@@ -27,16 +27,16 @@ Public Class help
 
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         ' The last topic's section serves as the page bottom.
-        WebBrow.Document.InvokeScript("my关于中国火炬软件")
+        If WebBrow.Document IsNot Nothing Then WebBrow.Document.InvokeScript("my关于中国火炬软件")
     End Sub
 
     Private Sub treView_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles treView.AfterSelect
         ' Each node's Name, prefixed with "my", must match a script function in help.htm, so
         ' renaming a node breaks its jump.
-        WebBrow.Document.InvokeScript("my" & treView.SelectedNode.Name.Trim)
+        If WebBrow.Document IsNot Nothing Then WebBrow.Document.InvokeScript("my" & treView.SelectedNode.Name.Trim)
     End Sub
 
     Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
-        WebBrow.Document.InvokeScript("my产品说明")
+        If WebBrow.Document IsNot Nothing Then WebBrow.Document.InvokeScript("my产品说明")
     End Sub
 End Class

@@ -40,8 +40,6 @@ Public Class MainTests
 
     <Fact>
     Public Sub HelpOpensBesideMainFromTheToolbarAndTheScreensHelpButtons()
-        ' Mono's WebBrowser has no engine here and its Document stays Nothing, so help's tree throws in
-        ' AfterSelect (run as soon as the tree takes focus); unhandled, Mono would close every form.
         Dim caught As New List(Of Exception)
         Dim keep As Threading.ThreadExceptionEventHandler = Sub(o, e) caught.Add(e.Exception)
         Ui.Run(Sub() AddHandler Application.ThreadException, keep)
@@ -55,6 +53,11 @@ Public Class MainTests
                        Assert.True(App.help.Visible)
                        Assert.Equal(New Drawing.Rectangle(screen.Width - App.help.Width, 0, App.help.Width, screen.Height), App.help.Bounds)
                        Assert.Equal(New Drawing.Rectangle(0, 0, screen.Width - App.help.Width, screen.Height), App.Main.Bounds)
+                       ' Mono's WebBrowser has no engine here and its Document stays Nothing: a topic, 顶部, 底部 and 刷新 have no page to move.
+                       App.help.treView.SelectedNode = App.help.treView.Nodes(1).Nodes(0)
+                       App.help.ToolStripButton2.PerformClick()
+                       App.help.ToolStripButton3.PerformClick()
+                       App.help.ToolStripButton1.PerformClick()
                        App.help.ToolStripButton5.PerformClick()
                        Assert.True(Gone(App.m_help))
                        App.Main.ToolStripMenuItem3.PerformClick()
@@ -68,7 +71,7 @@ Public Class MainTests
                        App.Main.Close()
                    End Sub)
         End Try
-        Assert.All(caught, Sub(ex) Assert.Equal("treView_AfterSelect", ex.TargetSite.Name))
+        Assert.Empty(caught)
     End Sub
 
     <Fact>
