@@ -115,6 +115,11 @@ Public Class Area
 
     End Sub
 
+    '关闭窗口时释放连接
+    Private Sub Area_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        objSqlcnn.Dispose()
+    End Sub
+
     '帮助按钮
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         MyCls.DoAll()
@@ -131,7 +136,7 @@ Public Class Area
         If DataGridView1.SelectedRows.Count > 0 Then
             ' The customer check and the delete both use the area name, not the number. Customer
             ' tables store the name in their domain column.
-            Dim MyConfh As String = Me.DataGridView1.SelectedCells(1).Value.ToString.Trim
+            Dim MyConfh As String = Me.DataGridView1.SelectedRows(0).Cells(1).Value.ToString.Trim
             '检查区域下是否有客户
             If myFindCustArea(MyConfh) Then
                 '有客户在此区域
