@@ -55,6 +55,7 @@ Public Class CustLui
             objSqlAdp.SelectCommand = New SqlCommand("select * from b_lui where LuiName=@LuiName", objSqlCnn)
             objSqlAdp.SelectCommand.Parameters.AddWithValue("@LuiName", Me.txtLuiName.Text.ToString.Trim)
             objSqlAdp.Fill(objDs, "LuiName")
+            If objSqlCnn.State = ConnectionState.Open Then objSqlCnn.Close()
             ' The code is checked before the name. If both already exist, only the code message is
             ' shown.
             If objDs.Tables("LuiNo").Rows.Count > 0 Then
@@ -180,6 +181,7 @@ Public Class CustLui
             End If
         End If
 
+        If objSqlCnn.State = ConnectionState.Open Then objSqlCnn.Close()
         Return blnret
     End Function
 End Class
