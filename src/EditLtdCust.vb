@@ -51,8 +51,8 @@ Inherits 客户管理.AddLtd
     End Sub
 
     Public Overrides Sub SaveLtdInf()
-        ' The connection opened for the previous save is never closed, so calling Open again at
-        ' the UPDATE would fail without this.
+        ' If the connection were still open from an earlier call, calling Open again at the
+        ' UPDATE would fail without this.
         If objSqlcnn.State = ConnectionState.Open Then objSqlcnn.Close()
 
         objSqlcnn.ConnectionString = Cnntxt
@@ -114,6 +114,7 @@ Inherits 客户管理.AddLtd
         ' Both Fill calls open and close the connection themselves. It is opened here so the
         ' updates that follow share one open connection.
         objSqlcnn.Open()
+        Try
         objSqladp.UpdateCommand.ExecuteNonQuery()
 
         ' Each cascade matches on the old number, so all of them must run before strNo is
@@ -149,6 +150,9 @@ Inherits 客户管理.AddLtd
         objSqladp.UpdateCommand.Parameters.AddWithValue("@NewNo", Me.txtCustNo.Text.ToString.Trim)
         objSqladp.UpdateCommand.Parameters.AddWithValue("@OldNo", strNo.Trim())
         objSqladp.UpdateCommand.ExecuteNonQuery()
+        Finally
+            objSqlcnn.Close()
+        End Try
 
         Mycls.WriteSqlLog(SystemLoginName, Date.Now, "对公司客户［" & txtLtdName.Text.ToString.Trim & "］进行修改")
         MsgBox("修改完成......", MsgBoxStyle.Information, "提示窗口")
