@@ -59,12 +59,14 @@ Public Class editluibase
         If objDs.Tables("temp_luibase").Select("luino ='" & Me.txtLuiNO.Text.ToString.Trim.Replace("'", "''") & "' and luino<>'" & strNO.Replace("'", "''") & "'").Length > 0 Then
             Me.ErrPro.SetError(Me.txtLuiNO, "此产品类别编号已存在，请重新输入......")
             Me.txtLuiNO.Focus()
+            objSqlcnn.Close()
             Exit Sub
         End If
 
         If objDs.Tables("temp_luibase").Select("luiname='" & Me.txtLuiName.Text.ToString.Trim.Replace("'", "''") & "' and luiname<>'" & strName.Replace("'", "''") & "'").Length > 0 Then
             Me.ErrPro.SetError(Me.txtLuiName, "此类别名称已存在，请重新输入......")
             Me.txtLuiName.Focus()
+            objSqlcnn.Close()
             Exit Sub
         End If
 
@@ -90,6 +92,7 @@ Public Class editluibase
         Call mycls.WriteSqlLog(SystemLoginName, Date.Now, "修改产品类别：" & strNO & "." & strName & " 成 " & Me.txtLuiNO.Text.ToString.Trim & "." & Me.txtLuiName.Text.ToString.Trim)
 
         Me.ErrPro.Clear()
+        objSqlcnn.Close()
         Me.Close()
 
     End Sub
@@ -124,6 +127,7 @@ Public Class editluibase
         objSqladp.SelectCommand.Parameters.AddWithValue("@LuiName", strName)
         If objDs.Tables("temp_editlui") IsNot Nothing Then objDs.Tables("temp_editlui").Clear()
         objSqladp.Fill(objDs, "temp_editlui")
+        objSqlcnn.Close()
         ' At least one b_luibase row must have this name; otherwise Rows(0) throws.
         strNO = objDs.Tables("temp_editlui").Rows(0).Item("luino").ToString.Trim
 
