@@ -69,6 +69,7 @@ Public Class EditPopCust
         If objDs.Tables("b_Individual").Rows.Count > 0 Then
             MsgBox("此客户编号已存在......", vbCritical, "提示窗口")
             txtCustNo.Focus()
+            objSqlcnn.Close()
             Exit Sub
         End If
         ' bmName and BMof both take cmbBMof.Text, and ywName and OperationOf both take
@@ -129,6 +130,7 @@ Public Class EditPopCust
         objSqladp.UpdateCommand.Parameters.AddWithValue("@OldNo", strNo.Trim)
         objSqladp.UpdateCommand.ExecuteNonQuery()
 
+        objSqlcnn.Close()
         Mycls.WriteSqlLog(Module1.SystemLoginName, Date.Now, "个人客户［" & txtCustNo.Text.ToString.Trim & "］［" & txtLinkmanName.Text.ToString.Trim & "］的修改")
         MsgBox("修改完成......", vbInformation, "提示窗口")
     End Sub
