@@ -24,6 +24,10 @@ Public Class HangYe
         Me.Close()
     End Sub
 
+    Private Sub HangYe_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        objSqlcnn.Close()
+    End Sub
+
     Private Sub SetDataGridView()
         ' The connection is shared by every method, and ConnectionString cannot be changed while
         ' it is open, so it is closed first.
