@@ -37,6 +37,8 @@ Public Class LuiBase
             mySaveLui()
         Catch exp As Exception
             MsgBox(exp.Message, MsgBoxStyle.Information, "系统提示")
+        Finally
+            objSqlcnn.Close()
         End Try
     End Sub
     ' 保存新产品类别子程序
