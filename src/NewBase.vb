@@ -6,6 +6,9 @@ Public Class NewBase
     Private objSqlcmm As New SqlCommand
     Private objSqladp As New SqlDataAdapter
     Private objDs As New DataSet
+    Private Sub NewBase_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        objSqlcnn.Close()
+    End Sub
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
@@ -193,7 +196,7 @@ Public Class NewBase
     End Sub
 
     Private Sub txtNO_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNO.DoubleClick
-        ' Takes the largest channo as an integer, which assumes every stored code is numeric.
-        txtNO.Text = myCls.myGetNO("select max(cast(channo as int)) as ltdno from b_chanbase", Module1.baseNolong)
+        ' Takes the largest all-digit channo as an integer; codes with other characters are skipped.
+        txtNO.Text = myCls.myGetNO("select max(cast(channo as int)) as ltdno from b_chanbase where rtrim(ltrim(channo)) not like '%[^0-9]%'", Module1.baseNolong)
     End Sub
 End Class

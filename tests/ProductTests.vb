@@ -86,6 +86,14 @@ Public Class ProductTests
                    End Sub)
             Dim row As DataRow = Database.Rows("select * from b_chanbase where ChanNO='P1101'")(0)
             Assert.Equal({"六角螺栓11", "个", "紧固件11"}, {row("ChanName").ToString.Trim, row("DW").ToString.Trim, row("luiname").ToString.Trim})
+            ' A double-click still numbers the next product past the code P1101.
+            Dim numbered As String = Nothing
+            WhenShown(Of NewBase)(Sub(f)
+                                      CustomerTests.Raise(f.txtNO, "OnDoubleClick")
+                                      numbered = f.txtNO.Text
+                                  End Sub)
+            Assert.Equal("", Ui.Said(Sub() App.baseMang.新增产品信息ToolStripMenuItem.PerformClick()))
+            Assert.Matches("^[0-9]{" & baseNolong & "}$", numbered)
         Finally
             Forget("紧固件11")
             CloseMain()
