@@ -20,6 +20,7 @@ Public Class sqlset
         objCnn.ConnectionString = txtCnnString
         objAdp.SelectCommand = New OleDb.OleDbCommand("select * from sqlset", objCnn)
         objCnn.Open()
+        Try
         objDs.Clear()
         objAdp.Fill(objDs, "sqlset")
         If objDs.Tables("sqlset").Rows.Count > 0 Then
@@ -41,6 +42,9 @@ Public Class sqlset
             regsql.ShowDialog()
         End If
         objDs.Tables("sqlset").Clear()
+        Finally
+            objCnn.Close()
+        End Try
         Return myStr
     End Function
     Public ReadOnly Property SqlCnnTxt() As String
@@ -455,7 +459,7 @@ Public Class sqlset
             End If
         Catch ex As Exception
             MsgBox("系统在自动生成编号时出现意外，请把这一情况告诉开发者......", MsgBoxStyle.Exclamation, "系统信息")
-            returnstr = "00000"
+            returnstr = String.Empty
         End Try
         Return returnstr
     End Function
