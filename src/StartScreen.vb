@@ -23,9 +23,11 @@ Public NotInheritable Class StartScreen
 
             LB4.Text = "网络版 For SQL2005 Ver：" + My.Application.Info.Version.ToString
         Catch ex As Exception
-            ' A failure here skips the remaining lengths and the version text, and the splash
-            ' still continues to the registration check.
+            ' A failure here skips the remaining lengths and the version text, so the splash
+            ' stops here instead of going on to the registration check.
+            Timer.Enabled = False
             MsgBox(ex.Message, MsgBoxStyle.Information, "系统提示")
+            Me.Close()
         End Try
 
 
