@@ -249,10 +249,11 @@ Public Class TelUse
         If objSqlcnn.State = ConnectionState.Open Then objSqlcnn.Close()
         objSqlcnn.ConnectionString = mycls.SqlCnnTxt
         objSqlcnn.Open()
-        ' Matches on the contact name alone, not the company. If names repeat, the first returned
-        ' row gives the department.
-        objSqladp.SelectCommand = New SqlCommand("select bm from b_LinkMan where LinkMan=@LinkMan", objSqlcnn)
+        ' Matches on the contact name within the current company. If names repeat there, the
+        ' first returned row gives the department.
+        objSqladp.SelectCommand = New SqlCommand("select bm from b_LinkMan where LinkMan=@LinkMan and ParentNO=@ParentNO", objSqlcnn)
         objSqladp.SelectCommand.Parameters.AddWithValue("@LinkMan", cmbLinkMan.SelectedValue.ToString.Trim)
+        objSqladp.SelectCommand.Parameters.AddWithValue("@ParentNO", txtltdno.Text.ToString.Trim)
         If Not objDs.Tables("temp_bmlink") Is Nothing Then objDs.Tables("temp_bmlink").Clear()
         objSqladp.Fill(objDs, "temp_bmlink")
         ' Rows(0) throws when no row matches; the caller above catches that.
@@ -398,9 +399,8 @@ Public Class TelUse
         ' The command is tied to the connection object, not to its open state, so it still works
         ' after the close and reopen below.
         Dim myInsCmd As New SqlCommand(myStr, objSqlcnn)
-        ' Dates are sent as text formatted by the current culture, and the server converts them to
-        ' the column type.
-        myInsCmd.Parameters.AddWithValue("@date", CStr(dtp1Str))
+        ' Dates are sent as typed date values, so no culture-dependent text conversion is involved.
+        myInsCmd.Parameters.AddWithValue("@date", dtp1Str)
         myInsCmd.Parameters.AddWithValue("@TelLui", TelLui)
         myInsCmd.Parameters.AddWithValue("@CustLui", CustLui)
         myInsCmd.Parameters.AddWithValue("@CustNo", CustNo)
@@ -410,7 +410,7 @@ Public Class TelUse
         myInsCmd.Parameters.AddWithValue("@yewuBM", yewuBM)
         myInsCmd.Parameters.AddWithValue("@yewuName", yewuName)
         myInsCmd.Parameters.AddWithValue("@NextYesOrNo", NextYesOrNo)
-        myInsCmd.Parameters.AddWithValue("@NextTelTime", CStr(NextTelTime))
+        myInsCmd.Parameters.AddWithValue("@NextTelTime", NextTelTime)
         myInsCmd.Parameters.AddWithValue("@TelStr", NextTelStr)
         myInsCmd.Parameters.AddWithValue("@TelNote", TelNote)
         ' The serial is whatever mskNo holds, which the user may have edited; a double-click
@@ -432,9 +432,18 @@ Public Class TelUse
                 ' only holds the commands, which are run directly.
                 objSqladp.DeleteCommand = New SqlCommand("delete from  b_tel where no=@no", objSqlcnn)
                 objSqladp.DeleteCommand.Parameters.AddWithValue("@no", mskNo.Text.Trim)
-                objSqladp.DeleteCommand.ExecuteNonQuery()
-                objSqladp.InsertCommand = myInsCmd
-                objSqladp.InsertCommand.ExecuteNonQuery()
+                Dim myTran As SqlTransaction = objSqlcnn.BeginTransaction()
+                Try
+                    objSqladp.DeleteCommand.Transaction = myTran
+                    objSqladp.DeleteCommand.ExecuteNonQuery()
+                    objSqladp.InsertCommand = myInsCmd
+                    objSqladp.InsertCommand.Transaction = myTran
+                    objSqladp.InsertCommand.ExecuteNonQuery()
+                    myTran.Commit()
+                Catch
+                    myTran.Rollback()
+                    Throw
+                End Try
                 mycls.WriteSqlLog(SystemLoginName, Date.Now, "替换电话回访记录，序列号为［" & mskNo.Text.Trim & "］")
                 MsgBox("替换完成......", MsgBoxStyle.Information, "提示窗口")
             Else

@@ -37,7 +37,17 @@ Public Class CallTests
                        f.cmbNextStr.Text = "再报价"
                        f.rihNote.Text = "客户要求下周再报价"
                    End Sub)
-            Assert.Equal("保存完成......", Ui.Said(Sub() App.TelUse.btnSave.PerformClick()))
+            ' Saved on a client that writes dates day first, unlike the server.
+            Assert.Equal("保存完成......", Ui.Said(Sub()
+                                                 Dim own As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                                                 Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+                                                 Try
+                                                     App.TelUse.btnSave.PerformClick()
+                                                 Finally
+                                                     Threading.Thread.CurrentThread.CurrentCulture = own
+                                                 End Try
+                                             End Sub))
+            Assert.Equal(Date.Today, CDate(Database.Rows("select date from b_tel where no=@p0", no)(0)(0)).Date)
             Assert.Equal("1400000000", no)
             Assert.Equal("服务跟踪回访|公司类型|TEL14001|回访测试公司|李联系|采购部|回访测试部|张回访|提醒|再报价|客户要求下周再报价",
                          Calls.Stored(no, "TelLui", "CustLui", "CustNo", "CustName", "CustLinkMan", "CustLinkBM", "yewuBM", "yewuName", "NextYesOrNo", "TelStr", "TelNote"))
@@ -81,6 +91,28 @@ Public Class CallTests
                    End Sub)
         Finally
             Ui.Run(Sub() App.TelUse.Close())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TelUseFillsTheDepartmentOfTheCompanysOwnContact()
+        ' Another company's 王联系, in another department, comes first in the table.
+        Database.Exec("update b_LinkMan set ParentNo='TEL14009',Bm='销售部' where LinkManNo='L14001'")
+        Database.Exec("insert into b_LinkMan (LinkManNo,LinkMan,ZhiWu,Bm,ParentNo) values ('L14009','王联系','经理','财务部',@p0)", Calls.Company)
+        Ui.Run(Sub()
+                   App.TelUse.Show()
+                   App.TelUse.txtltdno.Focus()
+                   App.TelUse.txtltdno.Text = Calls.Company
+                   App.TelUse.rihNote.Focus()
+               End Sub)
+        Try
+            Ui.Run(Sub()
+                       App.TelUse.cmbLinkMan.SelectedIndex = App.TelUse.cmbLinkMan.FindString("王联系")
+                       Assert.Equal("财务部", App.TelUse.txtlinkmanBM.Text)
+                   End Sub)
+        Finally
+            Ui.Run(Sub() App.TelUse.Close())
+            Database.Exec("delete from b_LinkMan where ParentNo='TEL14009'")
         End Try
     End Sub
 
