@@ -97,6 +97,7 @@ Public Class login
         End If
         objSqlcnn.ConnectionString = mycls.SqlCnnTxt
         objSqlcnn.Open()
+        Try
 
         objSqladp.SelectCommand = New SqlCommand("select * from b_users where username=@username", objSqlcnn)
         objSqladp.SelectCommand.Parameters.AddWithValue("@username", cmbUserName.Text.ToString.Trim)
@@ -134,6 +135,9 @@ Public Class login
             txtID.Focus()
             Exit Sub
         End If
+        Finally
+            objSqlcnn.Close()
+        End Try
     End Sub
     Private Sub txtID_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtID.GotFocus
         ToolTip.SetToolTip(txtID, "密码区分大小写，请注意大小写锁定键：CapsLock　。")
