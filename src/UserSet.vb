@@ -109,6 +109,10 @@ Public Class UserSet
         mySetCmbBm()
     End Sub
 
+    Private Sub UserSet_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If objSqlcnn.State = ConnectionState.Open Then objSqlcnn.Close()
+    End Sub
+
     Private Sub 刷新RToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 刷新RToolStripMenuItem.Click
         mySetGrid()
     End Sub
@@ -215,7 +219,7 @@ Public Class UserSet
     End Sub
 
     Private Sub txtNo_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNo.DoubleClick
-        ' Every stored userno must convert to int, otherwise SQL Server fails the whole query.
-        txtNo.Text = mycls.myGetNO("select max(cast(userno as int)) as ltdno from b_users", UserLong)
+        ' Only stored usernos made of digits are counted; other usernos are skipped.
+        txtNo.Text = mycls.myGetNO("select max(cast(userno as int)) as ltdno from b_users where rtrim(ltrim(userno)) not like '%[^0-9]%'", UserLong)
     End Sub
 End Class
