@@ -83,6 +83,12 @@ Public Class baseMang
         End Try
     End Sub
 
+    Private Sub baseMang_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If objSqlcnn.State <> ConnectionState.Closed Then
+            objSqlcnn.Close()
+        End If
+    End Sub
+
     Private Sub 新增产品类别DToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 新增产品类别DToolStripMenuItem.Click
         If myCls.myReadUserSet(SystemLoginName, myQx.ChanBaseMang.NewChanLui.SystemStr.Trim) = False Then
             ' Main may be Nothing, and then the refusal is silent.
