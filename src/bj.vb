@@ -3,12 +3,13 @@ Public Class bj
     Private myTable As New recnbj(SystemBM)
     ''' <summary>
     ''' One connection, adapter and DataSet are shared; every data method closes the connection if
-    ''' open, reopens it with the current string, and leaves it open.
+    ''' open, reopens it with the current string, and leaves it open, except while objSqltrn is set.
     ''' </summary>
     Private objSqlcnn As New SqlClient.SqlConnection
     Private objSqlcmm As New SqlClient.SqlCommand
     Private objSqladp As New SqlClient.SqlDataAdapter
     Private objDs As New DataSet
+    Private objSqltrn As SqlClient.SqlTransaction
     ''' <summary>
     ''' Returns a copy, so callers can read the lines without changing the grid's table.
     ''' </summary>
@@ -211,7 +212,7 @@ Public Class bj
                 myDanNO = myDanNO + 1
                 ' len is how many leading zeros were lost (10 − 9 = 1 above); Left pads them back,
                 ' giving "0100000008". A number that grows in width gives len 0 and no padding.
-                Dim len As Integer = len0 - myDanNO.Length
+                Dim len As Integer = Math.Max(0, len0 - myDanNO.Length)
                 myDanNO = Strings.Left("0000000000", len) + myDanNO
             Else
                 myDanNO = SystemBMNO + "00000000"
@@ -599,13 +600,23 @@ Public Class bj
                 Try
                     ' The delete must run first; inserting before it would remove the new rows as
                     ' well.
+                    If objSqlcnn.State = ConnectionState.Open Then objSqlcnn.Close()
+                    objSqlcnn.ConnectionString = myCls.SqlCnnTxt
+                    objSqlcnn.Open()
+                    objSqltrn = objSqlcnn.BeginTransaction()
                     myDeleteWhereDanNO(txtNO.Text.ToString.Trim)
                     mySaveInsert()
+                    objSqltrn.Commit()
+                    objSqltrn = Nothing
                     myCls.WriteSqlLog(SystemLoginName, Date.Now, "对报价单：" & txtNO.Text.ToString.Trim & " 进行了替换操作")
                     MsgBox("替换操作完成......", MsgBoxStyle.Information, "提示窗口")
                     myTable.Refresh()
                     If My.Forms.m_bjmang IsNot Nothing Then bjmang.mySetdtgView1(bjmang.myGetFor)
                 Catch ex As Exception
+                    If objSqltrn IsNot Nothing Then
+                        objSqltrn = Nothing
+                        objSqlcnn.Close()
+                    End If
                     MsgBox(ex.Message, MsgBoxStyle.Exclamation, "系统提示")
                 End Try
             End If
@@ -682,9 +693,11 @@ Public Class bj
     ''' myDisplayDanInDataGridView reads the header back from the first row only.
     ''' </summary>
     Private Sub mySaveInsert()
-        If objSqlcnn.State = ConnectionState.Open Then objSqlcnn.Close()
-        objSqlcnn.ConnectionString = myCls.SqlCnnTxt
-        objSqlcnn.Open()
+        If objSqltrn Is Nothing Then
+            If objSqlcnn.State = ConnectionState.Open Then objSqlcnn.Close()
+            objSqlcnn.ConnectionString = myCls.SqlCnnTxt
+            objSqlcnn.Open()
+        End If
 
         Dim leibie As String = cmbLui.Text.ToString.Trim
         Dim custno As String = txtCustNO.Text.ToString.Trim
@@ -722,7 +735,7 @@ Public Class bj
             cbprice = myrow.Item("单价成本").ToString.Trim
             sql = "insert into  b_bj (客户类别,客户编号,收货单位,单号,日期,编号,品名规格,单位,数量,单价,金额,发货单位,报价人,成本单价,提醒状况,提醒日期,成交指数) values (@leibie,@custno," & _
             "@custname,@danno,@datetime,@bh,@mc,@dw,@count,@price,@sumprice,@bm,@yewu,@cbprice,@remindHit,@remindTime,@zhishu)"
-            objSqladp.InsertCommand = New SqlClient.SqlCommand(sql, objSqlcnn)
+            objSqladp.InsertCommand = New SqlClient.SqlCommand(sql, objSqlcnn, objSqltrn)
             With objSqladp.InsertCommand.Parameters
                 .AddWithValue("@leibie", leibie)
                 .AddWithValue("@custno", custno)
@@ -746,10 +759,12 @@ Public Class bj
         Next
     End Sub
     Private Sub myDeleteWhereDanNO(ByVal danNO As String)
-        If objSqlcnn.State = ConnectionState.Open Then objSqlcnn.Close()
-        objSqlcnn.ConnectionString = myCls.SqlCnnTxt
-        objSqlcnn.Open()
-        objSqladp.DeleteCommand = New SqlClient.SqlCommand("delete from b_bj where 单号=@danno", objSqlcnn)
+        If objSqltrn Is Nothing Then
+            If objSqlcnn.State = ConnectionState.Open Then objSqlcnn.Close()
+            objSqlcnn.ConnectionString = myCls.SqlCnnTxt
+            objSqlcnn.Open()
+        End If
+        objSqladp.DeleteCommand = New SqlClient.SqlCommand("delete from b_bj where 单号=@danno", objSqlcnn, objSqltrn)
         objSqladp.DeleteCommand.Parameters.AddWithValue("@danno", danNO.ToString.Trim)
         objSqladp.DeleteCommand.ExecuteNonQuery()
     End Sub

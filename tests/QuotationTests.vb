@@ -374,6 +374,13 @@ Public Class QuotationTests
                               App.bj.myDisplayDanInDataGridView(a)
                               Assert.Equal("65 65%成交指数", App.bj.tb.Value & " " & App.bj.lb.Text)
                           End Sub)
+                   ' A replace whose line can't be stored leaves the quote as it was.
+                   Ui.Said(Sub()
+                               Type(App.bj.dtgView, 0, 3, "100000000")
+                               App.bj.ToolStripButton4.PerformClick()
+                           End Sub)
+                   Assert.Equal(10D, CDec(Database.Rows("select 金额 from b_bj where 单号=@p0", a)(0)(0)))
+                   Ui.Run(Sub() Type(App.bj.dtgView, 0, 3, "1"))
                    Assert.Equal("此单号：" & a & " 在数据库中已存在，要替换它吗？" & vbLf & "替换操作完成......", Ui.Said(Sub() App.bj.ToolStripButton4.PerformClick()))
                    Assert.Equal(65, CInt(Database.Rows("select 成交指数 from b_bj where 单号=@p0", a)(0)(0)))
                End Sub)
