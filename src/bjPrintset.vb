@@ -234,5 +234,6 @@ Public Class bjPrintset
             ' case-insensitive match.
             Me.txtLtdAddress.Text = objDs.Tables("temp_findbm").Rows(0).Item("Address").ToString.Trim
         End If
+        objSqlcnn.Close()
     End Sub
 End Class
