@@ -82,6 +82,7 @@ Public Class bjmang
         cmbYeWuName.DataSource = objDs.Tables("temp_yewuname")
         cmbYeWuName.DisplayMember = "报价人"
         cmbYeWuName.Text = "全部"
+        objSqlcnn.Close()
     End Sub
     
     Public Sub mySetdtgView1(ByVal strSqlstring As String)
@@ -116,6 +117,7 @@ Public Class bjmang
         objSqladp.SelectCommand = New SqlCommand(strsql, objSqlcnn)
         If objDs.Tables("temp_data2") IsNot Nothing Then objDs.Tables("temp_data2").Clear()
         objSqladp.Fill(objDs, "temp_data2")
+        objSqlcnn.Close()
 
         ' The relation ties each detail row to its header by 单号. Both queries use the same filter,
         ' so every detail row finds its header. The header query must return each 单号 only once, or
@@ -184,8 +186,8 @@ Public Class bjmang
             ' The date is rebuilt as a zero-padded yyyy-MM-dd string, so a plain string comparison
             ' against the picker value works and the time of day is ignored. Both ends are
             ' inclusive.
-            strfor = " left('0000',4-len(datename(yy,日期)))+ datename(yy,日期)+'-'+left('0000',2-len(datename(mm,日期)))+ datename(mm,日期)+'-'+left('0000',2-len(datename(dd,日期)))+ datename(dd,日期) >='" + dtp1.Value.ToString("yyyy-MM-dd") + "'"
-            strfor = strfor + " and  left('0000',4-len(datename(yy,日期)))+ datename(yy,日期)+'-'+left('0000',2-len(datename(mm,日期)))+ datename(mm,日期)+'-'+left('0000',2-len(datename(dd,日期)))+ datename(dd,日期) <='" + dtp2.Value.ToString("yyyy-MM-dd") + "'"
+            strfor = " convert(char(10),日期,120) >='" + dtp1.Value.ToString("yyyy-MM-dd") + "'"
+            strfor = strfor + " and  convert(char(10),日期,120) <='" + dtp2.Value.ToString("yyyy-MM-dd") + "'"
         End If
         If txtDanNO.Text.ToString.Trim = String.Empty Then
         Else
@@ -304,6 +306,7 @@ Public Class bjmang
         ' The 单号 is sent as a parameter, not concatenated into the SQL.
         objSqladp.DeleteCommand().Parameters.AddWithValue("@danNO", danNO.ToString.Trim)
         objSqladp.DeleteCommand().ExecuteNonQuery()
+        objSqlcnn.Close()
         mycls.WriteSqlLog(SystemLoginName, Date.Now, "删除报价单：" + danNO.ToString.Trim)
     End Sub
 
