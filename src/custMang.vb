@@ -78,6 +78,10 @@ Public Class custMang
         ' any window width.
         Panel1.Width = 2000
     End Sub
+
+    Private Sub custMang_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        objSqlcnn.Dispose()
+    End Sub
 #End Region
 #Region "树形菜单的设置"
 #Region "设定TreeView"
@@ -122,7 +126,11 @@ Public Class custMang
             objds.Tables("temp_ltd").Clear()
         End If
         objSqlcnn.Open()
-        objSqladp.Fill(objds, "temp_ltd")
+        Try
+            objSqladp.Fill(objds, "temp_ltd")
+        Finally
+            objSqlcnn.Close()
+        End Try
         Me.dtgView.DataSource = objds.Tables("temp_ltd")
         Me.dtgView.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         lb1.Text = "当前符合条件的公司类型客户有：" & objds.Tables("temp_ltd").Rows.Count.ToString.Trim & "条。"
@@ -292,11 +300,12 @@ Public Class custMang
         If dtgView.SelectedRows.Count > 0 Then
             Try
                 ' The customer number is read through the column alias "客户编号", which both customer
-                ' selects define. Any failure, such as a missing column or a null cell, is
-                ' swallowed, and the contact grid keeps its last contents.
-                Call getLinkManFor(dtgView.SelectedRows(0).Cells("客户编号").Value.ToString.Trim)
+                ' selects define. Any failure, such as a missing column or a null cell, empties
+                ' the contact grid and shows the error text in lb2.
+                Call getLinkManFor(dtgView.Rows(e.RowIndex).Cells("客户编号").Value.ToString.Trim)
             Catch ex As Exception
-
+                If Not objds.Tables("temp_linkman") Is Nothing Then objds.Tables("temp_linkman").Clear()
+                lb2.Text = ex.Message
             End Try
 
         End If
