@@ -4,6 +4,10 @@ Public Class dw
         Me.Close()
     End Sub
 
+    Private Sub dw_FormClosed(ByVal sender As System.Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        objSqlcnn.Close()
+    End Sub
+
     Dim mycls As New sqlset
     Dim objSqlcnn As New SqlConnection
     Dim objSqladp As New SqlDataAdapter
