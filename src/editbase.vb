@@ -194,6 +194,10 @@ Public Class editbase
         End Try
     End Sub
 
+    Private Sub editbase_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        objSqlcnn.Close()
+    End Sub
+
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' The permission check comes before any validation. When it is denied, the only feedback
         ' is the Main timer message.
