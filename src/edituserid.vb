@@ -5,6 +5,9 @@ Public Class edituserid
     Private Sub edituserid_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.txtUsername.Text = Module1.SystemLoginName.Trim()
     End Sub
+    Private Sub edituserid_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        objcnn.Close()
+    End Sub
     Dim objcnn As New SqlClient.SqlConnection
     Dim objadp As New SqlClient.SqlDataAdapter
     Dim objds As New DataSet
