@@ -30,6 +30,7 @@ Public Class recn
             objDs.Tables("temp_recn").Clear()
         End If
         objSqladp.Fill(objDs, "temp_recn")
+        objSqlcnn.Close()
         RowLine = objDs.Tables("temp_recn").Rows.Count
     End Sub
 
@@ -48,6 +49,7 @@ Public Class recn
             objDs.Tables("temp_recn").Clear()
         End If
         objSqladp.Fill(objDs, "temp_recn")
+        objSqlcnn.Close()
         If RowLine > objDs.Tables("temp_recn").Rows.Count Then
             RowLine = objDs.Tables("temp_recn").Rows.Count
         End If
@@ -183,6 +185,7 @@ Public Class recnbj
             objDs.Tables("temp_recn").Clear()
         End If
         objSqladp.Fill(objDs, "temp_recn")
+        objSqlcnn.Close()
         RowLine = objDs.Tables("temp_recn").Rows.Count
     End Sub
 
@@ -201,6 +204,7 @@ Public Class recnbj
             objDs.Tables("temp_recn").Clear()
         End If
         objSqladp.Fill(objDs, "temp_recn")
+        objSqlcnn.Close()
         If RowLine > objDs.Tables("temp_recn").Rows.Count Then
             RowLine = objDs.Tables("temp_recn").Rows.Count
         End If
