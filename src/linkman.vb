@@ -13,6 +13,10 @@ Public Class linkman
         Me.Close()
     End Sub
 
+    Private Sub linkman_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        objSqlCnn.Dispose()
+    End Sub
+
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' Without the permission nothing is saved. The notice appears only when the main form
         ' exists; otherwise the click does nothing.
@@ -80,6 +84,7 @@ Public Class linkman
                 writeSql()
             End If
         End If
+        objSqlCnn.Close()
 
     End Sub
 
@@ -167,6 +172,7 @@ Public Class linkman
         objSqlAdp.SelectCommand = New SqlCommand("select ltdno,ltdname from b_ltd where ltdno=@ltdno", objSqlCnn)
         objSqlAdp.SelectCommand.Parameters.AddWithValue("@ltdno", txtLtdNo.Text.ToString.Trim)
         objSqlAdp.Fill(objDs, "temp_ltd")
+        objSqlCnn.Close()
 
         ' An unknown number also empties the company name, which then stops the save at the name
         ' check.
@@ -192,6 +198,7 @@ Public Class linkman
         objSqlAdp.SelectCommand = New SqlCommand("select ltdno,ltdname from b_ltd where ltdname=@ltdname", objSqlCnn)
         objSqlAdp.SelectCommand.Parameters.AddWithValue("@ltdname", txtLtdName.Text.ToString.Trim)
         objSqlAdp.Fill(objDs, "temp_ltd")
+        objSqlCnn.Close()
 
         ' If several companies share this name, the first returned row supplies the number.
         If objDs.Tables("temp_ltd").Rows.Count = 0 Then
