@@ -92,18 +92,25 @@ Public Class myLtdset
 		objSqlcnn.ConnectionString = mycls.SqlCnnTxt
 		objSqlcnn.Open()
 
-		objSqladp.DeleteCommand = New SqlCommand("delete  from  b_myltdinf", objSqlcnn)
-		objSqladp.DeleteCommand.ExecuteNonQuery()
+		Dim objTrans As SqlTransaction = objSqlcnn.BeginTransaction()
+		Try
+			objSqladp.DeleteCommand = New SqlCommand("delete  from  b_myltdinf", objSqlcnn, objTrans)
+			objSqladp.DeleteCommand.ExecuteNonQuery()
 
 
-		objSqladp.InsertCommand = New SqlCommand("insert into  b_myltdinf (ltdname,address,tel1,tel2,fax1,fax2) values(@ltdname,@address,@tel1,@tel2,@fax1,@fax2)", objSqlcnn)
-		objSqladp.InsertCommand.Parameters.AddWithValue("@ltdname", txtLtdName.Text.ToString.Trim)
-		objSqladp.InsertCommand.Parameters.AddWithValue("@address", txtAddress.Text.ToString.Trim)
-		objSqladp.InsertCommand.Parameters.AddWithValue("@tel1", mskTel1.Text.ToString.Trim)
-		objSqladp.InsertCommand.Parameters.AddWithValue("@tel2", mskTel2.Text.ToString.Trim)
-		objSqladp.InsertCommand.Parameters.AddWithValue("@fax1", mskFax1.Text.ToString.Trim)
-		objSqladp.InsertCommand.Parameters.AddWithValue("@fax2", mskFax2.Text.ToString.Trim)
-		objSqladp.InsertCommand.ExecuteNonQuery()
+			objSqladp.InsertCommand = New SqlCommand("insert into  b_myltdinf (ltdname,address,tel1,tel2,fax1,fax2) values(@ltdname,@address,@tel1,@tel2,@fax1,@fax2)", objSqlcnn, objTrans)
+			objSqladp.InsertCommand.Parameters.AddWithValue("@ltdname", txtLtdName.Text.ToString.Trim)
+			objSqladp.InsertCommand.Parameters.AddWithValue("@address", txtAddress.Text.ToString.Trim)
+			objSqladp.InsertCommand.Parameters.AddWithValue("@tel1", mskTel1.Text.ToString.Trim)
+			objSqladp.InsertCommand.Parameters.AddWithValue("@tel2", mskTel2.Text.ToString.Trim)
+			objSqladp.InsertCommand.Parameters.AddWithValue("@fax1", mskFax1.Text.ToString.Trim)
+			objSqladp.InsertCommand.Parameters.AddWithValue("@fax2", mskFax2.Text.ToString.Trim)
+			objSqladp.InsertCommand.ExecuteNonQuery()
+			objTrans.Commit()
+		Catch
+			objTrans.Rollback()
+			Throw
+		End Try
 
 		mycls.WriteSqlLog(SystemLoginName, Date.Now, "设置公司信息")
 		MsgBox("保存完成.......", MsgBoxStyle.Information, "提示窗口")
