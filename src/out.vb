@@ -15,10 +15,14 @@ Public Class out
     Private objSqlcmm As New SqlClient.SqlCommand
     Private objSqladp As New SqlClient.SqlDataAdapter
     Private objDs As New DataSet
+    Private objTrans As SqlClient.SqlTransaction
 
 #Region "窗体的基本功能区"
     Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton10.Click
         Me.Close()
+    End Sub
+    Private Sub out_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        objSqlcnn.Close()
     End Sub
 
 #Region "部门下拉列表"
@@ -357,6 +361,11 @@ Public Class out
     ''' 2.5; this is skipped when the quantity is 0, which avoids dividing by zero.
     ''' </summary>
     Private Sub dtgView_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtgView.CellEndEdit
+        If e.ColumnIndex >= 3 AndAlso e.ColumnIndex <= 5 Then
+            For c As Integer = 3 To 5
+                If dtgView.Rows(e.RowIndex).Cells(c).Value Is Nothing OrElse IsDBNull(dtgView.Rows(e.RowIndex).Cells(c).Value) Then dtgView.Rows(e.RowIndex).Cells(c).Value = 0
+            Next
+        End If
         If e.ColumnIndex = 3 Or e.ColumnIndex = 4 Then
             dtgView.Rows(e.RowIndex).Cells(5).Value = dtgView.Rows(e.RowIndex).Cells(3).Value * dtgView.Rows(e.RowIndex).Cells(4).Value
             If dtgView.Rows(e.RowIndex).Cells(3).Value = 0 Then
@@ -764,8 +773,16 @@ Public Class out
                     End If
                 ElseIf MessageBox.Show("此单号：" & Me.txtNO.Text.ToString.Trim & " 在数据库中已存在，要替换它吗？", "提示窗口", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
                     Try
+                        If objSqlcnn.State = ConnectionState.Open Then
+                            objSqlcnn.Close()
+                        End If
+                        objSqlcnn.ConnectionString = myCls.SqlCnnTxt()
+                        objSqlcnn.Open()
+                        objTrans = objSqlcnn.BeginTransaction()
                         myDeleteWhereDanNO(Me.txtNO.Text.ToString.Trim) '删除相同单号的所有记录
                         mySaveInsert() '直接插入新记录
+                        objTrans.Commit()
+                        objTrans = Nothing
                         myCls.WriteSqlLog(SystemLoginName, Date.Now, "对销售出货单：" & Me.txtNO.Text.ToString.Trim & " 进行了替换操作")
                         MsgBox("替换操作完成......", MsgBoxStyle.Information, "提示窗口")
                         myTable.Refresh()
@@ -773,6 +790,11 @@ Public Class out
                             outmang.mySetdtgView1(outmang.myGetFor)
                         End If
                     Catch ex As Exception
+                        If objTrans IsNot Nothing Then
+                            Dim t As SqlClient.SqlTransaction = objTrans
+                            objTrans = Nothing
+                            t.Rollback()
+                        End If
                         MsgBox(ex.Message, MsgBoxStyle.Exclamation, "系统提示")
                     End Try
 
@@ -852,11 +874,13 @@ Public Class out
     ''' date and the numbers are passed as strings through CStr.
     ''' </summary>
     Private Sub mySaveInsert()
-        If objSqlcnn.State = ConnectionState.Open Then
-            objSqlcnn.Close()
+        If objTrans Is Nothing Then
+            If objSqlcnn.State = ConnectionState.Open Then
+                objSqlcnn.Close()
+            End If
+            objSqlcnn.ConnectionString = myCls.SqlCnnTxt()
+            objSqlcnn.Open()
         End If
-        objSqlcnn.ConnectionString = myCls.SqlCnnTxt()
-        objSqlcnn.Open()
 
         '客户
         Dim strCustlui As String = Me.cmbLui.Text.ToString.Trim
@@ -891,6 +915,7 @@ Public Class out
                 & "@custlui,@custno,@custname,@zhaiyao,@danno,@riqi,@bianno,@guige,@unit,@shuliang,@danjia,@jine,@fcfs,@bm,@yw,@st)"
 
             objSqladp.InsertCommand = New SqlClient.SqlCommand(strInsert, objSqlcnn)
+            objSqladp.InsertCommand.Transaction = objTrans
             objSqladp.InsertCommand.Parameters.AddWithValue("@custlui", strCustlui)
             objSqladp.InsertCommand.Parameters.AddWithValue("@custno", strCustNO)
             objSqladp.InsertCommand.Parameters.AddWithValue("@custname", strCustName)
@@ -917,13 +942,16 @@ Public Class out
     ''' Deletes every line of the slip, not just one row.
     ''' </summary>
     Private Sub myDeleteWhereDanNO(ByVal danNO As String)
-        If objSqlcnn.State = ConnectionState.Open Then
-            objSqlcnn.Close()
+        If objTrans Is Nothing Then
+            If objSqlcnn.State = ConnectionState.Open Then
+                objSqlcnn.Close()
+            End If
+            objSqlcnn.ConnectionString = myCls.SqlCnnTxt()
+            objSqlcnn.Open()
         End If
-        objSqlcnn.ConnectionString = myCls.SqlCnnTxt()
-        objSqlcnn.Open()
 
         objSqladp.DeleteCommand = New SqlClient.SqlCommand("delete from b_out where 单号=@danno", objSqlcnn)
+        objSqladp.DeleteCommand.Transaction = objTrans
         objSqladp.DeleteCommand.Parameters.AddWithValue("@danno", danNO.ToString.Trim)
         objSqladp.DeleteCommand.ExecuteNonQuery()
     End Sub
@@ -1106,6 +1134,7 @@ Public Class out
             reportDoc.SetParameterValue("Shenhe", "审核：")
             reportDoc.SetParameterValue("shouhuoren", "收货人：" & cmbShouHuoRen.Text.ToString.Trim)
             frm.ShowDialog()
+            frm.Dispose()
 
             '写入日志
             myCls.WriteSqlLog(SystemLoginName, Date.Now, "出货单据：" & txtNO.Text.ToString.Trim & " 打印、查看")

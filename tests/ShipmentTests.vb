@@ -164,6 +164,12 @@ Public Class ShipmentTests
                                             End Sub)
                    Ui.Run(Sub() App.out.ToolStripButton7.PerformClick())
                    Assert.Equal("单据号的前两位要为：81", refusal)
+                   ' A replace whose line can't be stored leaves the slip as it was.
+                   Ui.Said(Sub()
+                               Type(App.out.dtgView, 0, 3, "100000000")
+                               App.out.ToolStripButton4.PerformClick()
+                           End Sub)
+                   Assert.Equal(30D, CDec(Database.Rows("select 金额 from b_out where 单号=@p0", a)(0)(0)))
                    said = Ui.Said(Sub()
                                       Assert.Equal(a, App.out.txtNO.Text)
                                       Type(App.out.dtgView, 0, 3, "4")
