@@ -475,7 +475,7 @@ Partial Class outmang
         Me.dtgView1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dtgView1.Size = New System.Drawing.Size(511, 244)
         Me.dtgView1.TabIndex = 5
-        Me.ToolTip.SetToolTip(Me.dtgView1, """提示窗口："" & Chr(13) & ""点击列标题可以对该列排序。"" & Chr(13))")
+        Me.ToolTip.SetToolTip(Me.dtgView1, "提示窗口：" & Chr(13) & "点击列标题可以对该列排序。" & Chr(13))
         '
         'cntMenu
         '
