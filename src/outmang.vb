@@ -15,6 +15,10 @@ Public Class outmang
         SplitContainer1.SplitterDistance = 195
     End Sub
 
+    Private Sub outmang_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        objSqlcnn.Dispose()
+    End Sub
+
 
     Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton9.Click
         Me.Close()
@@ -65,6 +69,7 @@ Public Class outmang
         objSqladp.SelectCommand = New SqlClient.SqlCommand(strsql, objSqlcnn)
         If Not (objDs.Tables("temp_data2") Is Nothing) Then objDs.Tables("temp_data2").Clear()
         objSqladp.Fill(objDs, "temp_data2")
+        objSqlcnn.Close()
 
         Dim objdr As DataRelation
         ' Links order headers to line items by 单号. Both queries share the same where clause, so
@@ -161,6 +166,7 @@ Public Class outmang
         cmbYeWuName.DataSource = objDs.Tables("temp_yewuname")
         cmbYeWuName.DisplayMember = "发货人"
         cmbYeWuName.Text = "全部"
+        objSqlcnn.Close()
     End Sub
 
     Private Sub mySetForIsNull()
@@ -186,8 +192,8 @@ Public Class outmang
             ' Builds the date as yyyy-MM-dd text so it compares against the picker values as
             ' strings. A one-character day '7' gets padded to '07'. Both ends are inclusive and
             ' time of day is ignored.
-            strfor = " left('0000',4-len(datename(yy,日期)))+ datename(yy,日期)+'-'+left('0000',2-len(datename(mm,日期)))+ datename(mm,日期)+'-'+left('0000',2-len(datename(dd,日期)))+ datename(dd,日期) >='" & dtp1.Value.ToString("yyyy-MM-dd") & "'"
-            strfor = strfor & " and  left('0000',4-len(datename(yy,日期)))+ datename(yy,日期)+'-'+left('0000',2-len(datename(mm,日期)))+ datename(mm,日期)+'-'+left('0000',2-len(datename(dd,日期)))+ datename(dd,日期) <='" & dtp2.Value.ToString("yyyy-MM-dd") & "'"
+            strfor = " convert(varchar(10),日期,120) >='" & dtp1.Value.ToString("yyyy-MM-dd") & "'"
+            strfor = strfor & " and  convert(varchar(10),日期,120) <='" & dtp2.Value.ToString("yyyy-MM-dd") & "'"
         End If
 
         ' Each filter below adds " and " only if an earlier condition exists. An empty box or "全部"
@@ -302,6 +308,7 @@ Public Class outmang
         objSqladp.DeleteCommand = New SqlClient.SqlCommand("delete from b_out where 单号=@danNO", objSqlcnn)
         objSqladp.DeleteCommand.Parameters.AddWithValue("@danNO", danNO.ToString.Trim)
         objSqladp.DeleteCommand.ExecuteNonQuery()
+        objSqlcnn.Close()
         mycls.WriteSqlLog(SystemLoginName, Now(), "删除单据：" & danNO.ToString.Trim)
     End Sub
 
