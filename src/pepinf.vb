@@ -15,6 +15,7 @@ Public Class pepinf
         objSqlcnn.ConnectionString = mycls.SqlCnnTxt
         objSqladp.SelectCommand = New SqlClient.SqlCommand("select * from b_yewu", objSqlcnn)
         objSqlcnn.Open()
+        Try
         ' Fill appends rows, so the table from an earlier save is cleared first.
         If objDs.Tables("temp_yewu") Is Nothing = False Then
             objDs.Tables("temp_yewu").Clear()
@@ -58,6 +59,11 @@ Public Class pepinf
             ErrPro.SetError(Me.txtNo, "此编号已存在，请重新输入......")
             Me.txtNo.Focus()
         End If
+        Finally
+            If objSqlcnn.State = ConnectionState.Open Then
+                objSqlcnn.Close()
+            End If
+        End Try
 
     End Sub
     Private Sub my_setCmbBm()
