@@ -52,7 +52,11 @@ Public Class qxset
         If objDs.Tables("temp_user") IsNot Nothing Then
             objDs.Tables("temp_user").Clear()
         End If
-        objSqladp.Fill(objDs, "temp_user")
+        Try
+            objSqladp.Fill(objDs, "temp_user")
+        Finally
+            objSqlcnn.Close()
+        End Try
         Me.cmbUser.DataSource = objDs.Tables("temp_user")
         ' Data binding matches member names without regard to case, so this resolves to the
         ' UserName column.
