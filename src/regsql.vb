@@ -48,6 +48,7 @@ Public Class regsql
         cmmSqlreg.Parameters.AddWithValue("@name", txtDatabaseName.Text.ToString.Trim)
         cmmSqlreg.Connection = cnnSqlreg
         cnnSqlreg.Open()
+        Try
         adpSqlreg.SelectCommand = cmmSqlreg
         dsreg.Tables.Clear()
         adpSqlreg.Fill(dsreg, "sysfile")
@@ -65,7 +66,9 @@ Public Class regsql
         Else
             SaveSql()
         End If
-        cnnSqlreg.Close()
+        Finally
+            cnnSqlreg.Close()
+        End Try
     End Sub
 
     Private Sub SaveSql()
