@@ -15,6 +15,12 @@ Public Class selebase
         Me.Close()
     End Sub
 
+    Private Sub selebase_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If objSqlcnn.State = ConnectionState.Open Then
+            objSqlcnn.Close()
+        End If
+    End Sub
+
     Private Sub selebase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call mySetCmblui()
         Call mySetdtgView("select rtrim(ChanNo) as 产品编号,rtrim(ChanName) as 产品名称,DW as 单位,luiname as 所属类别 from b_chanbase")
