@@ -8,6 +8,9 @@ Public Class telluiSet
     Private Sub telluiSet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call mySetDataGridView()
     End Sub
+    Private Sub telluiSet_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If objSqlcnn.State <> ConnectionState.Closed Then objSqlcnn.Close()
+    End Sub
     Private Sub mySetDataGridView()
         Dim strSql As String
 
