@@ -25,6 +25,7 @@ Public Class telnote
             objDs.Tables("temp_dd").Clear()
         End If
         objSqladp.Fill(objDs, "temp_dd")
+        objSqlcnn.Close()
         If objDs.Tables("temp_dd").Rows.Count > 0 Then
             ' A NULL note appends only the two line breaks.
             rich.Text = rich.Text + Chr(13) + Chr(13) + objDs.Tables("temp_dd").Rows(0).Item("telnote").ToString
