@@ -19,6 +19,7 @@ Public Class tsShow
     ''' Holds 1 or 2, the number of the next tray icon file.
     ''' </summary>
     Dim icoNn As Integer = 1
+    Dim lastIco As Icon
     Private Sub tsShow_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Checking the m_login backing field keeps My.Forms from creating a new login form just to
         ' close it.
@@ -142,11 +143,11 @@ Public Class tsShow
         End If
 
         If sqlPanDuan.Trim = String.Empty Then
-            ' The whole stored Birthday, year included, must equal today's date for the contact to
-            ' be listed.
-            sqlPanDuan = "(left('0000',4-len(datename(yy,b_LinkMan.Birthday)))+ datename(yy,b_LinkMan.Birthday)+'-'+left('0000',2-len(datename(mm,b_LinkMan.Birthday)))+ datename(mm,b_LinkMan.Birthday)+'-'+left('0000',2-len(datename(dd,b_LinkMan.Birthday)))+ datename(dd,b_LinkMan.Birthday) ='" & datetime.ToString("yyyy-MM-dd") & "')"
+            ' The month and day of the stored Birthday must equal today's for the contact to be
+            ' listed.
+            sqlPanDuan = "(left('0000',2-len(datename(mm,b_LinkMan.Birthday)))+ datename(mm,b_LinkMan.Birthday)+'-'+left('0000',2-len(datename(dd,b_LinkMan.Birthday)))+ datename(dd,b_LinkMan.Birthday) ='" & datetime.ToString("MM-dd") & "')"
         Else
-            sqlPanDuan = sqlPanDuan & " and (left('0000',4-len(datename(yy,b_LinkMan.Birthday)))+ datename(yy,b_LinkMan.Birthday)+'-'+left('0000',2-len(datename(mm,b_LinkMan.Birthday)))+ datename(mm,b_LinkMan.Birthday)+'-'+left('0000',2-len(datename(dd,b_LinkMan.Birthday)))+ datename(dd,b_LinkMan.Birthday) ='" & datetime.ToString("yyyy-MM-dd") & "')"
+            sqlPanDuan = sqlPanDuan & " and (left('0000',2-len(datename(mm,b_LinkMan.Birthday)))+ datename(mm,b_LinkMan.Birthday)+'-'+left('0000',2-len(datename(dd,b_LinkMan.Birthday)))+ datename(dd,b_LinkMan.Birthday) ='" & datetime.ToString("MM-dd") & "')"
         End If
         '当查全部时：
         If BM.Trim = String.Empty Then
@@ -198,8 +199,9 @@ Public Class tsShow
                 cusName = cusName & "生日：" & shengRi.ToString("D") & vbCr
                 telNr = xrow.Item("bmName").ToString.Trim
                 telTime = xrow.Item("ywName").ToString.Trim
-                ' The birthday fills column 5, which myRunShow compares with the current minute.
-                transTime = CDate(xrow.Item("Birthday"))
+                ' The birthday, moved to the year asked, fills column 5, which myRunShow compares with
+                ' the current minute.
+                transTime = shengRi.AddYears(datetime.Year - shengRi.Year)
                 remind = xrow.Item("Remind").ToString.Trim
                 Dim sqlStr1 As String = "今天生日"
                 table.Rows.Add("生日提醒", no, cusName, telNr, telTime, transTime, remind, sqlStr1)
@@ -408,11 +410,11 @@ Public Class tsShow
     End Sub
 
     ''' <summary>
-    ''' quit starts True, so any close, including the title-bar button, only hides the form while
+    ''' quit starts True, so any user close, including the title-bar button, only hides the form while
     ''' the tray icon and timers keep running. 退出 must set quit to False before calling Close.
     ''' </summary>
     Private Sub tsShow_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        e.Cancel = quit
+        e.Cancel = quit AndAlso e.CloseReason = CloseReason.UserClosing
         Me.Hide()
     End Sub
 
@@ -512,6 +514,10 @@ Public Class tsShow
         ' file throws from the timer tick.
         Dim ico As New Icon(Application.StartupPath & "\ico\ico" & icoNn.ToString.Trim & ".ico")
         NotifyIcon.Icon = ico
+        If lastIco IsNot Nothing Then
+            lastIco.Dispose()
+        End If
+        lastIco = ico
         icoNn += 1
         ' Resetting at 3 keeps the cycle to 1, 2.
         If icoNn = 3 Then

@@ -52,6 +52,10 @@ Public Class ReminderTests
                    Dim tel As DataGridViewRow = App.tsShow.dtgView.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(1).Value.ToString = "1400000101")
                    Assert.Contains("客户名称：回访测试公司" & vbCr, tel.Cells(2).Value.ToString)
                    Assert.Equal("回访测试部|张回访|" & Date.Today.AddHours(9).ToString & "|提醒|回电", String.Join("|", Enumerable.Range(3, 5).Select(Function(i) tel.Cells(i).Value.ToString)))
+                   ' Main still closes with the reminder window open.
+                   Dim main As Main = App.Main
+                   main.Close()
+                   Assert.True(main.IsDisposed)
                End Sub)
     End Sub
 
@@ -84,6 +88,9 @@ Public Class ReminderTests
         Next
         Database.Exec("insert into b_LinkMan (LinkManNo,LinkMan,Birthday,Remind,ParentNo) values ('L14011','生日丁','2001-03-05','提醒',@p0)", Calls.Company)
         Database.Exec("insert into b_LinkMan (LinkManNo,LinkMan,Birthday,Remind,ParentNo) values ('L14012','生日戊','2001-05-03','提醒',@p0)", Calls.Company)
+        Database.Exec("insert into b_LinkMan (LinkManNo,LinkMan,Birthday,Remind,ParentNo) values ('L14013','生日己','1980-03-05','提醒',@p0)", Calls.Company)
+        ' 生日甲, born today, is set aside: on a 5 March it would be due too.
+        Database.Exec("update b_LinkMan set Remind='忽略' where LinkManNo='L14003'")
         Ui.Run(Sub()
                    Dim reminders As New tsShow, table As DataTable = New sqlset().myNewDataset()
                    Try
@@ -93,9 +100,10 @@ Public Class ReminderTests
                    Finally
                        reminders.Dispose()
                    End Try
-                   Assert.Equal("报价跟踪 1400000211, 生日提醒 无, 电话跟踪 1400000111, 电话跟踪 1400000112",
+                   Assert.Equal("报价跟踪 1400000211, 生日提醒 无, 生日提醒 无, 电话跟踪 1400000111, 电话跟踪 1400000112",
                                 String.Join(", ", table.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & " " & r(1).ToString).OrderBy(Function(s) s, StringComparer.Ordinal)))
                    Assert.Contains("姓名：生日丁", table.Rows(3)(2).ToString)
+                   Assert.Contains("姓名：生日己", table.Rows(4)(2).ToString)
                End Sub)
     End Sub
 
