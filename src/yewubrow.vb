@@ -46,12 +46,12 @@ Public Class yewubrow
         Dim tmprow As DataGridViewRow
 
         For Each tmprow In dtgView.SelectedRows
-            ' Reads the "姓名" alias from the select in mySetDtgView, so renaming that alias breaks
-            ' deletion. Rows are matched by ywname, so every row with that name is deleted.
-            tmpyw = tmprow.Cells("姓名").Value.ToString.ToString.Trim
-            tmpsql = "delete from b_yewu where ywname=@ywname"
+            ' Reads the "编号" alias from the select in mySetDtgView, so renaming that alias breaks
+            ' deletion. Rows are matched by ywno, so only the selected person is deleted.
+            tmpyw = tmprow.Cells("编号").Value.ToString.ToString.Trim
+            tmpsql = "delete from b_yewu where ywno=@ywno"
             objSqladp.DeleteCommand = New SqlCommand(tmpsql, objSqlcnn)
-            objSqladp.DeleteCommand.Parameters.AddWithValue("@ywname", tmpyw)
+            objSqladp.DeleteCommand.Parameters.AddWithValue("@ywno", tmpyw)
 
             objSqladp.DeleteCommand.ExecuteNonQuery()
         Next
@@ -59,6 +59,10 @@ Public Class yewubrow
 
     End Sub
 
+
+    Private Sub yewubrow_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If objSqlcnn.State = ConnectionState.Open Then objSqlcnn.Close()
+    End Sub
 
     Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
         mySetDtgView()
