@@ -33,7 +33,7 @@ Public Class ymb
         End If
         ' Rounds to two decimals. The leading 0 in the pattern guarantees at least one integer
         ' digit, so st1 is never empty at the 元 step and kk is always reassigned there.
-        strnn = Format(nn, "###################0.00")
+        strnn = nn.ToString("###################0.00", System.Globalization.CultureInfo.InvariantCulture)
         atn = InStr(strnn, ".", CompareMethod.Text)
         st1 = Microsoft.VisualBasic.Left(strnn, atn - 1).Trim '整数部分
         ' Digits are consumed right to left, four per group: kk holds the 元 group, ww the 万 group
@@ -184,6 +184,9 @@ Public Class ymb
         End If
         If ee <> String.Empty Then
             ee = ee & "亿"
+            If ww = String.Empty And kk <> String.Empty And Microsoft.VisualBasic.Left(kk, 1) <> "零" Then
+                ee = ee & "零"
+            End If
         End If
         ' These are always the two decimal digits, because the format forces them.
         st2 = Microsoft.VisualBasic.Right(strnn, 2) '小数取两位
@@ -195,7 +198,7 @@ Public Class ymb
         xx = yy
         st4 = Microsoft.VisualBasic.Right(st2, 1)
         If st4 <> "0" Then
-            ' With no 角, the 分 gets a leading 零, so 12.05 gives 壹拾贰元零伍分整.
+            ' With no 角, the 分 gets a leading 零, so 12.05 gives 壹拾贰元零伍分.
             If xx = String.Empty Then
                 yy = "零" & ntoc(st4) & "分"
             Else : yy = ntoc(st4) & "分"
@@ -211,11 +214,12 @@ Public Class ymb
         End If
         ' The sign is read from the unchanged argument because nn holds the absolute value.
         If fff < 0 Then
-            ' 整 is appended in every case, also after 角 and 分.
-            jg = "负" & ll & xx & "整"
+            ' 整 is appended unless the amount ends in 分.
+            jg = "负" & ll & xx
         Else
-            jg = ll & xx & "整"
+            jg = ll & xx
         End If
+        If st4 = "0" Then jg = jg & "整"
         getymb = jg
         Exit Function
     End Function

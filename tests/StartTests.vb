@@ -159,11 +159,12 @@ Public Class StartTests
     <Fact>
     Public Sub YmbWritesTheAmountInCapitalWords()
         Dim words As New ymb
-        Assert.Equal("壹佰贰拾叁元肆角伍分整", words.getymb(123.45))
+        Assert.Equal("壹佰贰拾叁元肆角伍分", words.getymb(123.45))
         Assert.Equal("壹仟零伍元整", words.getymb(1005))
         Assert.Equal("零元伍角整", words.getymb(0.5))
-        Assert.Equal("壹拾元零伍分整", words.getymb(10.05))
+        Assert.Equal("壹拾元零伍分", words.getymb(10.05))
         Assert.Equal("负贰元整", words.getymb(-2))
         Assert.Equal("壹亿零叁拾万元整", words.getymb(100300000))
+        Assert.Equal("壹亿零壹仟元整", words.getymb(100001000))
     End Sub
 End Class
