@@ -74,6 +74,7 @@ Friend Class TdsSession
     Private ReadOnly engine As TsqlEngine
     Private packetSize As Integer = 4096
     Private loginDb As String, db As String
+    Private tran As SqliteTransaction, tranId As Long
 
     Public Sub New(st As Stream, engine As TsqlEngine)
         Me.st = st
@@ -81,26 +82,58 @@ Friend Class TdsSession
     End Sub
 
     Public Sub Run()
-        Do
-            Dim type As Byte, reset As Boolean
-            Dim msg = ReadMessage(type, reset)
-            If msg Is Nothing Then Return
-            If reset Then db = loginDb
-            Select Case type
-                Case &H12 : Send(Prelogin())
-                Case &H10 : If Not Login(msg) Then Return
-                Case &H1
-                    Dim start = Headers(msg)
-                    Send(Results(engine.Execute(db, Encoding.Unicode.GetString(msg, start, msg.Length - start), Nothing)))
-                Case &H3 : Send(Results(Rpc(msg)))
-                Case &H6
-                    Dim b As New Buf
-                    Done(b, &H20, 0)
-                    Send(b)
-                Case Else : Send(Results(Failed(New TsqlError(0, "Unsupported TDS message type " & type & "."))))
-            End Select
-        Loop
+        Try
+            Do
+                Dim type As Byte, reset As Boolean
+                Dim msg = ReadMessage(type, reset)
+                If msg Is Nothing Then Return
+                If reset Then
+                    ' A connection taken again from the pool starts afresh: its database, and no transaction.
+                    db = loginDb
+                    If tran IsNot Nothing Then engine.Finish(tran, False)
+                    tran = Nothing
+                End If
+                Select Case type
+                    Case &H12 : Send(Prelogin())
+                    Case &H10 : If Not Login(msg) Then Return
+                    Case &H1
+                        Dim start = Headers(msg)
+                        Send(Results(engine.Execute(db, Encoding.Unicode.GetString(msg, start, msg.Length - start), Nothing, tran)))
+                    Case &H3 : Send(Results(Rpc(msg)))
+                    Case &H6
+                        Dim b As New Buf
+                        Done(b, &H20, 0)
+                        Send(b)
+                    Case &HE : Send(Transact(msg))
+                    Case Else : Send(Results(Failed(New TsqlError(0, "Unsupported TDS message type " & type & "."))))
+                End Select
+            Loop
+        Finally
+            If tran IsNot Nothing Then engine.Finish(tran, False)
+        End Try
     End Sub
+
+    ''' <summary>TRANSACTION MANAGER requests: 5 begins a transaction, 7 commits it, 8 rolls it back.</summary>
+    Private Function Transact(m As Byte()) As Buf
+        Dim request = New Rd(m, Headers(m)).U16(), b As New Buf
+        Try
+            Select Case request
+                Case 5
+                    If tran Is Nothing Then tran = engine.Begin(db)
+                    tranId += 1
+                    EnvChange(b, 8, New Byte() {8}.Concat(BitConverter.GetBytes(tranId)).ToArray(), {0})
+                Case 7, 8
+                    If tran IsNot Nothing Then engine.Finish(tran, request = 7)
+                    tran = Nothing
+                    EnvChange(b, If(request = 7, 9, 10), {0}, New Byte() {8}.Concat(BitConverter.GetBytes(tranId)).ToArray())
+                Case Else : Return Results(Failed(New TsqlError(0, "Unsupported transaction request " & request & ".")))
+            End Select
+        Catch ex As SqliteException
+            Return Results(Failed(New TsqlError(50000, ex.Message)))
+        End Try
+        Done(b, 0, 0)
+        Return b
+    End Function
 
     Private Function ReadMessage(ByRef type As Byte, ByRef reset As Boolean) As Byte()
         Dim ms As New MemoryStream, h(7) As Byte, first = True
@@ -199,7 +232,7 @@ Friend Class TdsSession
             For k = 2 To values.Count - 1
                 ps(names(k)) = values(k)
             Next
-            Return engine.Execute(db, CStr(values(0)), ps)
+            Return engine.Execute(db, CStr(values(0)), ps, tran)
         Catch ex As TsqlError
             Return Failed(ex)
         End Try

@@ -258,7 +258,8 @@ Friend Class Translator
         Return x.Kind <> "O"c OrElse x.Op(")")
     End Function
 
-    ''' <summary>left(a,b) becomes tsql('left',a,b), datename(yy,d) tsql('datename','yy',d), cast(x as int) tsql('cv',x,'int',0).</summary>
+    ''' <summary>left(a,b) becomes tsql('left',a,b), datename(yy,d) tsql('datename','yy',d), cast(x as int) tsql('cv',x,'int',0),
+    ''' convert(char(10),d,120) tsql('convert','char(10)',d,120).</summary>
     Private Sub Functions()
         For i = t.Count - 2 To 0 Step -1
             If t(i).Kind <> "I"c OrElse Not t(i + 1).Op("(") Then Continue For
@@ -281,6 +282,17 @@ Friend Class Translator
                     End If
                 Case "isnull"
                     t(i) = New Tok("I"c, "ifnull")
+                Case "convert"
+                    ' convert(char(10), d, 120): the type's tokens become one string argument.
+                    Dim k = i + 2, depth = 0, decl = ""
+                    While k < t.Count AndAlso Not (depth = 0 AndAlso t(k).Op(","))
+                        If t(k).Op("(") Then depth += 1
+                        If t(k).Op(")") Then depth -= 1
+                        decl &= t(k).Text
+                        t.RemoveAt(k)
+                    End While
+                    t.InsertRange(i + 2, {New Tok("S"c, f), New Tok("O"c, ","), New Tok("S"c, decl)})
+                    t(i) = New Tok("I"c, "tsql")
             End Select
         Next
     End Sub

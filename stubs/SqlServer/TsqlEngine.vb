@@ -75,13 +75,30 @@ Friend Class TsqlEngine
         End SyncLock
     End Sub
 
-    ''' <summary>Runs a batch; stops at the first error, which becomes the last outcome.</summary>
-    Public Function Execute(db As String, sql As String, params As Dictionary(Of String, Object)) As List(Of Outcome)
+    ''' <summary>A session's transaction, on a connection of its own, so that others see none of it before it commits.</summary>
+    Public Function Begin(db As String) As SqliteTransaction
+        SyncLock gate
+            Dim c As New SqliteConnection("Data Source=" & FileOf(db) & ";Version=3")
+            c.Open()
+            Return c.BeginTransaction()
+        End SyncLock
+    End Function
+
+    Public Sub Finish(tx As SqliteTransaction, commit As Boolean)
+        SyncLock gate
+            Dim c = tx.Connection
+            If commit Then tx.Commit() Else tx.Rollback()
+            c.Close()
+        End SyncLock
+    End Sub
+
+    ''' <summary>Runs a batch, inside tx where the session began one; stops at the first error, which becomes the last outcome.</summary>
+    Public Function Execute(db As String, sql As String, params As Dictionary(Of String, Object), Optional tx As SqliteTransaction = Nothing) As List(Of Outcome)
         Dim results As New List(Of Outcome)
         SyncLock gate
             Try
                 For Each stmt In Split(Tokenize(sql))
-                    results.Add(Run(db, stmt, If(params, New Dictionary(Of String, Object))))
+                    results.Add(Run(db, stmt, If(params, New Dictionary(Of String, Object)), tx))
                 Next
             Catch ex As TsqlError
                 results.Add(New Outcome With {.Err = ex})
@@ -94,7 +111,7 @@ Friend Class TsqlEngine
         Return results
     End Function
 
-    Private Function Run(db As String, t As List(Of Tok), params As Dictionary(Of String, Object)) As Outcome
+    Private Function Run(db As String, t As List(Of Tok), params As Dictionary(Of String, Object), tx As SqliteTransaction) As Outcome
         Dim o As New Outcome, verb = t(0).Text.ToLowerInvariant()
         If verb = "set" Then Return o
         If verb = "create" AndAlso t.Count = 3 AndAlso t(1).Kw("database") Then
@@ -103,7 +120,7 @@ Friend Class TsqlEngine
             File.WriteAllBytes(FileOf(t(2).Text), New Byte() {})
             Return o
         End If
-        Dim c = Conn(db)
+        Dim c = If(tx Is Nothing, Conn(db), tx.Connection)
         Dim names = t.Where(Function(x) x.IsName).Select(Function(x) x.Text.ToLowerInvariant()).ToList()
         If names.Contains("sysobjects") Then
             Exec(c, "CREATE TEMP TABLE IF NOT EXISTS sysobjects (name nvarchar(128) COLLATE TSQLCI, id int, xtype nchar(2), type nchar(2));" &
@@ -129,13 +146,22 @@ Friend Class TsqlEngine
                 If TsqlFunction.Pending IsNot Nothing Then Throw TsqlFunction.Pending
                 Return o
             End If
-            Using tx = c.BeginTransaction()
-                cmd.Transaction = tx
+            ' A failed statement is undone alone; a session's transaction goes on.
+            Dim own = If(tx Is Nothing, c.BeginTransaction(), Nothing)
+            cmd.Transaction = If(tx, own)
+            Exec(c, "SAVEPOINT stmt")
+            Try
                 Dim n = cmd.ExecuteNonQuery()
                 If TsqlFunction.Pending IsNot Nothing Then Throw TsqlFunction.Pending
-                tx.Commit()
+                Exec(c, "RELEASE stmt")
+                If own IsNot Nothing Then own.Commit()
                 If verb = "insert" OrElse verb = "update" OrElse verb = "delete" Then o.Count = n
-            End Using
+            Catch
+                Exec(c, "ROLLBACK TO stmt")
+                Exec(c, "RELEASE stmt")
+                If own IsNot Nothing Then own.Rollback()
+                Throw
+            End Try
         End Using
         Return o
     End Function

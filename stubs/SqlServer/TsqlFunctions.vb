@@ -154,6 +154,12 @@ Friend Class TsqlFunction
                 n = Math.Min(n, s.Length)
                 Return If(f = "left", s.Substring(0, n), s.Substring(s.Length - n))
             Case "len" : Return CLng(Txt(a(1)).TrimEnd(" "c).Length)
+            Case "convert"
+                ' Style 120 writes a date as yyyy-mm-dd hh:mi:ss; the text is cut to the type's length.
+                Dim s = If(a.Length > 3 AndAlso CInt(IntOf(a(3), "int")) = 120, ToDate(a(2)).ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture), Txt(a(2)))
+                Dim b As String = Nothing, n, sc As Integer
+                ParseType(CStr(a(1)), b, n, sc)
+                Return If(n > 0 AndAlso n < s.Length, s.Substring(0, n), s)
             Case "year" : Return CLng(ToDate(a(1)).Year)
             Case "month" : Return CLng(ToDate(a(1)).Month)
             Case "day" : Return CLng(ToDate(a(1)).Day)
