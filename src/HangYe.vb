@@ -123,7 +123,7 @@ Public Class HangYe
         If DataGridView1.SelectedCells.Count > 0 Then
             ' Deletion and the usage check go by the name column of the selected row, not by the
             ' code.
-            Dim delText As String = DataGridView1.SelectedCells(1).Value.ToString.Trim
+            Dim delText As String = DataGridView1.SelectedRows(0).Cells(1).Value.ToString.Trim
             ' True means a customer still uses this name and the message was already shown, so
             ' stop here.
             If myFindCustHY(delText) = True Then
