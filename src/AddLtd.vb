@@ -175,7 +175,7 @@ Public Class AddLtd
     End Sub
 
     Private Sub txtCustNo_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCustNo.DoubleClick
-        txtCustNo.Text = myCls.myGetNO("select max(cast(ltdno as int)) as ltdno from b_ltd", LtdNoLong)
+        txtCustNo.Text = myCls.myGetNO("select max(cast(ltdno as int)) as ltdno from b_ltd where rtrim(ltrim(ltdno)) not like '%[^0-9]%'", LtdNoLong)
     End Sub
 
     Private Sub txtCustNo_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCustNo.MouseHover

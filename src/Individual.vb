@@ -168,7 +168,7 @@ Public Class Individual
     End Sub
 
     Private Sub txtCustNo_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCustNo.DoubleClick
-        txtCustNo.Text = myCls.myGetNO("select max(cast(LinkManNo as int)) as ltdno from b_Individual", infNoLong)
+        txtCustNo.Text = myCls.myGetNO("select max(cast(LinkManNo as int)) as ltdno from b_Individual where rtrim(ltrim(LinkManNo)) not like '%[^0-9]%'", infNoLong)
     End Sub
 
     Private Sub txtCustNo_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCustNo.MouseHover

@@ -103,7 +103,7 @@ Public Class LuiBase
     End Sub
 
     Private Sub txtLuiNO_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLuiNO.DoubleClick
-        txtLuiNO.Text = mycls.myGetNO("select max(cast(luino as int)) as ltdno from b_luibase", luibaseLong)
+        txtLuiNO.Text = mycls.myGetNO("select max(cast(luino as int)) as ltdno from b_luibase where rtrim(ltrim(luino)) not like '%[^0-9]%'", luibaseLong)
     End Sub
 
 End Class

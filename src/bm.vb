@@ -108,7 +108,7 @@ Public Class bm
 
     '双击编号框自动生成编号
     Private Sub txtNo_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNo.DoubleClick
-        txtNo.Text = MyCls.myGetNO("select max(cast(bmno as int)) as ltdno from b_bm", bmNoLong)
+        txtNo.Text = MyCls.myGetNO("select max(cast(bmno as int)) as ltdno from b_bm where rtrim(ltrim(bmno)) not like '%[^0-9]%'", bmNoLong)
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click

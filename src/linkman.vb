@@ -227,7 +227,7 @@ Public Class linkman
     Private Sub txtLinkmanNo_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLinkmanNo.DoubleClick
         ' A double-click fills the number from myGetNO, using the highest existing number and
         ' linkmanNoLong.
-        txtLinkmanNo.Text = myCls.myGetNO("select max(str(linkmanno)) as ltdno from b_linkman", linkmanNoLong)
+        txtLinkmanNo.Text = myCls.myGetNO("select max(str(linkmanno)) as ltdno from b_linkman where rtrim(ltrim(linkmanno)) not like '%[^0-9]%'", linkmanNoLong)
     End Sub
 
     Private Sub txtLinkmanNo_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLinkmanNo.MouseHover

@@ -142,7 +142,7 @@ Public Class pepinf
 
     Private Sub txtNo_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNo.DoubleClick
         ' Numbers are compared as integers here, so 10 ranks above 9, unlike a text max.
-        Me.txtNo.Text = mycls.myGetNO("select max(cast(ywno as int)) as ltdno from b_yewu", popNoLong)
+        Me.txtNo.Text = mycls.myGetNO("select max(cast(ywno as int)) as ltdno from b_yewu where rtrim(ltrim(ywno)) not like '%[^0-9]%'", popNoLong)
     End Sub
 
     ''' <summary>
