@@ -135,8 +135,8 @@ Public Class telmang
             ' The date column is rebuilt as a zero-padded yyyy-MM-dd string, so month 5 and day 7
             ' become "05" and "07". This lets it be compared as text with the picker values
             ' formatted the same way. Both ends are inclusive, and time of day plays no part.
-            ss = " left('0000',4-len(datename(yy,date)))+ datename(yy,date)+'-'+left('0000',2-len(datename(mm,date)))+ datename(mm,date)+'-'+left('0000',2-len(datename(dd,date)))+ datename(dd,date) >='" & dtp1.Value.ToString("yyyy-MM-dd") & "'"
-            ss &= " and  left('0000',4-len(datename(yy,date)))+ datename(yy,date)+'-'+left('0000',2-len(datename(mm,date)))+ datename(mm,date)+'-'+left('0000',2-len(datename(dd,date)))+ datename(dd,date) <='" & dtp2.Value.ToString("yyyy-MM-dd") & "'"
+            ss = " convert(char(10),date,120) >='" & dtp1.Value.ToString("yyyy-MM-dd") & "'"
+            ss &= " and  convert(char(10),date,120) <='" & dtp2.Value.ToString("yyyy-MM-dd") & "'"
         End If
         If cmbTelLui.Text.ToString.Trim = "全部" Then
         ElseIf ss.Trim = String.Empty Then

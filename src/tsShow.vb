@@ -80,13 +80,11 @@ Public Class tsShow
 
         sqlStr = ""
         If sqlPanDuan.Trim = String.Empty Then
-            ' The expression rebuilds 提醒日期 as zero-padded text and compares it with today's
-            ' "yyyy-MM-dd", so the time of day is ignored and any reminder dated today matches.
-            ' Each left('0000', n-len(part)) supplies the missing zeros: a day of 7 gives "0" +
-            ' "7" = "07".
-            sqlStr = "select DISTINCT 单号,客户类别,客户编号,收货单位,日期,成交指数,发货单位,报价人,提醒日期,提醒状况 from b_bj where 提醒状况='提醒' and  left('0000',4-len(datename(yy,提醒日期)))+ datename(yy,提醒日期)+'-'+left('0000',2-len(datename(mm,提醒日期)))+ datename(mm,提醒日期)+'-'+left('0000',2-len(datename(dd,提醒日期)))+ datename(dd,提醒日期) ='" & datetime.ToString("yyyy-MM-dd") & "'"
+            ' Style 120 writes 提醒日期 as zero-padded text, compared with today's "yyyy-MM-dd",
+            ' so the time of day is ignored and any reminder dated today matches.
+            sqlStr = "select DISTINCT 单号,客户类别,客户编号,收货单位,日期,成交指数,发货单位,报价人,提醒日期,提醒状况 from b_bj where 提醒状况='提醒' and  convert(char(10),提醒日期,120) ='" & datetime.ToString("yyyy-MM-dd") & "'"
         Else
-            sqlStr = "select  DISTINCT 单号,客户类别,客户编号,收货单位,日期,成交指数,发货单位,报价人,提醒日期,提醒状况 from b_bj where 提醒状况='提醒' and  left('0000',4-len(datename(yy,提醒日期)))+ datename(yy,提醒日期)+'-'+left('0000',2-len(datename(mm,提醒日期)))+ datename(mm,提醒日期)+'-'+left('0000',2-len(datename(dd,提醒日期)))+ datename(dd,提醒日期) ='" & datetime.ToString("yyyy-MM-dd") & "' and " & sqlPanDuan
+            sqlStr = "select  DISTINCT 单号,客户类别,客户编号,收货单位,日期,成交指数,发货单位,报价人,提醒日期,提醒状况 from b_bj where 提醒状况='提醒' and  convert(char(10),提醒日期,120) ='" & datetime.ToString("yyyy-MM-dd") & "' and " & sqlPanDuan
         End If
 
         objSqladp.SelectCommand = New SqlCommand(sqlStr, objSqlcnn)
@@ -145,9 +143,9 @@ Public Class tsShow
         If sqlPanDuan.Trim = String.Empty Then
             ' The month and day of the stored Birthday must equal today's for the contact to be
             ' listed.
-            sqlPanDuan = "(left('0000',2-len(datename(mm,b_LinkMan.Birthday)))+ datename(mm,b_LinkMan.Birthday)+'-'+left('0000',2-len(datename(dd,b_LinkMan.Birthday)))+ datename(dd,b_LinkMan.Birthday) ='" & datetime.ToString("MM-dd") & "')"
+            sqlPanDuan = "(right(convert(char(10),b_LinkMan.Birthday,120),5) ='" & datetime.ToString("MM-dd") & "')"
         Else
-            sqlPanDuan = sqlPanDuan & " and (left('0000',2-len(datename(mm,b_LinkMan.Birthday)))+ datename(mm,b_LinkMan.Birthday)+'-'+left('0000',2-len(datename(dd,b_LinkMan.Birthday)))+ datename(dd,b_LinkMan.Birthday) ='" & datetime.ToString("MM-dd") & "')"
+            sqlPanDuan = sqlPanDuan & " and (right(convert(char(10),b_LinkMan.Birthday,120),5) ='" & datetime.ToString("MM-dd") & "')"
         End If
         '当查全部时：
         If BM.Trim = String.Empty Then
@@ -239,9 +237,9 @@ Public Class tsShow
             ' The columns of select * are read by name below, so b_tel must keep no, TelLui,
             ' CustLui, CustNo, CustName, date, CustLinkMan, CustLinkBM, yewuBM, yewuName,
             ' NextTelTime, NextYesOrNo and TelStr.
-            sqlStr = "select * from b_tel where NextYesOrNo='提醒' and  left('0000',4-len(datename(yy,NextTelTime)))+ datename(yy,NextTelTime)+'-'+left('0000',2-len(datename(mm,NextTelTime)))+ datename(mm,NextTelTime)+'-'+left('0000',2-len(datename(dd,NextTelTime)))+ datename(dd,NextTelTime) ='" & datetime.ToString("yyyy-MM-dd") & "'"
+            sqlStr = "select * from b_tel where NextYesOrNo='提醒' and  convert(char(10),NextTelTime,120) ='" & datetime.ToString("yyyy-MM-dd") & "'"
         Else
-            sqlStr = "select * from b_tel where NextYesOrNo='提醒' and  left('0000',4-len(datename(yy,NextTelTime)))+ datename(yy,NextTelTime)+'-'+left('0000',2-len(datename(mm,NextTelTime)))+ datename(mm,NextTelTime)+'-'+left('0000',2-len(datename(dd,NextTelTime)))+ datename(dd,NextTelTime) ='" & datetime.ToString("yyyy-MM-dd") & "' and " & sqlPanDuan
+            sqlStr = "select * from b_tel where NextYesOrNo='提醒' and  convert(char(10),NextTelTime,120) ='" & datetime.ToString("yyyy-MM-dd") & "' and " & sqlPanDuan
         End If
 
         objSqladp.SelectCommand = New SqlCommand(sqlStr, objSqlcnn)
