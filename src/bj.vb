@@ -257,6 +257,11 @@ Public Class bj
     ''' Reordering the columns there changes what this handler computes.
     ''' </summary>
     Private Sub dtgView_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtgView.CellEndEdit
+        If e.ColumnIndex >= 3 AndAlso e.ColumnIndex <= 5 Then
+            For c As Integer = 3 To 5
+                If dtgView.Rows(e.RowIndex).Cells(c).Value Is Nothing OrElse IsDBNull(dtgView.Rows(e.RowIndex).Cells(c).Value) Then dtgView.Rows(e.RowIndex).Cells(c).Value = 0
+            Next
+        End If
         If e.ColumnIndex = 3 Or e.ColumnIndex = 4 Then
             ' Editing quantity or price recomputes the amount, e.g. 2.5 × 40 = 100.
             dtgView.Rows(e.RowIndex).Cells(5).Value = dtgView.Rows(e.RowIndex).Cells(3).Value * dtgView.Rows(e.RowIndex).Cells(4).Value
