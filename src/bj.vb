@@ -746,7 +746,7 @@ Public Class bj
                 .AddWithValue("@custno", custno)
                 .AddWithValue("@custname", custname)
                 .AddWithValue("@danno", danno)
-                .AddWithValue("@datetime", CStr(datetime))
+                .AddWithValue("@datetime", datetime)
                 .AddWithValue("@bh", bh)
                 .AddWithValue("@mc", mc)
                 .AddWithValue("@dw", dw)

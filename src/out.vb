@@ -921,7 +921,7 @@ Public Class out
             objSqladp.InsertCommand.Parameters.AddWithValue("@custname", strCustName)
             objSqladp.InsertCommand.Parameters.AddWithValue("@zhaiyao", strZhaiYao)
             objSqladp.InsertCommand.Parameters.AddWithValue("@danno", strdanno)
-            objSqladp.InsertCommand.Parameters.AddWithValue("@riqi", CStr(dtBuju))
+            objSqladp.InsertCommand.Parameters.AddWithValue("@riqi", dtBuju)
             objSqladp.InsertCommand.Parameters.AddWithValue("@bianno", strbianno)
             objSqladp.InsertCommand.Parameters.AddWithValue("@guige", strguige)
             objSqladp.InsertCommand.Parameters.AddWithValue("@unit", strUnit)

@@ -285,11 +285,11 @@ Public Class telmang
                 Dim dgv As DataGridViewRow
                 Dim cmd As String
                 For Each dgv In dtgView.SelectedRows
-                    ' A b_tel row is deleted only if it matches all thirteen displayed values,
-                    ' compared as trimmed text. The no value in cell 13 is not used, so every
+                    ' A b_tel row is deleted only if it matches all thirteen displayed values: the two
+                    ' times as dates, the rest as trimmed text. The no value in cell 13 is not used, so every
                     ' b_tel row with identical values is removed.
                     cmd = "delete  from b_tel " & _
-                    " where date='" & dgv.Cells(0).Value.ToString.Trim.Replace("'", "''") & "'" & _
+                    " where date=@date" & _
                     " and tellui='" & dgv.Cells(1).Value.ToString.Trim.Replace("'", "''") & "'" & _
                     " and custlui='" & dgv.Cells(2).Value.ToString.Trim.Replace("'", "''") & "'" & _
                     " and custno='" & dgv.Cells(3).Value.ToString.Trim.Replace("'", "''") & "'" & _
@@ -299,10 +299,12 @@ Public Class telmang
                     " and yewuname='" & dgv.Cells(7).Value.ToString.Trim.Replace("'", "''") & "'" & _
                     " and yewubm='" & dgv.Cells(8).Value.ToString.Trim.Replace("'", "''") & "'" & _
                     " and nextyesorno='" & dgv.Cells(9).Value.ToString.Trim.Replace("'", "''") & "'" & _
-                    " and nextteltime='" & dgv.Cells(10).Value.ToString.Trim.Replace("'", "''") & "'" & _
+                    " and nextteltime=@nextteltime" & _
                     " and telstr='" & dgv.Cells(11).Value.ToString.Trim.Replace("'", "''") & "'" & _
                     " and telnote='" & dgv.Cells(12).Value.ToString.Trim.Replace("'", "''") & "'"
                     objSqladp.DeleteCommand = New System.Data.SqlClient.SqlCommand(cmd, objSqlcnn)
+                    objSqladp.DeleteCommand.Parameters.AddWithValue("@date", dgv.Cells(0).Value)
+                    objSqladp.DeleteCommand.Parameters.AddWithValue("@nextteltime", dgv.Cells(10).Value)
                     objSqladp.DeleteCommand.ExecuteNonQuery()
                 Next
                 ' The query is re-run with the filter on screen. Removing the grid rows instead
