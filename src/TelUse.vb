@@ -42,7 +42,7 @@ Public Class TelUse
                 ' becomes 13, the length falls from 4 to 2, and two zeros are put back to give
                 ' "0013".
                 maxno = maxno + 1
-                myZDcrNum = myNumber - maxno.Length
+                myZDcrNum = Math.Max(0, myNumber - maxno.Length)
                 maxno = Microsoft.VisualBasic.Left("0000000000", myZDcrNum) & maxno
             Else
                 ' First serial for this department: SystemBMNO followed by eight zeros.

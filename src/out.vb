@@ -297,7 +297,7 @@ Public Class out
                 ' so the length stays the same. Example: "0100000005" (10 characters) becomes
                 ' 100000006 (9 characters), one "0" is prefixed, and the result is "0100000006".
                 strNO = CDbl(strNO) + 1
-                intll = tlenth - strNO.Length
+                intll = Math.Max(0, tlenth - strNO.Length)
                 strNO = Strings.Left("0000000000", intll) & strNO
             Else
                 ' The first slip of a department is SystemBMNO followed by eight zeros. The
