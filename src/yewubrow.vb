@@ -48,7 +48,7 @@ Public Class yewubrow
         For Each tmprow In dtgView.SelectedRows
             ' Reads the "编号" alias from the select in mySetDtgView, so renaming that alias breaks
             ' deletion. Rows are matched by ywno, so only the selected person is deleted.
-            tmpyw = tmprow.Cells("编号").Value.ToString.ToString.Trim
+            tmpyw = tmprow.Cells("编号").Value.ToString.Trim
             tmpsql = "delete from b_yewu where ywno=@ywno"
             objSqladp.DeleteCommand = New SqlCommand(tmpsql, objSqlcnn)
             objSqladp.DeleteCommand.Parameters.AddWithValue("@ywno", tmpyw)
