@@ -871,7 +871,7 @@ Public Class out
 #Region "保存并新开"
     ''' <summary>
     ''' Inserts one b_out row for each grid line, and every row carries the same header fields. The
-    ''' date and the numbers are passed as strings through CStr.
+    ''' numbers are passed as strings through CStr.
     ''' </summary>
     Private Sub mySaveInsert()
         If objTrans Is Nothing Then
