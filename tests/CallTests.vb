@@ -76,14 +76,19 @@ Public Class CallTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub TelUsePicksTheFirstContactAfterALookup()
+    ''' <summary>Opens TelUse, enters the test company's number and moves on to the note, as a user does.</summary>
+    Private Shared Sub LookUpTheCompany()
         Ui.Run(Sub()
                    App.TelUse.Show()
                    App.TelUse.txtltdno.Focus()
                    App.TelUse.txtltdno.Text = Calls.Company
                    App.TelUse.rihNote.Focus()
                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TelUsePicksTheFirstContactAfterALookup()
+        LookUpTheCompany()
         Try
             Ui.Run(Sub()
                        App.TelUse.cmbLinkMan.SelectedIndex = 0
@@ -99,12 +104,7 @@ Public Class CallTests
         ' Another company's 王联系, in another department, comes first in the table.
         Database.Exec("update b_LinkMan set ParentNo='TEL14009',Bm='销售部' where LinkManNo='L14001'")
         Database.Exec("insert into b_LinkMan (LinkManNo,LinkMan,ZhiWu,Bm,ParentNo) values ('L14009','王联系','经理','财务部',@p0)", Calls.Company)
-        Ui.Run(Sub()
-                   App.TelUse.Show()
-                   App.TelUse.txtltdno.Focus()
-                   App.TelUse.txtltdno.Text = Calls.Company
-                   App.TelUse.rihNote.Focus()
-               End Sub)
+        LookUpTheCompany()
         Try
             Ui.Run(Sub()
                        App.TelUse.cmbLinkMan.SelectedIndex = App.TelUse.cmbLinkMan.FindString("王联系")
