@@ -19,7 +19,7 @@ Public NotInheritable Class StartScreen
             luibaseLong = mySet.myGetlong("luibaseLong")
             UserLong = mySet.myGetlong("UserLong")
             popNoLong = mySet.myGetlong("popNoLong")
-            bmNoLong = mySet.myGetlong("bmNoLong")
+            bmNoLong = mySet.myGetlong("bmNoLong", 2)
 
             LB4.Text = "网络版 For SQL2005 Ver：" + My.Application.Info.Version.ToString
         Catch ex As Exception

@@ -19,7 +19,7 @@ Public Class mySet
         Me.nUpDown6.Value = myGetlong("UserLong")
         Me.nUpDown7.Value = myGetlong("popNoLong")
 
-        Me.nUpDown8.Value = myGetlong("bmNoLong")
+        Me.nUpDown8.Value = myGetlong("bmNoLong", 2)
 
         ' Only the save button depends on the permission; the stored lengths are shown either way.
         ' Main is checked for Nothing before it is used for the notice.
@@ -36,10 +36,10 @@ Public Class mySet
 
     End Sub
     ''' <summary>
-    ''' Reads one length from b_long by name. If there is no row, or more than one, it returns 5
-    ''' instead of guessing.
+    ''' Reads one length from b_long by name. If there is no row, or more than one, it returns
+    ''' fallback (5, or 2 for bmNoLong, whose control allows only 2) instead of guessing.
     ''' </summary>
-    Function myGetlong(ByVal name As String) As Integer
+    Function myGetlong(ByVal name As String, Optional ByVal fallback As Integer = 5) As Integer
         ' ConnectionString cannot be changed while the connection is open, so an open connection
         ' from an earlier call is closed first.
         If objSqlCnn.State = ConnectionState.Open Then objSqlCnn.Close()
@@ -54,7 +54,7 @@ Public Class mySet
         If objds.Tables("temp_myget").Rows.Count = 1 Then
             Return (objds.Tables("temp_myget").Rows(0).Item("long"))
         Else
-            Return 5
+            Return fallback
         End If
     End Function
     ''' <summary>
@@ -68,7 +68,7 @@ Public Class mySet
         objSqlAdp.DeleteCommand = New SqlClient.SqlCommand("delete from b_long", objSqlCnn)
         objSqlAdp.DeleteCommand.ExecuteNonQuery()
         ' These names must match the keys passed to myGetlong in longSet_Load, or the value reads
-        ' back as 5.
+        ' back as myGetlong's fallback.
         objSqlAdp.InsertCommand = New SqlClient.SqlCommand("insert into  b_long (Name,long) values ('LtdNoLong',@long)", objSqlCnn)
         objSqlAdp.InsertCommand.Parameters.AddWithValue("@long", Me.nUpDown1.Value)
         objSqlAdp.InsertCommand.ExecuteNonQuery()

@@ -301,13 +301,16 @@ Public Class SettingsScreenTests
     <Fact>
     Public Sub MySetSavesNumberLengthsThatTheNextStartReads()
         Dim kept As DataRowCollection = Database.Rows("select name,long from b_long")
-        Dim ltd As Integer = LtdNoLong, user As Integer = UserLong
+        Dim ltd As Integer = LtdNoLong, user As Integer = UserLong, dept As Integer = bmNoLong
         Dim stored As Integer = CInt(Database.Rows("select long from b_long where name='UserLong'")(0)(0))
         Try
+            ' Without a bmNoLong row the form and the start fall back to 2, the only length allowed.
+            Database.Exec("delete from b_long where name='bmNoLong'")
             Dim said As String = Ui.Said(Sub()
                                              App.Main.Show()
                                              App.Main.ToolStripMenuItem19.PerformClick()
                                              Assert.Equal(stored, CInt(App.mySet.nUpDown6.Value))
+                                             Assert.Equal(2, CInt(App.mySet.nUpDown8.Value))
                                              App.mySet.nUpDown1.Value = 7
                                              App.mySet.nUpDown6.Value = 4
                                              App.mySet.btnSave.PerformClick()
@@ -318,11 +321,13 @@ Public Class SettingsScreenTests
             Assert.Equal(8, Database.Rows("select * from b_long").Count)
             LtdNoLong = 5
             UserLong = 3
+            bmNoLong = 0
             Ui.Run(Sub() App.Main.Close())
             Database.Exec("delete from syslogin where expname=@p0", ReadPhysicalDrive().Trim)
+            Database.Exec("delete from b_long where name='bmNoLong'")
             Ui.Run(Sub() App.StartScreen.Show())
             Ui.Until(Function() App.m_login IsNot Nothing AndAlso App.login.Visible, 60)
-            Assert.Equal({7, 4}, {LtdNoLong, UserLong})
+            Assert.Equal({7, 4, 2}, {LtdNoLong, UserLong, bmNoLong})
         Finally
             Database.Exec("delete from b_long")
             For Each row As DataRow In kept
@@ -330,6 +335,7 @@ Public Class SettingsScreenTests
             Next
             LtdNoLong = ltd
             UserLong = user
+            bmNoLong = dept
             Ui.Run(Sub()
                        If Not Gone(App.m_login) Then App.login.Close()
                        If Not Gone(App.m_Main) Then App.Main.Close()
