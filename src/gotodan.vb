@@ -74,6 +74,7 @@ Public Class gotodan
                 txtDanNO.Focus()
             End If
         End If
+        objSqlcnn.Close()
     End Sub
 
     ''' <summary>

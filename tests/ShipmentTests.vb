@@ -154,16 +154,19 @@ Public Class ShipmentTests
                    Assert.Equal({a & " 周结 " & 30.0.ToString("c"), b & " 现金 " & 200.0.ToString("c")}, shown)
                    Assert.Equal("已到第一张单据......" & vbLf & "已到最后一张单据......", said)
 
-                   Dim refusal As String = Nothing
+                   Dim refusal As String = Nothing, link As SqlClient.SqlConnection = Nothing
                    Ui.WhenShown(Of gotodan)(Sub(g)
                                                 g.txtDanNO.Text = "8200000000"
                                                 g.btnOK.PerformClick()
                                                 refusal = g.ErrPro.GetError(g.txtDanNO)
                                                 g.txtDanNO.Text = a
                                                 g.btnOK.PerformClick()
+                                                link = CType(GetType(gotodan).GetField("objSqlcnn", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(g), SqlClient.SqlConnection)
                                             End Sub)
                    Ui.Run(Sub() App.out.ToolStripButton7.PerformClick())
                    Assert.Equal("单据号的前两位要为：81", refusal)
+                   ' The look-up gives its connection back once it is done.
+                   Assert.Equal(ConnectionState.Closed, link.State)
                    ' A replace whose line can't be stored leaves the slip as it was.
                    Ui.Said(Sub()
                                Type(App.out.dtgView, 0, 3, "100000000")
