@@ -335,8 +335,8 @@ Public Class Main
 
     Private Sub time_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles time.Tick
         ' The icons are read from the ico folder under the startup path on every tick. A missing
-        ' or unreadable file throws, and the catch shows its message instead of letting the
-        ' exception leave the tick.
+        ' or unreadable file throws, and the catch stops the timer and shows its message once
+        ' instead of letting the exception leave the tick.
         Try
             Dim Ntime As String = DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss")
             ' The 40-second deadline is set on the first tick after TimerStart, not in TimerStart
@@ -371,6 +371,7 @@ Public Class Main
                 End If
             End If
         Catch ex As Exception
+            time.Enabled = False
             MsgBox(ex.Message, MsgBoxStyle.Information, "系统提示")
         End Try
     End Sub

@@ -14,8 +14,18 @@ Public Class MainTests
                    App.Main.ToolBarToolStripMenuItem.PerformClick()
                    App.Main.StatusBarToolStripMenuItem.PerformClick()
                    Assert.True(App.Main.ToolStrip.Visible AndAlso App.Main.StatusStrip.Visible)
-                   App.Main.Close()
                End Sub)
+        ' A notice whose icon can't be read says so once and stops flashing.
+        Dim icon As String = IO.Path.Combine(Application.StartupPath, "ico", "b91.gif")
+        IO.File.Move(icon, icon & ".away")
+        Try
+            Ui.Said(Sub() App.Main.TimerStart("通知"))
+            Ui.Until(Function() Ui.Messages.Count > 0)
+            Ui.Run(Sub() Assert.False(App.Main.time.Enabled))
+        Finally
+            IO.File.Move(icon & ".away", icon)
+            Ui.Run(Sub() App.Main.Close())
+        End Try
     End Sub
 
     <Fact>
